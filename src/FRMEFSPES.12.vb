@@ -1,0 +1,318 @@
+Imports System.Math
+Imports SytaVan.CLN__STD
+Imports SytaVan.CLN_SQL
+Imports SytaVan.CLN__STD.CTRIMP
+Imports SytaVan.CLNFE_Functions
+Imports System.Windows.Forms
+
+Partial Public Class FRMEFSPES
+    Inherits FRM__CHIL
+
+    '
+#Region " Eventi controlli "
+
+#Region " Tipi di spesometro "
+
+#Region " Detraibili "
+
+
+    Public Overridable Sub opDF_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles opDF.CheckedChanged
+        Try
+            ' CheckedChanged fires on both checking and unchecking, so only the option being
+            ' checked goes on. It also stops while the form is loading or the panel is hidden.
+            ' Unchecking the other options below re-enters their handlers, which leave at once
+            ' through this same test.
+            If pnSpes.Visible = False Or bOnLoading = True Or opDF.Checked = False Then Exit Sub
+            ' Pending edits are saved header first, then detail lines, before the section changes.
+            ' If either save fails, no other option is cleared and the section is not reopened.
+            If SalvaRigaTestata() = False Then Exit Sub
+            If SalvaRigaRighe() = False Then Exit Sub
+            opFA.Checked = False
+            opSA.Checked = False
+            opBL.Checked = False
+            opFE.Checked = False
+            opFR.Checked = False
+            opNR.Checked = False
+            opNE.Checked = False
+            opFN.Checked = False
+            opSE.Checked = False
+            opTU.Checked = False
+            '
+            ApriTestata("DF")
+        Catch ex As Exception
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+
+    End Sub
+    '
+    Public Overridable Sub opFN_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles opFN.CheckedChanged
+        Try
+            If pnSpes.Visible = False Or bOnLoading = True Or opFN.Checked = False Then Exit Sub
+            If SalvaRigaTestata() = False Then Exit Sub
+            If SalvaRigaRighe() = False Then Exit Sub
+            opFA.Checked = False
+            opSA.Checked = False
+            opBL.Checked = False
+            opFE.Checked = False
+            opFR.Checked = False
+            opNE.Checked = False
+            opNR.Checked = False
+            opDF.Checked = False
+            opSE.Checked = False
+            opTU.Checked = False
+
+            '
+            ApriTestata("FN")
+        Catch ex As Exception
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+
+    End Sub
+    '
+
+#End Region
+
+#Region " Non detraibili "
+
+    Public Overridable Sub opSE_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles opSE.CheckedChanged
+        Try
+            If pnSpes.Visible = False Or bOnLoading = True Or opSE.Checked = False Then Exit Sub
+            If SalvaRigaTestata() = False Then Exit Sub
+            If SalvaRigaRighe() = False Then Exit Sub
+            opFA.Checked = False
+            opSA.Checked = False
+            opBL.Checked = False
+            opFE.Checked = False
+            opFR.Checked = False
+            opNE.Checked = False
+            opNR.Checked = False
+            opDF.Checked = False
+            opFN.Checked = False
+            opTU.Checked = False
+
+
+            ' The other section handlers follow the same save, clear and open order, differing
+            ' only in the code passed here.
+            ApriTestata("SE")
+        Catch ex As Exception
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+
+    End Sub
+    Public Overridable Sub opTU_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles opTU.CheckedChanged
+        Try
+            ' TU clears every other option, the same way each other option clears TU.
+            If pnSpes.Visible = False Or bOnLoading = True Or opTU.Checked = False Then Exit Sub
+            If SalvaRigaTestata() = False Then Exit Sub
+            If SalvaRigaRighe() = False Then Exit Sub
+            opFA.Checked = False
+            opSA.Checked = False
+            opBL.Checked = False
+            opFE.Checked = False
+            opFR.Checked = False
+            opNE.Checked = False
+            opNR.Checked = False
+            opDF.Checked = False
+            opFN.Checked = False
+            opSE.Checked = False
+
+
+            ApriTestata("TU")
+        Catch ex As Exception
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+
+    End Sub
+#End Region
+
+#End Region
+
+#Region " Testate "
+    Public Overridable Sub grvTestate_SOLNONEXFocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grvTestate.SOLNONEXFocusedRowChanged
+        Try
+            If pnSpes.Visible = False Then Exit Sub
+            If dsTestate Is Nothing Then Exit Sub
+            If dsTestate.Tables("SPTESTATE") Is Nothing Then Exit Sub
+            If dsTestate.Tables("SPTESTATE").Rows.Count = 0 Then Exit Sub
+            ' With no value in the focused section cell there is no usable row.
+            If grvTestate.GetFocusedRowCellValue(spt_quadro) Is Nothing Then Exit Sub
+            ' No bound DataRow means the grid is appending a new row. As with a freshly added row,
+            ' the header columns become editable and the detail grid stays hidden until the header
+            ' row exists. The view scrolls back to the left edge with focus on the account column.
+            If IsNothing(grvTestate.SOLNONEXGetCurrentDataRow) = True Then
+                ' siamo in accodamento
+                AbilitaDisabilitaColonneTestata(True)
+                pnFiller.Visible = False
+                grRighe.Visible = False
+                grvTestate.LeftCoord = 0
+                grvTestate.FocusedColumn = spt_conto
+            ElseIf grvTestate.SOLNONEXGetCurrentDataRow.RowState = DataRowState.Added Then
+                ' siamo in inserimento
+                AbilitaDisabilitaColonneTestata(True)
+                pnFiller.Visible = False
+                grRighe.Visible = False
+                grvTestate.LeftCoord = 0
+                grvTestate.FocusedColumn = spt_conto
+            Else
+
+                ' A saved header row is read-only here; its detail lines are loaded by section and
+                ' counterpart id.
+                AbilitaDisabilitaColonneTestata(False)
+                GctlSetVisEnab(pnFiller, True)
+                GctlSetVisEnab(grRighe, True)
+
+                ApriRighe(NTSCStr(grvTestate.SOLNONEXGetCurrentDataRow("spt_quadro")), NTSCStr(grvTestate.SOLNONEXGetCurrentDataRow("spt_idencf")))
+            End If
+
+        Catch ex As Exception
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
+    Public Overridable Sub grvTestate_SOLNONEXBeforeRowUpdate(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles grvTestate.SOLNONEXBeforeRowUpdate
+        Try
+            ' Refusing the update keeps the user on the header row when saving fails.
+            If SalvaRigaTestata() = False Then e.Allow = False
+        Catch ex As Exception
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Setting e.Handled skips the grid's own drawing, so every branch that sets it must draw the
+    ''' text itself. Cells that match no rule keep the default look.
+    ''' </summary>
+    Public Overridable Sub grvTestate_CustomDrawCell(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs) Handles grvTestate.CustomDrawCell
+        Dim rect As Rectangle
+        Dim strColore As String
+        Try
+
+            rect = e.Bounds
+            ' Rows without a counterpart id get no custom colouring.
+            If grvTestate.GetRowCellValue(e.RowHandle, "spt_idencf") Is Nothing Then Exit Sub
+            Select Case e.Column.FieldName
+                Case "spt_idencf" '  se id fiscale valido colore verde, altrimenti arancione
+                    strColore = NTSCStr(grvTestate.GetRowCellValue(e.RowHandle, "spt_picfok"))
+                    ' Only "S" and "N" get a fill. Any other flag still draws the text, on an
+                    ' unfilled background.
+                    If strColore = "S" Then
+                        e.Graphics.FillRectangle(Brushes.LightGreen, rect)
+                    ElseIf strColore = "N" Then
+                        e.Graphics.FillRectangle(Brushes.DarkOrange, rect)
+                    End If
+                    ' The 2-pixel trim keeps the text off the right border of the cell.
+                    rect.Width -= 2
+                    e.Appearance.DrawString(e.Cache, e.DisplayText, rect)
+                    e.Handled = True
+                Case "spt_pariva" ' se partita iva specificata verifica correttezza... se non specificata evento non causato ma colonna colorata
+                    If NTSCStr(grvTestate.GetRowCellValue(e.RowHandle, "spt_pariva")).Trim <> "" Then
+
+                        ' CheckCfpi's result picks the fill: False gives orange, True gives green.
+                        Select Case oApp.CheckCfpi(2, NTSCStr(grvTestate.GetRowCellValue(e.RowHandle, "spt_pariva")))
+                            Case False
+                                e.Graphics.FillRectangle(Brushes.DarkOrange, rect)
+                            Case True
+                                e.Graphics.FillRectangle(Brushes.LightGreen, rect)
+                        End Select
+
+                        rect.Width -= 2
+                        e.Appearance.DrawString(e.Cache, e.DisplayText, rect)
+                        e.Handled = True
+                    ElseIf NTSCStr(grvTestate.GetRowCellValue(e.RowHandle, "spt_codfis")).Trim = "" Then
+                        ' se non c'e partita iva ne codice fiscale: non possono essere vuoti nei quadri FA FE FR NE NR
+                        Select Case oCleSpes.strQuadro
+                            Case "FA", "FE", "FR", "NE", "NR"
+                                e.Graphics.FillRectangle(Brushes.DarkOrange, rect)
+                                rect.Width -= 2
+                                e.Appearance.DrawString(e.Cache, e.DisplayText, rect)
+                                e.Handled = True
+                        End Select
+                    End If
+                Case "spt_codfis"  ' se codice fiscale specificato verifica correttezza... se non specificato e quadro sa df evento non causato ma colonna colorata
+                    If NTSCStr(grvTestate.GetRowCellValue(e.RowHandle, "spt_codfis")).Trim <> "" Then
+                        Select Case oApp.CheckCfpi(3, NTSCStr(grvTestate.GetRowCellValue(e.RowHandle, "spt_codfis")))
+                            Case False
+                                e.Graphics.FillRectangle(Brushes.DarkOrange, rect)
+                            Case True
+                                e.Graphics.FillRectangle(Brushes.LightGreen, rect)
+                        End Select
+                        rect.Width -= 2
+                        e.Appearance.DrawString(e.Cache, e.DisplayText, rect)
+                        e.Handled = True
+                    Else
+                        ' se non c'e codice fiscale
+                        Select Case oCleSpes.strQuadro
+                            Case "SA", "DF"
+                                e.Graphics.FillRectangle(Brushes.DarkOrange, rect)
+                                rect.Width -= 2
+                                e.Appearance.DrawString(e.Cache, e.DisplayText, rect)
+                                e.Handled = True
+                        End Select
+                    End If
+            End Select
+            '
+            If oCleSpes.strQuadro = "FA" Or oCleSpes.strQuadro = "BL" Then
+                Select Case e.Column.FieldName
+                    Case "spt_imponibatt", "spt_imponibatt", "spt_impostaatt", "spt_ivanonespatt", "spt_impserv", "spt_imponibvaratt", "spt_impvaratt"   ' attive
+                        e.Graphics.FillRectangle(Brushes.LightSteelBlue, rect)
+                        rect.Width -= 2
+                        e.Appearance.DrawString(e.Cache, e.DisplayText, rect)
+                        e.Handled = True
+                    Case "spt_imponibpass", "spt_imponibpass", "spt_impostapass", "spt_ivanonesppass", "spt_imponibvarpass", "spt_impvarpass"   ' passive 
+                        e.Graphics.FillRectangle(Brushes.Crimson, rect)
+                        rect.Width -= 2
+                        e.Appearance.DrawString(e.Cache, e.DisplayText, rect)
+                        e.Handled = True
+                End Select
+
+            End If
+        Catch ex As Exception
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+
+    End Sub
+
+#End Region
+
+#Region "Righe"
+    Public Overridable Sub grvRighe_SOLNONEXFocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grvRighe.SOLNONEXFocusedRowChanged
+        Try
+            If pnSpes.Visible = False Or bInRipristino = True Then Exit Sub
+            ' The manual active and passive columns are turned off at every focus change. Nothing
+            ' in this handler turns them back on, so they stay off for new rows and for rows
+            ' marked as manual entries.
+            sp_opattiveman.Enabled = False
+            sp_oppassiveman.Enabled = False
+            If dsRighe.Tables("SPRIGHE") Is Nothing Then Exit Sub
+            If dsRighe.Tables("SPRIGHE").Rows.Count = 0 Then Exit Sub
+            If grvRighe.GetFocusedRowCellValue(sp_quadro) Is Nothing Then Exit Sub
+            If IsNothing(grvRighe.SOLNONEXGetCurrentDataRow) = True Then
+                GctlSetVisEnab(sp_opattiveman, False)
+                GctlSetVisEnab(sp_oppassiveman, False)
+            ElseIf NTSCStr(grvRighe.SOLNONEXGetCurrentDataRow("sp_insmanuale")) = "S" Then
+                GctlSetVisEnab(sp_opattiveman, False)
+                GctlSetVisEnab(sp_oppassiveman, False)
+            End If
+
+        Catch ex As Exception
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+
+    End Sub
+
+    Public Overridable Sub grvRighe_SOLNONEXBeforeRowUpdate(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles grvRighe.SOLNONEXBeforeRowUpdate
+        Try
+            ' Refusing the update keeps the user on the detail row when saving fails.
+            If SalvaRigaRighe() = False Then e.Allow = False
+        Catch ex As Exception
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
+
+#End Region
+
+#End Region
+
+End Class

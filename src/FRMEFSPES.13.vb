@@ -1,0 +1,459 @@
+Imports System.Math
+Imports System.Text
+Imports DevExpress.XtraEditors
+Imports DevExpress.XtraGrid.Views.Grid
+Imports DevExpress.XtraGrid.Columns
+Imports DevExpress.XtraGrid.Views.Base
+
+Partial Public Class FRMEFSPES
+    Inherits FRM__CHIL
+
+#Region " Variabili "
+    '------------------------------------------------------
+    '------------------------------------------------------
+    '------------------------------------------------------
+    '------------------------------------------------------
+    '------------------------------------------------------
+    '------------------------------------------------------
+    'Variabili per il controllo dati da esportare in file
+    '------------------------------------------------------
+    '------------------------------------------------------
+    ' Variabile per controllare il numero di righe del
+    ' file di esportazione da generare 
+    '------------------------------------------------------
+    'Variabile per la numerazione dei record di tipo <FA>
+    '------------------------------------------------------
+    'Variabile per la numerazione dei record di tipo <SA>
+    '------------------------------------------------------
+    'Variabile per la numerazione dei record <BL>
+    'Variabili per la numerazione dei record <FE>
+    '------------------------------------------------------
+    'Variabili per la numerazione dei record <FR>
+    '------------------------------------------------------
+    'Variabile per la numerazione dei record di tipo <NE>
+    '------------------------------------------------------
+    'Variabile per la numerazione dei record di tipo <NR>
+    '------------------------------------------------------
+    'Variabile per la numerazione dei record di tipo <DF>
+    '------------------------------------------------------
+    'Variabile di scrittura per il generatore di file
+    '------------------------------------------------------
+#End Region
+
+#Region " Eventi della Griglia RIGHE "
+    ''' <summary>
+    ''' Cells are painted by hand: fill the background, then draw the text 2 pixels narrower so it
+    ''' does not touch the right border. Setting Handled = True stops the grid from drawing the cell
+    ''' again over the fill.
+    ''' </summary>
+    Public Overridable Sub grvRighe_CustomDrawCell(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs) Handles grvRighe.CustomDrawCell
+        Try
+            Dim r As Rectangle = e.Bounds
+            With e
+
+                ' FA and BL are not listed in the Select below, so for them only the amount
+                ' columns are coloured: active side in blue, passive side in crimson.
+                If oCleSpes.strQuadro = "FA" _
+                Or oCleSpes.strQuadro = "BL" Then
+                    Select Case e.Column.FieldName
+                        Case "sp_imponibatt", "sp_imponibatt", "sp_impostaatt", "sp_ivanonespatt", "sp_impserv", "sp_imponibvaratt", "sp_impvaratt"
+                            .Graphics.FillRectangle(Brushes.LightSteelBlue, r)
+                            r.Width -= 2
+                            .Appearance.DrawString(.Cache, .DisplayText, r)
+                            .Handled = True
+
+                        Case "sp_imponibpass", "sp_imponibpass", "sp_impostapass", "sp_ivanonesppass", "sp_imponibvarpass", "sp_impvarpass"
+                            .Graphics.FillRectangle(Brushes.Crimson, r)
+                            r.Width -= 2
+                            .Appearance.DrawString(.Cache, .DisplayText, r)
+                            .Handled = True
+
+                    End Select
+                End If
+
+                Select Case oCleSpes.strQuadro
+                    Case "FE", "FR", "NE", "NR", "DF"
+                        ' Validity colouring for FE, FR, NE, NR and DF runs only when bModuloANG
+                        ' is set. Otherwise the grid draws these cells unchanged.
+                        If Not oCleSpes.bModuloANG Then Exit Sub
+
+                        ' A row with no sp_progr value is left to the grid's default drawing.
+                        If grvRighe.GetRowCellValue(e.RowHandle, "sp_progr") Is Nothing Then Exit Sub
+
+                        Select Case oCleSpes.strQuadro
+                            Case "DF"
+                                Select Case e.Column.FieldName
+                                    Case "sp_codfis"
+                                        ' DF and FR/NR do not run a check here. They use the
+                                        ' sp_picfok flag already stored on the row: "S" gives
+                                        ' green and "N" gives orange. Any other value gives no
+                                        ' fill, but the text is still drawn and the cell is marked
+                                        ' handled.
+                                        Select Case CLN__STD.NTSCStr(grvRighe.GetRowCellValue(e.RowHandle, "sp_picfok"))
+                                            Case "S"
+                                                .Graphics.FillRectangle(Brushes.LightGreen, r)
+                                            Case "N"
+                                                .Graphics.FillRectangle(Brushes.DarkOrange, r)
+                                        End Select
+                                        r.Width -= 2
+                                        .Appearance.DrawString(.Cache, .DisplayText, r)
+                                        .Handled = True
+                                End Select
+                            Case "FR", "NR"
+                                Select Case e.Column.FieldName
+                                    Case "sp_pariva"
+                                        Select Case CLN__STD.NTSCStr(grvRighe.GetRowCellValue(e.RowHandle, "sp_picfok"))
+                                            Case "S"
+                                                .Graphics.FillRectangle(Brushes.LightGreen, r)
+                                            Case "N"
+                                                .Graphics.FillRectangle(Brushes.DarkOrange, r)
+                                        End Select
+                                        r.Width -= 2
+                                        .Appearance.DrawString(.Cache, .DisplayText, r)
+                                        .Handled = True
+                                End Select
+                            ' This branch covers FE and NE. CheckCfpi is called with 2 for
+                            ' sp_pariva and with 3 for sp_codfis. An empty sp_pariva keeps default
+                            ' drawing. An empty sp_codfis gets no fill, but the text is still
+                            ' drawn here.
+                            Case Else
+                                '-----------------------------------------------------------------------------
+                                ' Controllo della partita iva secondo l'algoritmo di calcolo TRL 
+                                '-----------------------------------------------------------------------------
+                                Select Case e.Column.FieldName
+                                    Case "sp_pariva"
+                                        If CLN__STD.NTSCStr(grvRighe.GetRowCellValue(e.RowHandle, "sp_pariva")).Trim <> "" Then
+                                            Dim op As Boolean = oApp.CheckCfpi(2, CLN__STD.NTSCStr(grvRighe.GetRowCellValue(e.RowHandle, "sp_pariva")))
+                                            If op = False Then .Graphics.FillRectangle(Brushes.DarkOrange, r)
+                                            If op = True Then .Graphics.FillRectangle(Brushes.LightGreen, r)
+                                            r.Width -= 2
+                                            .Appearance.DrawString(.Cache, .DisplayText, r)
+                                            .Handled = True
+                                        End If
+                                    Case "sp_codfis"
+                                        If CLN__STD.NTSCStr(grvRighe.GetRowCellValue(e.RowHandle, "sp_codfis")).Trim <> "" Then
+                                            Dim op As Boolean = oApp.CheckCfpi(3, CLN__STD.NTSCStr(grvRighe.GetRowCellValue(e.RowHandle, "sp_codfis")))
+                                            If op = False Then .Graphics.FillRectangle(Brushes.DarkOrange, r)
+                                            If op = True Then .Graphics.FillRectangle(Brushes.LightGreen, r)
+                                        End If
+                                        r.Width -= 2
+                                        .Appearance.DrawString(.Cache, .DisplayText, r)
+                                        .Handled = True
+                                End Select
+
+                        End Select
+                End Select
+
+            End With
+        Catch ex As Exception
+            ' Errors are logged by GestError and not rethrown, so a failing cell does not stop the
+            ' grid from painting.
+            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+#End Region
+
+#Region " Gestione della GRIGLIA [TESTATE] "
+    ''' <summary>
+    ''' Deletes every header marked xxx_sel = "S", both in the bound table and through
+    ''' oCleSpes.TestateCancella. With nothing selected, the user gets a message and no confirmation
+    ''' prompt.
+    ''' </summary>
+    Public Overridable Sub CancellaRigheTestata()
+        Dim strInternalAction As String = ""
+        Dim strInternalCode As String = ""
+        Try
+            If dsTestate.Tables("SPTESTATE").Select("xxx_sel = 'S'").Length = 0 Then
+                oApp.MsgBoxInfo(oApp.Tr(Me, 130241643262471035, "Attenzione!" & vbCrLf & "Non esistono righe selezionate per il quadro corrente, cancellazione non possibile."))
+                Exit Sub
+            End If
+            '-----------------------------------------------------------------------------------------------------------
+            If oApp.MsgBoxInfoYesNo_DefNo(oApp.Tr(Me, 130239657939929182, "Confermare la cancellazione delle righe selezionate e del relativo dettaglio?")) = MsgBoxResult.No Then Exit Sub
+            '-----------------------------------------------------------------------------------------------------------
+            For n As Integer = dsTestate.Tables("SPTESTATE").Rows.Count - 1 To 0 Step -1
+                ' The loop runs backwards because Delete followed by AcceptChanges removes the row
+                ' from Rows, which shifts the indexes of the rows after it.
+                If CLN__STD.NTSCStr(dsTestate.Tables("SPTESTATE").Rows(n).Item("xxx_sel")) = "S" Then
+                    With dsTestate.Tables("SPTESTATE").Rows(n)
+                        ' spt_quadro and spt_idencf are read before Delete, because the values of
+                        ' a deleted row can no longer be read.
+                        strInternalAction = CLN__STD.NTSCStr(.Item("spt_quadro"))
+                        strInternalCode = CLN__STD.NTSCStr(.Item("spt_idencf"))
+                        dsTestate.Tables("SPTESTATE").Rows(n).Delete()
+                        dsTestate.Tables("SPTESTATE").AcceptChanges()
+                        '-----------------------------------------------------------------------------------------------
+                        oCleSpes.TestateCancella(strInternalAction, strInternalCode)
+                        '-----------------------------------------------------------------------------------------------
+                    End With
+                End If
+            Next
+
+            ' strInternalAction holds the quadro of the last row deleted. If dsShared has no
+            ' header left for that quadro, the header columns are re-enabled and focus moves to
+            ' spt_conto. Otherwise the detail is reloaded for the header that is now current.
+            If Me.oCleSpes.dsShared.Tables("SPTESTATE").Select("spt_quadro = " & CLN__STD.CStrSQL(strInternalAction)).Length = 0 Then
+                AbilitaDisabilitaColonneTestata(True)
+                grvTestate.Focus()
+                grvTestate.LeftCoord = 0
+                grvTestate.FocusedColumn = Me.spt_conto
+            Else
+                ApriRighe(CLN__STD.NTSCStr(grvTestate.NTSGetCurrentDataRow("spt_quadro")), CLN__STD.NTSCStr(grvTestate.NTSGetCurrentDataRow("spt_idencf")))
+            End If
+
+        Catch ex As Exception
+            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Saves the current header row. Yes saves it, No restores it from the binding position and
+    ''' filter, and Cancel returns False so the caller keeps the user on the row. If an exception is
+    ''' caught, the function returns False, the Boolean default.
+    ''' </summary>
+    Public Overridable Function SalvaRigaTestata() As Boolean
+        Try
+            '-------------------------------------------------------------------------------------
+            ' Funzionamento salvataggio su MODIFICA.
+            ' Prima di "permettere" l'aggiornamento su DB viene controllato il PIU' possibile il
+            ' valore digitato dall'operatore. Tali controlli avvengono in:
+            ' 1) GRID --> During Posting
+            ' 2) FINESTRA --> Evento LOSTFOCUS
+            ' Quando tali controlli "generano" un errore, il posting viene interrotto e quindi
+            ' il dato non viene salvato ancora.
+            ' Inoltre, viene effettuato un controllo finale anche per toglier eventuali formattazioni
+            ' immesse dal "MASCHERATUR" del DevExpress.
+            ' Lanciando il Postig da questo punto, che è vivamente sconsigliato, è possibile salvare
+            ' l'informazione come è stata digitata dall'operatore.
+            ' Inoltre, possiamo evidenziare che l'aggiornamento dovrebbe "scattare" quando cambia
+            ' la riga nella griglia e non è proprio prevista la perdita del focus della stessa griglia.
+            ' Quindi l'aggiornamento a "valle" del post "in attesa" dipende unicamente da altri
+            ' controlli interni della classe.
+            '-------------------------------------------------------------------------------------
+            '--->
+            Dim n As DialogResult
+
+            ' The value still in the active editor is committed first, so the change check sees
+            ' what the user typed.
+            Me.ValidaLastControl()
+
+            n = grvTestate.NTSSalvaRigaCorrente(Me.dcTestate, oCleSpes.TestateRecordIsChanged, False)
+            '--->
+            Select Case n
+
+                Case DialogResult.Yes
+
+                    If Me.GctlControllaOutNotEqual() = False Then Return False
+
+                    If oCleSpes.TestateSalva(grvTestate.NTSGetCurrentDataRow()) = False Then Return False
+
+                    ' AcceptChanges runs only after TestateSalva succeeded. A failed save leaves
+                    ' the row still marked as changed.
+                    dsTestate.Tables("SPTESTATE").AcceptChanges()
+
+                Case DialogResult.No
+
+                    oCleSpes.TestateRipristina(Me.dcTestate.Position, Me.dcTestate.Filter)
+
+                Case DialogResult.Cancel
+
+                    Return False
+
+            End Select
+            '--->
+            Return True
+            '--->
+        Catch ex As Exception
+            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Function
+#End Region
+
+#Region " Gestione della GRIGLIA [RIGHE] "
+    ''' <summary>
+    ''' Deletes the detail rows marked xx_sel = "S", following the same backward, read-before-Delete
+    ''' order as the header deletion. Afterwards it refreshes the totals through AggiornaImporti.
+    ''' </summary>
+    Public Overridable Sub CancellaRigheRighe()
+        Dim nInternalCode As Integer = 0
+        Try
+            If dsRighe.Tables("SPRIGHE").Select("xx_sel = 'S'").Length = 0 Then
+                oApp.MsgBoxInfo(oApp.Tr(Me, 130241658219360324, "Attenzione!" & vbCrLf & "Non esistono righe di dettaglio selezionate, cancellazione non possibile."))
+                Exit Sub
+            End If
+            '-----------------------------------------------------------------------------------------------------------
+            If oApp.MsgBoxInfoYesNo_DefNo(oApp.Tr(Me, 130241658592167608, "Confermare la cancellazione delle righe di dettaglio selezionate?")) = MsgBoxResult.No Then Exit Sub
+            '-----------------------------------------------------------------------------------------------------------
+            For n As Integer = dsRighe.Tables("SPRIGHE").Rows.Count - 1 To 0 Step -1
+                If CLN__STD.NTSCStr(dsRighe.Tables("SPRIGHE").Rows(n).Item("xx_sel")) = "S" Then
+                    With dsRighe.Tables("SPRIGHE").Rows(n)
+                        ' sp_progr is read before Delete, because RigheCancella needs it once the
+                        ' row is gone.
+                        nInternalCode = CLN__STD.NTSCInt(.Item("sp_progr"))
+                        dsRighe.Tables("SPRIGHE").Rows(n).Delete()
+                        dsRighe.Tables("SPRIGHE").AcceptChanges()
+                        '-----------------------------------------------------------------------------------------------
+                        oCleSpes.RigheCancella(nInternalCode)
+                        '-----------------------------------------------------------------------------------------------
+                    End With
+                End If
+            Next
+            '------------------
+            dsRighe.Tables("SPRIGHE").AcceptChanges()
+            '------------------
+            AggiornaImporti()
+            '------------------
+        Catch ex As Exception
+            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Saves the current detail row, then copies its sp_tipopbl to all detail rows of the same
+    ''' header. When bAggiornaRiepilogativo is set, it also marks them sp_riepilogativo = "S".
+    ''' Return values follow SalvaRigaTestata.
+    ''' </summary>
+    Public Overridable Function SalvaRigaRighe() As Boolean
+        Dim nCount As Integer = 0
+        Dim strTipoPubbl As String = ""
+        Try
+            '--->
+            Dim n As DialogResult
+
+            Me.ValidaLastControl()
+
+            n = grvRighe.NTSSalvaRigaCorrente(Me.dcRighe, oCleSpes.RigheRecordIsChanged, False)
+            '--->
+            Select Case n
+
+                Case DialogResult.Yes
+
+                    If Me.GctlControllaOutNotEqual() = False Then Return False
+
+                    ' With no current header, the last header is made current so RigheSalva gets a
+                    ' parent row. If the header grid is empty, the current row stays empty.
+                    If grvTestate.NTSGetCurrentDataRow() Is Nothing Then
+                        If grvTestate.RowCount > 0 Then grvTestate.MoveLast()
+                    End If
+                    '----------------------------------------------------------------------------------------------
+                    If oCleSpes.RigheSalva(grvTestate.NTSGetCurrentDataRow(), grvRighe.NTSGetCurrentDataRow()) = False Then Return False
+                    '----------------------------------------------------------------------------------------------
+                    strTipoPubbl = CLN__STD.NTSCStr(grvRighe.NTSGetCurrentDataRow("sp_tipopbl"))
+                    ' The saved row is accepted first, so the loop below only changes rows that
+                    ' are already committed.
+                    dsRighe.Tables("SPRIGHE").AcceptChanges()
+                    ' Every row loaded in SPRIGHE receives the same sp_tipopbl, so all detail of
+                    ' one header shares a single value.
+                    For nCount = 0 To dsRighe.Tables("SPRIGHE").Rows.Count - 1
+                        dsRighe.Tables("SPRIGHE").Rows(nCount)("sp_tipopbl") = strTipoPubbl
+                        If oCleSpes.bAggiornaRiepilogativo Then dsRighe.Tables("SPRIGHE").Rows(nCount)("sp_riepilogativo") = "S"
+                    Next
+                    ' Accepting here keeps the copied values from showing as pending edits in the
+                    ' detail grid.
+                    dsRighe.Tables("SPRIGHE").AcceptChanges()
+                    '---> Aggiorno il valore di quelle ancora nello Shared.
+                    Dim oRowAppoDR As DataRow
+                    ' The same values are written into dsShared, limited to rows with the current
+                    ' header's quadro and idencf. This keeps the shared copy in line with the
+                    ' grid.
+                    For nCount = 0 To Me.oCleSpes.dsShared.Tables("SPRIGHE").Rows.Count - 1
+                        oRowAppoDR = Me.oCleSpes.dsShared.Tables("SPRIGHE").Rows(nCount)
+                        '-----> Coinvolge solo quelle del Quadro e della Testata selezionata.
+                        If CLN__STD.NTSCStr(oRowAppoDR("sp_quadro")) = CLN__STD.NTSCStr(grvTestate.NTSGetCurrentDataRow()("spt_quadro")) And _
+                           CLN__STD.NTSCStr(oRowAppoDR("sp_idencf")) = CLN__STD.NTSCStr(grvTestate.NTSGetCurrentDataRow()("spt_idencf")) Then
+                            '-----> Aggiorno l'eventuale Record nello Shared.
+                            oRowAppoDR("sp_tipopbl") = strTipoPubbl
+                            If oCleSpes.bAggiornaRiepilogativo Then oRowAppoDR("sp_riepilogativo") = "S"
+                        End If
+                    Next
+                    Me.oCleSpes.dsShared.Tables("SPRIGHE").AcceptChanges()
+                    '------------------
+                    AggiornaImporti()
+                    '------------------
+
+                Case DialogResult.No
+
+                    ' No discards the edit and reloads the row at the current position under the
+                    ' current filter.
+                    oCleSpes.RigheRipristina(dcRighe.Position, dcRighe.Filter)
+
+                Case DialogResult.Cancel
+
+                    Return False
+
+            End Select
+            '--->
+            Return True
+            '--->
+        Catch ex As Exception
+            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Function
+#End Region
+
+#Region " Gestione della Creazione del File "
+    ''' <summary>
+    ''' Opens the export file, overwriting any existing file, in the system's default ANSI code
+    ''' page. If opening fails, the error is logged and lw1 keeps whatever it held before.
+    ''' </summary>
+    Public Overridable Sub ApriFile(ByVal strPath As String)
+        Try
+            lw1 = New IO.StreamWriter(strPath, False, Encoding.Default)
+        Catch ex As Exception
+            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Flushes buffered lines, then closes the writer, which releases the file handle. It must be
+    ''' called once after the last line is written.
+    ''' </summary>
+    Public Overridable Sub ChiudiFile()
+        Try
+            lw1.Flush()
+            lw1.Close()
+        Catch ex As Exception
+            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Resets the file name, the A/B record flags and every record counter before a new export. A
+    ''' counter added to the fields above must also be reset here, or it carries over from the
+    ''' previous file.
+    ''' </summary>
+    Public Overridable Sub AzzeraVariabiliFile()
+        Try
+            strNomFile = ""
+            bRecordA = False
+            bRecordB = False
+            nNumeroRighePerFile = 0
+            nQuadro = 0
+            '
+            nCountFA = 0
+            nCountSA = 0
+            '
+            nCountBL_A = 0
+            nCountBL_B = 0
+            nCountBL_C = 0
+            '
+            nCountFE_NoRiepilogativi = 0
+            nCountFE_SiRiepilogativi = 0
+            '
+            nCountFR_NoRiepilogativi = 0
+            nCountFR_SiRiepilogativi = 0
+            '
+            nCountNE = 0
+            nCountNR = 0
+            nCountDF = 0
+            nCountFN = 0
+            nCountSE = 0
+            nCountTU = 0
+            '
+            nCountRecordC = 0
+            nCountRecordD = 0
+        Catch ex As Exception
+            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
+
+#End Region
+
+
+End Class
