@@ -14,10 +14,10 @@ Partial Class FRMEFMSG1
     Private components As System.ComponentModel.IContainer
 
     Private Sub InitializeComponent()
-        Me.cmdOk = New SOLNONEXButton
-        Me.lbMsg = New SOLNONEXLabel
-        Me.lbMsgb = New SOLNONEXLabel
-        Me.ckMessaggio = New SOLNONEXCheckBox
+        Me.cmdOk = New NTSButton
+        Me.lbMsg = New NTSLabel
+        Me.lbMsgb = New NTSLabel
+        Me.ckMessaggio = New NTSCheckBox
         CType(Me.ckMessaggio.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -43,7 +43,7 @@ Partial Class FRMEFMSG1
         Me.lbMsg.ForeColor = System.Drawing.Color.Red
         Me.lbMsg.Location = New System.Drawing.Point(2, 9)
         Me.lbMsg.Name = "lbMsg"
-        Me.lbMsg.SOLNONEXDbField = ""
+        Me.lbMsg.NTSDbField = ""
         Me.lbMsg.Size = New System.Drawing.Size(664, 18)
         Me.lbMsg.TabIndex = 659
         Me.lbMsg.Text = "ATTENZIONE!"
@@ -56,7 +56,7 @@ Partial Class FRMEFMSG1
         Me.lbMsgb.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
         Me.lbMsgb.Location = New System.Drawing.Point(5, 36)
         Me.lbMsgb.Name = "lbMsgb"
-        Me.lbMsgb.SOLNONEXDbField = ""
+        Me.lbMsgb.NTSDbField = ""
         Me.lbMsgb.Size = New System.Drawing.Size(661, 167)
         Me.lbMsgb.TabIndex = 660
         Me.lbMsgb.Text = "Avviso"
@@ -67,8 +67,8 @@ Partial Class FRMEFMSG1
         Me.ckMessaggio.Cursor = System.Windows.Forms.Cursors.Default
         Me.ckMessaggio.Location = New System.Drawing.Point(12, 217)
         Me.ckMessaggio.Name = "ckMessaggio"
-        Me.ckMessaggio.SOLNONEXCheckValue = "S"
-        Me.ckMessaggio.SOLNONEXUnCheckValue = "N"
+        Me.ckMessaggio.NTSCheckValue = "S"
+        Me.ckMessaggio.NTSUnCheckValue = "N"
         Me.ckMessaggio.Properties.Appearance.BackColor = System.Drawing.Color.Transparent
         Me.ckMessaggio.Properties.Appearance.Options.UseBackColor = True
         Me.ckMessaggio.Properties.Caption = "Non visualizzare più questo messaggio"
@@ -95,8 +95,8 @@ Partial Class FRMEFMSG1
 
     End Sub
 
-    Public WithEvents cmdOk As SOLNONEXButton
-    Public WithEvents lbMsg As SOLNONEXLabel
-    Public WithEvents lbMsgb As SOLNONEXLabel
-    Public WithEvents ckMessaggio As SOLNONEXCheckBox
+    Public WithEvents cmdOk As NTSButton
+    Public WithEvents lbMsg As NTSLabel
+    Public WithEvents lbMsgb As NTSLabel
+    Public WithEvents ckMessaggio As NTSCheckBox
 End Class

@@ -37,8 +37,8 @@ Partial Public Class FRMEFMSG1
 
     Public Overridable Sub InitControls()
         Try
-            ckMessaggio.SOLNONEXSetParam(oMenu, oApp.Tr(Me, 128595426237968750, "Non visualizzare più questo messaggio"), "S", "N")
-            SOLNONEXScriptExec("InitControls", Me)
+            ckMessaggio.NTSSetParam(oMenu, oApp.Tr(Me, 128595426237968750, "Non visualizzare più questo messaggio"), "S", "N")
+            NTSScriptExec("InitControls", Me)
 
         Catch exc As Exception
             Dim strTipoErr As String = CLN__STD.GestError(exc, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)

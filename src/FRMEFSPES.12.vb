@@ -128,7 +128,7 @@ Partial Public Class FRMEFSPES
 #End Region
 
 #Region " Testate "
-    Public Overridable Sub grvTestate_SOLNONEXFocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grvTestate.SOLNONEXFocusedRowChanged
+    Public Overridable Sub grvTestate_NTSFocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grvTestate.NTSFocusedRowChanged
         Try
             If pnSpes.Visible = False Then Exit Sub
             If dsTestate Is Nothing Then Exit Sub
@@ -139,14 +139,14 @@ Partial Public Class FRMEFSPES
             ' No bound DataRow means the grid is appending a new row. As with a freshly added row,
             ' the header columns become editable and the detail grid stays hidden until the header
             ' row exists. The view scrolls back to the left edge with focus on the account column.
-            If IsNothing(grvTestate.SOLNONEXGetCurrentDataRow) = True Then
+            If IsNothing(grvTestate.NTSGetCurrentDataRow) = True Then
                 ' siamo in accodamento
                 AbilitaDisabilitaColonneTestata(True)
                 pnFiller.Visible = False
                 grRighe.Visible = False
                 grvTestate.LeftCoord = 0
                 grvTestate.FocusedColumn = spt_conto
-            ElseIf grvTestate.SOLNONEXGetCurrentDataRow.RowState = DataRowState.Added Then
+            ElseIf grvTestate.NTSGetCurrentDataRow.RowState = DataRowState.Added Then
                 ' siamo in inserimento
                 AbilitaDisabilitaColonneTestata(True)
                 pnFiller.Visible = False
@@ -161,7 +161,7 @@ Partial Public Class FRMEFSPES
                 GctlSetVisEnab(pnFiller, True)
                 GctlSetVisEnab(grRighe, True)
 
-                ApriRighe(NTSCStr(grvTestate.SOLNONEXGetCurrentDataRow("spt_quadro")), NTSCStr(grvTestate.SOLNONEXGetCurrentDataRow("spt_idencf")))
+                ApriRighe(NTSCStr(grvTestate.NTSGetCurrentDataRow("spt_quadro")), NTSCStr(grvTestate.NTSGetCurrentDataRow("spt_idencf")))
             End If
 
         Catch ex As Exception
@@ -169,7 +169,7 @@ Partial Public Class FRMEFSPES
         End Try
     End Sub
 
-    Public Overridable Sub grvTestate_SOLNONEXBeforeRowUpdate(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles grvTestate.SOLNONEXBeforeRowUpdate
+    Public Overridable Sub grvTestate_NTSBeforeRowUpdate(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles grvTestate.NTSBeforeRowUpdate
         Try
             ' Refusing the update keeps the user on the header row when saving fails.
             If SalvaRigaTestata() = False Then e.Allow = False
@@ -276,7 +276,7 @@ Partial Public Class FRMEFSPES
 #End Region
 
 #Region "Righe"
-    Public Overridable Sub grvRighe_SOLNONEXFocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grvRighe.SOLNONEXFocusedRowChanged
+    Public Overridable Sub grvRighe_NTSFocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grvRighe.NTSFocusedRowChanged
         Try
             If pnSpes.Visible = False Or bInRipristino = True Then Exit Sub
             ' The manual active and passive columns are turned off at every focus change. Nothing
@@ -287,10 +287,10 @@ Partial Public Class FRMEFSPES
             If dsRighe.Tables("SPRIGHE") Is Nothing Then Exit Sub
             If dsRighe.Tables("SPRIGHE").Rows.Count = 0 Then Exit Sub
             If grvRighe.GetFocusedRowCellValue(sp_quadro) Is Nothing Then Exit Sub
-            If IsNothing(grvRighe.SOLNONEXGetCurrentDataRow) = True Then
+            If IsNothing(grvRighe.NTSGetCurrentDataRow) = True Then
                 GctlSetVisEnab(sp_opattiveman, False)
                 GctlSetVisEnab(sp_oppassiveman, False)
-            ElseIf NTSCStr(grvRighe.SOLNONEXGetCurrentDataRow("sp_insmanuale")) = "S" Then
+            ElseIf NTSCStr(grvRighe.NTSGetCurrentDataRow("sp_insmanuale")) = "S" Then
                 GctlSetVisEnab(sp_opattiveman, False)
                 GctlSetVisEnab(sp_oppassiveman, False)
             End If
@@ -301,7 +301,7 @@ Partial Public Class FRMEFSPES
 
     End Sub
 
-    Public Overridable Sub grvRighe_SOLNONEXBeforeRowUpdate(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles grvRighe.SOLNONEXBeforeRowUpdate
+    Public Overridable Sub grvRighe_NTSBeforeRowUpdate(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowAllowEventArgs) Handles grvRighe.NTSBeforeRowUpdate
         Try
             ' Refusing the update keeps the user on the detail row when saving fails.
             If SalvaRigaRighe() = False Then e.Allow = False

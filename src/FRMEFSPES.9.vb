@@ -165,6 +165,56 @@ Partial Public Class FRMEFSPES
     End Try
   End Sub
 
+  '-------------------------------------------------------------------------
+  ' 0 = primo foglio (nessuno spesometro aperto), 1 = secondo foglio (spesometro aperto).
+  ' pnSpes.Visible e' il flag "spesometro aperto" letto da tutta la maschera.
+  Public Overridable Sub SetStato(ByVal nStato As Integer)
+    Dim bAperto As Boolean = (nStato = 1)
+    Try
+      bOnLoading = True
+      If Not bAperto Then
+        grTestate.DataSource = Nothing
+        grRighe.DataSource = Nothing
+        dcTestate.DataSource = Nothing
+        dcRighe.DataSource = Nothing
+        dsTestate.Tables.Clear()
+        dsRighe.Tables.Clear()
+        For Each op As NTSRadioButton In New NTSRadioButton() {opFA, opSA, opBL, opFE, opFR, opNE, opNR, opDF, opFN, opSE, opTU}
+          op.Checked = False
+        Next
+        lbIdelab.Text = "N° ELABORAZIONE:"
+        lbAnno.Text = "ANNO:"
+        lbMese.Text = "MESE/TRIMESTRE:"
+        edDescr.Text = ""
+      End If
+      pnSpes.Visible = bAperto
+
+      '**** Con uno spesometro aperto non se ne puo' creare o aprire un altro
+      tlbNuovo.Enabled = Not bAperto
+      tlbApri.Enabled = Not bAperto
+      For Each tlb As DevExpress.XtraBars.BarItem In New DevExpress.XtraBars.BarItem() {tlbSalva, tlbRipristina, tlbCancella, tlbInsQuadro, tlbDelQuadro, _
+          tlbZoom, tlbTrovaPICF, tlbRecordNuovo, tlbRecordSalva, tlbRecordRipristina, tlbRecordCancella, tlbSelAll, tlbDesAll, _
+          tlbAggAnagra, tlbApriAnagra, tlbApriPrinot, tlbRegistrazioniEscluse}
+        tlb.Enabled = bAperto
+      Next
+    Catch ex As Exception
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+    Finally
+      bOnLoading = False
+    End Try
+  End Sub
+
+  '-------------------------------------------------------------------------
+  ' Dati della ditta legati alla chiave di attivazione: la partita iva della chiave
+  ' viene confrontata con quella indicata nel file telematico.
+  Public Overridable Sub PrelevaDatiDitta()
+    Try
+      strAzPiva = oApp.ActKey.strPartitaIva.Trim
+    Catch ex As Exception
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+    End Try
+  End Sub
+
 #End Region
   '--------------------------------------------------------------------------------
 #Region " Form Eventi "

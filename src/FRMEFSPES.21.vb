@@ -1,0 +1,59 @@
+Partial Public Class FRMEFSPES
+    Public Overridable Function Apri(ByVal bRiapri As Boolean) As Boolean
+        Throw New NotImplementedException("issue 4")
+    End Function
+    Public Overridable Function Salva(ByVal bChiudi As Boolean) As Boolean
+        Throw New NotImplementedException("issue 4")
+    End Function
+    Public Overridable Sub Ripristina()
+        Throw New NotImplementedException("issue 4")
+    End Sub
+    Public Overridable Sub RiempiDescrizioniTestata(ByVal lIdelab As Integer, ByVal strDescriz As String, ByVal nAnno As Integer, ByVal strTipocom As String, ByVal strFormato As String, ByVal nMese As Integer)
+        Throw New NotImplementedException("issue 3")
+    End Sub
+    Public Overridable Sub ApriDataSet()
+        Throw New NotImplementedException("issue 3")
+    End Sub
+    Public Overridable Sub ApriTestata(ByVal strQuadro As String)
+        Throw New NotImplementedException("issue 3")
+    End Sub
+    Public Overridable Sub ApriRighe(ByVal strQuadro As String, ByVal strIdencf As String)
+        Throw New NotImplementedException("issue 3")
+    End Sub
+    Public Overridable Sub AbilitaDisabilitaColonneTestata(ByVal bAbilita As Boolean)
+        Throw New NotImplementedException("issue 3")
+    End Sub
+    Public Overridable Sub SelezionaDeselezionaRighe(ByVal bSeleziona As Boolean)
+        Throw New NotImplementedException("issue 5")
+    End Sub
+    Public Overridable Sub SetFastZoom(ByVal strValore As String, ByRef oClePaTb As CLE__PATB)
+        Throw New NotImplementedException("issue 5")
+    End Sub
+    Public Overridable Sub RicalcolaImportiTestateQuadro()
+        Throw New NotImplementedException("issue 5")
+    End Sub
+    Public Overridable Sub AggiornaImporti()
+        Throw New NotImplementedException("issue 5")
+    End Sub
+    Public Overridable Sub StampaBrogliaccio(ByVal nDestinazione As Integer)
+        Throw New NotImplementedException("issue 7")
+    End Sub
+    Public Overridable Sub ScriviRigaInFile()
+        Throw New NotImplementedException("issue 6")
+    End Sub
+    Public Overridable Sub InserisciRecordZ()
+        Throw New NotImplementedException("issue 6")
+    End Sub
+    Public Overridable Sub RitornaRiga(ByVal strQuadro As String, ByVal strSezione As String, ByVal strCampo As String, ByVal strValore As String)
+        Throw New NotImplementedException("issue 6")
+    End Sub
+    Public Overridable Function ConvCaratteriSpeciali(ByVal strIn As String) As String
+        Throw New NotImplementedException("issue 6")
+    End Function
+    Public Overridable Function DecodificaQuadro(ByVal strQuadro As String) As String
+        Throw New NotImplementedException("issue 6")
+    End Function
+    Public Overridable Sub InviaEMail(ByVal dttFiles As DataTable)
+        Throw New NotImplementedException("issue 6")
+    End Sub
+End Class
