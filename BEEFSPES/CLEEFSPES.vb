@@ -137,11 +137,32 @@ Partial Public Class CLEEFSPES
     Protected Sub NuoveTabelle()
         dsShared.Tables.Clear()
         Dim dtT As DataTable = Db.OpenRecordset("SELECT t.*, '' AS xx_conto, '' AS xx_desstat FROM sptestate t WHERE 0")
-        dtT.TableName = "SPTESTATE"
         Dim dtR As DataTable = Db.OpenRecordset("SELECT r.*, '' AS xx_descr1 FROM sprighe r WHERE 0")
-        dtR.TableName = "SPRIGHE"
-        dsShared.Tables.Add(dtT)
-        dsShared.Tables.Add(dtR)
+        AggiungiTabelle(dtT, dtR)
+    End Sub
+
+    ''' <summary>Puts the two tables into dsShared as SPTESTATE and SPRIGHE, with the defaults of the database columns.</summary>
+    Private Sub AggiungiTabelle(ByVal dtT As DataTable, ByVal dtR As DataTable)
+        For Each t As Object() In New Object() {New Object() {dtT, "SPTESTATE", "sptestate"}, New Object() {dtR, "SPRIGHE", "sprighe"}}
+            Dim dt As DataTable = CType(t(0), DataTable)
+            dt.TableName = CStr(t(1))
+            For Each c As DataRow In Db.OpenRecordset("PRAGMA table_info(" & CStr(t(2)) & ")").Rows
+                If Not IsDBNull(c("dflt_value")) AndAlso dt.Columns.Contains(NTSCStr(c("name"))) Then
+                    dt.Columns(NTSCStr(c("name"))).DefaultValue = NTSCStr(c("dflt_value")).Trim("'"c)
+                End If
+            Next
+            For Each col As String In New String() {"xx_conto", "xx_desstat", "xx_descr1"}
+                If dt.Columns.Contains(col) Then dt.Columns(col).DefaultValue = ""
+            Next
+            dsShared.Tables.Add(dt)
+        Next
+    End Sub
+
+    ''' <summary>Closes the run in memory without saving it.</summary>
+    Public Sub ChiudiElaborazione()
+        NuoveTabelle()
+        dttTestata.Rows.Clear()
+        dttTestata.AcceptChanges()
     End Sub
 
     ''' <summary>The key of a counterparty inside a section: its VAT number, else its fiscal code, else its account.</summary>
@@ -226,12 +247,9 @@ Partial Public Class CLEEFSPES
         Dim dtT As DataTable = Db.OpenRecordset("SELECT t.*, IFNULL(a.an_descr1, '') AS xx_conto, IFNULL(s.tb_desstat, '') AS xx_desstat FROM sptestate t " &
             "LEFT JOIN anagra a ON a.codditt = t.codditt AND a.an_conto = t.spt_conto LEFT JOIN tabstat s ON s.tb_codstat = t.spt_statest " &
             "WHERE t.codditt = @p0 AND t.spt_idelab = @p1 ORDER BY t.spt_quadro, t.spt_idencf", Ditta, lIdelabIn)
-        dtT.TableName = "SPTESTATE"
         Dim dtR As DataTable = Db.OpenRecordset("SELECT r.*, IFNULL(a.an_descr1, '') AS xx_descr1 FROM sprighe r LEFT JOIN anagra a ON a.codditt = r.codditt AND a.an_conto = r.sp_conto " &
             "WHERE r.codditt = @p0 AND r.sp_idelab = @p1 ORDER BY r.sp_progr", Ditta, lIdelabIn)
-        dtR.TableName = "SPRIGHE"
-        dsShared.Tables.Add(dtT)
-        dsShared.Tables.Add(dtR)
+        AggiungiTabelle(dtT, dtR)
         dsShared.AcceptChanges()
         Return True
     End Function

@@ -128,6 +128,83 @@ Partial Public Class FRMEFSPES
 #End Region
 
 #Region " Testate "
+    ''' <summary>Campi del tracciato usati da ciascun quadro: guidano le colonne mostrate nelle griglie.</summary>
+    Protected Overridable Function CampiQuadro(ByVal strQuadro As String) As String
+        Const strAnagrafici As String = " cognome nome datnasc comuest provest statestnasc ragsoc cittest statest indirest "
+        Select Case strQuadro
+            Case "FA" : Return " pariva codfis riepilogativo opattive oppassive nolleas imponibatt impostaatt ivanonespatt imponibvaratt impvaratt imponibpass impostapass ivanonesppass imponibvarpass impvarpass "
+            Case "SA" : Return " codfis opattive imponibatt nolleas "
+            Case "BL" : Return strAnagrafici & "idiva tipopbl opattive oppassive imponibatt impostaatt ivanonespatt impserv imponibvaratt impvaratt imponibpass impostapass ivanonesppass imponibvarpass impvarpass "
+            Case "FE" : Return " pariva codfis riepilogativo autfatt ivanonesp datdoc datreg alfdoc numdoc imponibatt impostaatt nolleas "
+            Case "FR" : Return " pariva riepilogativo autfatt revcharge ivanonesp datdoc datreg imponibatt impostaatt "
+            Case "NE" : Return " pariva codfis ivanonesp datdoc datreg alfdoc numdoc imponibatt impostaatt "
+            Case "NR" : Return " pariva ivanonesp datdoc datreg imponibatt impostaatt "
+            Case "DF" : Return " codfis datreg imponibatt nolleas "
+            Case "FN" : Return strAnagrafici & "datdoc datreg alfdoc numdoc imponibatt impostaatt nolleas "
+            Case "SE" : Return strAnagrafici & "idiva datdoc datreg alfdoc numdoc imponibatt impostaatt "
+            Case "TU" : Return strAnagrafici & "datdoc datreg alfdoc numdoc imponibatt impostaatt "
+        End Select
+        Return ""
+    End Function
+
+    ''' <summary>Mostra le colonne dei campi che il quadro usa; le altre colonne restano come sono.</summary>
+    Protected Overridable Sub ColonneQuadro(ByVal grv As NTSGridView, ByVal strQuadro As String)
+        Dim strTutti As String = ""
+        For Each q As String In New String() {"FA", "SA", "BL", "FE", "FR", "NE", "NR", "DF", "FN", "SE", "TU"}
+            strTutti &= CampiQuadro(q)
+        Next
+        For Each col As NTSGridColumn In grv.Columns
+            Dim strCampo As String = " " & col.FieldName.Substring(col.FieldName.IndexOf("_"c) + 1).Replace("desstat", "statest") & " "
+            If strCampo.EndsWith("man ") Then strCampo = strCampo.Substring(0, strCampo.Length - 4) & " "
+            If strTutti.Contains(strCampo) And Not (col Is sp_ftfg And bRelInf2015) Then col.Visible = CampiQuadro(strQuadro).Contains(strCampo)
+        Next
+    End Sub
+
+    ''' <summary>Apre le testate del quadro nella griglia superiore e le righe della prima.</summary>
+    Public Overridable Sub ApriTestata(ByVal strQuadro As String)
+        Try
+            bAperturaTestata = True
+            oCleSpes.strQuadro = strQuadro
+            dsTestate = oCleSpes.CaricaTestate(strQuadro)
+            dcTestate.DataSource = dsTestate.Tables("SPTESTATE")
+            dcTestate.Filter = ""
+            grTestate.DataSource = dcTestate
+            ColonneQuadro(grvTestate, strQuadro)
+            lbTop.Text = "RIEPILOGO CLIENTI/FORNITORI - QUADRO " & strQuadro
+            bAperturaTestata = False
+
+            If dsTestate.Tables("SPTESTATE").Rows.Count > 0 Then
+                grvTestate.NTSMoveFirstRowColunn()
+                AbilitaDisabilitaColonneTestata(False)
+                GctlSetVisEnab(pnFiller, True)
+                GctlSetVisEnab(grRighe, True)
+                ApriRighe(strQuadro, NTSCStr(dsTestate.Tables("SPTESTATE").Rows(0)("spt_idencf")))
+            Else
+                AbilitaDisabilitaColonneTestata(True)
+                pnFiller.Visible = False
+                grRighe.Visible = False
+                ApriRighe(strQuadro, "")
+            End If
+        Catch ex As Exception
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        Finally
+            bAperturaTestata = False
+        End Try
+    End Sub
+
+    ''' <summary>True: colonne identificative della testata modificabili (testata in inserimento); False: bloccate.</summary>
+    Public Overridable Sub AbilitaDisabilitaColonneTestata(ByVal bAbilita As Boolean)
+        Try
+            For Each col As NTSGridColumn In New NTSGridColumn() {spt_tipoconto, spt_conto, spt_pariva, spt_codfis}
+                col.OptionsColumn.AllowEdit = bAbilita
+                col.OptionsColumn.ReadOnly = Not bAbilita
+                col.Enabled = bAbilita
+            Next
+        Catch ex As Exception
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
     Public Overridable Sub grvTestate_NTSFocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grvTestate.NTSFocusedRowChanged
         Try
             If pnSpes.Visible = False Then Exit Sub
@@ -276,6 +353,24 @@ Partial Public Class FRMEFSPES
 #End Region
 
 #Region "Righe"
+    ''' <summary>Apre nella griglia inferiore le righe della testata strIdencf del quadro.</summary>
+    Public Overridable Sub ApriRighe(ByVal strQuadro As String, ByVal strIdencf As String)
+        Try
+            bInRipristino = True
+            dsRighe = oCleSpes.CaricaRighe(strQuadro, strIdencf)
+            dcRighe.DataSource = dsRighe.Tables("SPRIGHE")
+            dcRighe.Filter = ""
+            grRighe.DataSource = dcRighe
+            ColonneQuadro(grvRighe, strQuadro)
+            sp_opattiveman.Enabled = False
+            sp_oppassiveman.Enabled = False
+        Catch ex As Exception
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        Finally
+            bInRipristino = False
+        End Try
+    End Sub
+
     Public Overridable Sub grvRighe_NTSFocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grvRighe.NTSFocusedRowChanged
         Try
             If pnSpes.Visible = False Or bInRipristino = True Then Exit Sub

@@ -1,28 +1,4 @@
 Partial Public Class FRMEFSPES
-    Public Overridable Function Apri(ByVal bRiapri As Boolean) As Boolean
-        Throw New NotImplementedException("issue 4")
-    End Function
-    Public Overridable Function Salva(ByVal bChiudi As Boolean) As Boolean
-        Throw New NotImplementedException("issue 4")
-    End Function
-    Public Overridable Sub Ripristina()
-        Throw New NotImplementedException("issue 4")
-    End Sub
-    Public Overridable Sub RiempiDescrizioniTestata(ByVal lIdelab As Integer, ByVal strDescriz As String, ByVal nAnno As Integer, ByVal strTipocom As String, ByVal strFormato As String, ByVal nMese As Integer)
-        Throw New NotImplementedException("issue 3")
-    End Sub
-    Public Overridable Sub ApriDataSet()
-        Throw New NotImplementedException("issue 3")
-    End Sub
-    Public Overridable Sub ApriTestata(ByVal strQuadro As String)
-        Throw New NotImplementedException("issue 3")
-    End Sub
-    Public Overridable Sub ApriRighe(ByVal strQuadro As String, ByVal strIdencf As String)
-        Throw New NotImplementedException("issue 3")
-    End Sub
-    Public Overridable Sub AbilitaDisabilitaColonneTestata(ByVal bAbilita As Boolean)
-        Throw New NotImplementedException("issue 3")
-    End Sub
     Public Overridable Sub SelezionaDeselezionaRighe(ByVal bSeleziona As Boolean)
         Throw New NotImplementedException("issue 5")
     End Sub

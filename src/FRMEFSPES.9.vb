@@ -215,6 +215,149 @@ Partial Public Class FRMEFSPES
     End Try
   End Sub
 
+  '-------------------------------------------------------------------------
+  ' Dati dello spesometro aperto nel pannello di testata
+  Public Overridable Sub RiempiDescrizioniTestata(ByVal lIdelab As Integer, ByVal strDescriz As String, ByVal nAnno As Integer, ByVal strTipocom As String, ByVal strFormato As String, ByVal nMese As Integer)
+    Dim strMesi As String() = {"", "Gennaio", "Febbraio", "Marzo", "Aprile", "Maggio", "Giugno", "Luglio", "Agosto", "Settembre", "Ottobre", "Novembre", "Dicembre", _
+                               "Gennaio-Febbraio-Marzo", "Aprile-Maggio-Giugno", "Luglio-Agosto-Settembre", "Ottobre-Novembre-Dicembre"}
+    Try
+      lbIdelab.Text = "N° ELABORAZIONE: " & lIdelab.ToString
+      edDescr.Text = strDescriz
+      lbAnno.Text = "ANNO: " & nAnno.ToString
+      lbMese.Text = "MESE/TRIMESTRE: " & IIf(nMese > 0 And nMese <= 16, strMesi(Math.Max(0, Math.Min(16, nMese))), "").ToString
+      Select Case strTipocom
+        Case "O" : lbTipocom.Text = "Ordinaria"
+        Case "S" : lbTipocom.Text = "Sostitutiva"
+        Case "A" : lbTipocom.Text = "Annullamento"
+      End Select
+      lbFormato.Text = IIf(strFormato = "B", "Dati analitici", "Dati aggregati").ToString
+      opTipocom.Checked = True
+      opFormato.Checked = True
+      opTipocom.Enabled = False
+      opFormato.Enabled = False
+      Me.nAnno = nAnno
+      Me.nMese = nMese
+      Me.strTipocom = strTipocom
+      Me.strFormato = strFormato
+    Catch ex As Exception
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+    End Try
+  End Sub
+
+  '-------------------------------------------------------------------------
+  ' Mostra un riquadro per ogni quadro presente nello spesometro e apre il primo
+  Public Overridable Sub ApriDataSet()
+    Dim fmQuadri As NTSGroupBox() = {fmFA, fmSA, fmBL, fmFE, fmFR, fmNE, fmNR, fmDF, fmFN, fmSE, fmTU}
+    Dim opQuadri As NTSRadioButton() = {opFA, opSA, opBL, opFE, opFR, opNE, opNR, opDF, opFN, opSE, opTU}
+    Dim strQuadri As String() = {"FA", "SA", "BL", "FE", "FR", "NE", "NR", "DF", "FN", "SE", "TU"}
+    Dim strPrimo As String = ""
+    Dim nTop As Integer = 0
+    Try
+      bOnLoading = True
+      For n As Integer = 0 To strQuadri.Length - 1
+        '**** Un quadro e' presente se ha testate oppure se la testata dell'elaborazione lo indica
+        Dim bPresente As Boolean = oCleSpes.dsShared.Tables("SPTESTATE").Select("spt_quadro = " & CStrSQL(strQuadri(n))).Length > 0
+        If oCleSpes.dttTestata.Rows.Count > 0 Then
+          If NTSCStr(oCleSpes.dttTestata.Rows(0)("spt_quadro" & strQuadri(n))) = "S" Then bPresente = True
+        End If
+        opQuadri(n).Checked = False
+        fmQuadri(n).Visible = bPresente
+        If bPresente Then
+          fmQuadri(n).Top = nTop
+          nTop += 37
+          If strPrimo = "" Then strPrimo = strQuadri(n)
+        Else
+          fmQuadri(n).Top = -1000
+        End If
+      Next
+      fmFrame1.Top = nTop + 5
+
+      If strPrimo = "" Then
+        '**** Nessun quadro: griglie vuote
+        grTestate.DataSource = Nothing
+        grRighe.DataSource = Nothing
+        dsTestate.Tables.Clear()
+        dsRighe.Tables.Clear()
+        Exit Sub
+      End If
+      opQuadri(Array.IndexOf(strQuadri, strPrimo)).Checked = True
+      bOnLoading = False
+      ApriTestata(strPrimo)
+    Catch ex As Exception
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+    Finally
+      bOnLoading = False
+    End Try
+  End Sub
+
+  '-------------------------------------------------------------------------
+  ' bRiapri = False: chiede lo spesometro da aprire; True: riapre oCleSpes.lApspIdelab
+  Public Overridable Function Apri(ByVal bRiapri As Boolean) As Boolean
+    Dim objApsp As FRMEFAPSP = Nothing
+    Try
+      If Not bRiapri Then
+        objApsp = CType(NTSNewFormModal("FRMEFAPSP"), FRMEFAPSP)
+        objApsp.Init(oMenu, New CLE__CLDP, DittaCorrente, Nothing)
+        objApsp.InitEntity(oCleSpes)
+        objApsp.ShowDialog()
+        If oCleSpes.bApspAnnullato Then Return False
+      End If
+
+      If Not oCleSpes.ApriElaborazione(oCleSpes.lApspIdelab) Then Return False
+      oCleSpes.bNew = False
+
+      SetStato(1)
+      With oCleSpes.dttTestata.Rows(0)
+        RiempiDescrizioniTestata(NTSCInt(.Item("spt_idelab")), NTSCStr(.Item("spt_descriz")), NTSCInt(.Item("spt_anno")), _
+                                 NTSCStr(.Item("spt_tipocom")), NTSCStr(.Item("spt_formato")), NTSCInt(.Item("spt_mese")))
+      End With
+      ApriDataSet()
+      Return True
+    Catch ex As Exception
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      Return False
+    Finally
+      If Not (objApsp Is Nothing) Then objApsp.Dispose()
+      objApsp = Nothing
+    End Try
+  End Function
+
+  '-------------------------------------------------------------------------
+  ' Salva l'intero spesometro; con bChiudi torna al primo foglio
+  Public Overridable Function Salva(ByVal bChiudi As Boolean) As Boolean
+    Try
+      If Not SalvaRigaTestata() Then Return False
+      If Not SalvaRigaRighe() Then Return False
+
+      oCleSpes.dttTestata.Rows(0)("spt_descriz") = edDescr.Text
+      oCleSpes.dttTestata.AcceptChanges()
+      If Not oCleSpes.SalvaElaborazione() Then Return False
+
+      '**** lIdelab e bNew restano come sono: chi chiama Salva li legge subito dopo
+      oCleSpes.lApspIdelab = oCleSpes.lIdelab
+      If bChiudi Then SetStato(0)
+      Return True
+    Catch ex As Exception
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+      Return False
+    End Try
+  End Function
+
+  '-------------------------------------------------------------------------
+  ' Abbandona le modifiche in memoria: uno spesometro nuovo non viene salvato, uno aperto resta come salvato
+  Public Overridable Sub Ripristina()
+    Try
+      bInRipristino = True
+      oCleSpes.ChiudiElaborazione()
+      oCleSpes.bNew = False
+      SetStato(0)
+    Catch ex As Exception
+      GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+    Finally
+      bInRipristino = False
+    End Try
+  End Sub
+
 #End Region
   '--------------------------------------------------------------------------------
 #Region " Form Eventi "

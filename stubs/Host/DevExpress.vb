@@ -622,7 +622,7 @@ Namespace DevExpress.XtraBars
             Next
             For Each b As Bar In Bars
                 If b.Strip IsNot Nothing Then Continue For
-                b.Strip = New ToolStrip With {.Dock = DockStyle.Top, .GripStyle = ToolStripGripStyle.Hidden, .LayoutStyle = ToolStripLayoutStyle.Flow, .CanOverflow = False}
+                b.Strip = New ToolStrip With {.Dock = DockStyle.Top, .Font = New Font(SystemFonts.DefaultFont.FontFamily, 7.5F), .GripStyle = ToolStripGripStyle.Hidden, .LayoutStyle = ToolStripLayoutStyle.Flow, .CanOverflow = False}
                 For Each l As LinkPersistInfo In b.LinksPersistInfo
                     If l.BeginGroup AndAlso b.Strip.Items.Count > 0 Then b.Strip.Items.Add(New ToolStripSeparator)
                     Dim t As ToolStripItem = l.Item.CreateLink()

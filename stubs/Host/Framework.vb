@@ -520,22 +520,22 @@ Namespace SytaVan.CLDB__APP
             Return cmd
         End Function
 
-        ''' <summary>The rows of a query whose values are @p0, @p1, ... in order.</summary>
+        ''' <summary>The rows of a query whose values are @p0, @p1, ... in order; integer columns come back as Integer.</summary>
         Public Function OpenRecordset(ByVal strSql As String, ByVal ParamArray valori As Object()) As DataTable
             Dim dt As New DataTable
             Using cmd = Comando(strSql, valori), rd = cmd.ExecuteReader()
-                dt.Load(rd)
+                For i As Integer = 0 To rd.FieldCount - 1
+                    Dim t As Type = rd.GetFieldType(i)
+                    If t Is GetType(Long) Then t = GetType(Integer)
+                    dt.Columns.Add(rd.GetName(i), t)
+                Next
+                Dim valoriRiga(rd.FieldCount - 1) As Object
+                While rd.Read()
+                    rd.GetValues(valoriRiga)
+                    dt.Rows.Add(valoriRiga)
+                End While
             End Using
-            For Each c As DataColumn In dt.Columns
-                c.ReadOnly = False
-                c.AllowDBNull = True
-                c.MaxLength = -1
-            Next
-            dt.PrimaryKey = Nothing
-            For Each c As DataColumn In dt.Columns
-                c.Unique = False
-                c.AutoIncrement = False
-            Next
+            dt.AcceptChanges()
             Return dt
         End Function
 
