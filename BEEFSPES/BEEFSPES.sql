@@ -7,6 +7,7 @@ CREATE TABLE spelab (
   spt_quadrofn TEXT DEFAULT 'N', spt_quadrose TEXT DEFAULT 'N', spt_quadrotu TEXT DEFAULT 'N',
   spt_formato TEXT DEFAULT 'A', spt_arr TEXT DEFAULT 'N', spt_opzestr TEXT DEFAULT 'A',
   spt_pariva TEXT DEFAULT '0', spt_codcarrappr INTEGER DEFAULT 0, spt_impegno INTEGER DEFAULT 0, spt_numcaf INTEGER DEFAULT 0,
+  spt_codfis TEXT DEFAULT '', spt_cfinterm TEXT DEFAULT '', spt_datimpegno DATETIME,
   PRIMARY KEY (codditt, spt_idelab));
 CREATE TABLE sptestate (
   codditt TEXT NOT NULL, spt_idelab INTEGER NOT NULL, spt_quadro TEXT NOT NULL, spt_idencf TEXT NOT NULL,

@@ -190,6 +190,193 @@ Partial Public Class FRMEFDATI
 
     End Sub
 
+    ''' <summary>
+    ''' Until Conferma the generation stays cancelled. Proposes the company's VAT number and fiscal
+    ''' code and the choices saved by the last Conferma, then sets the fields those govern.
+    ''' </summary>
+    Public Overridable Sub FRMEFDATI_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            bOnLoading = True
+            oCleSpes.bDatiAnnullato = True
+
+            InitControls()
+            CaricaCombo()
+            cbB42.SelectedValue = "00"
+
+            edB27.Text = oCleSpes.strPartitaIvaAzienda
+            edB2.Text = oCleSpes.strCodiceFiscaleAzienda
+
+            '**** Scelte dell'ultima conferma (impostazioni RECENT)
+            If LeggiRecent("opA4", "1") = "0" Then opA4_0.Checked = True Else opA4_1.Checked = True
+            edB52.Text = LeggiRecent("edB52", "")
+            edB53.Text = LeggiRecent("edB53", "")
+            If LeggiRecent("opB54", "1") = "1" Then opB54_0.Checked = True Else opB54_1.Checked = True
+            edPath.Text = LeggiRecent("Path", "")
+            ckInviaEmail.Checked = CBool(LeggiRecent("InviaEMail", "0"))
+            ckZipFile.Checked = CBool(LeggiRecent("ZipFile", "0"))
+            edEmail1.Text = LeggiRecent("EMail1", "")
+            edEmail2.Text = LeggiRecent("EMail2", "")
+
+            edB2_Validated(Me, Nothing)
+            ckSelTab_CheckedChanged(Me, Nothing)
+            ckInviaEmail_CheckedChanged(Me, Nothing)
+            ckStampaModello_CheckedChanged(Me, Nothing)
+
+            GctlSetRoules()
+        Catch ex As Exception
+            Dim sTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        Finally
+            bOnLoading = False
+        End Try
+    End Sub
+
+    Private Function LeggiRecent(ByVal strChiave As String, ByVal strDefault As String) As String
+        Return oMenu.GetSettingBusDitt(DittaCorrente, "BSEFSPES", "RECENT", ".", strChiave, strDefault, " ", strDefault)
+    End Function
+
+    ''' <summary>Enables the controls, or disables them (and with bPulisci empties their text boxes).</summary>
+    Private Sub AbilitaCampi(ByVal bAbilita As Boolean, ByVal bPulisci As Boolean, ByVal ParamArray ctrls() As Control)
+        For Each c As Control In ctrls
+            If bAbilita Then
+                GctlSetVisEnab(c, False)
+            Else
+                c.Enabled = False
+                If bPulisci AndAlso TypeOf c Is NTSTextBox Then c.Text = ""
+            End If
+        Next
+    End Sub
+
+    Private Sub Avvisa(ByVal lblCampo As NTSLabel, ByVal strMotivo As String)
+        If bOnLoading Then Exit Sub
+        oApp.MsgBoxInfo(oApp.Tr(Me, 0, "Attenzione!" & vbCrLf & "Il valore in '|" & lblCampo.Text & "|' " & strMotivo & "."))
+    End Sub
+
+    Public Overridable Sub FRMEFDATI_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        Try
+            If e.KeyCode = Keys.F5 Then
+                e.Handled = True
+                Zoom()
+            End If
+        Catch ex As Exception
+            Dim sTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
+    Public Overridable Sub ckInviaEmail_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckInviaEmail.CheckedChanged
+        Try
+            '**** gli indirizzi restano: sono salvati nelle impostazioni
+            AbilitaCampi(ckInviaEmail.Checked, False, Label44, edEmail1, Label45, edEmail2)
+        Catch ex As Exception
+            Dim sTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
+    Public Overridable Sub ckSelTab_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckSelTab.CheckedChanged
+        Try
+            AbilitaCampi(ckSelTab.Checked, True, ckPersonaFisica, LabelB41, edB41, LabelB42, cbB42, LabelB43, edB43, LabelB44, edB44)
+            If Not ckSelTab.Checked Then
+                cbB42.SelectedValue = "00"
+                ckPersonaFisica.Checked = False
+            End If
+            ckPersonaFisica_CheckedChanged(Me, Nothing)
+        Catch ex As Exception
+            Dim sTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
+    Public Overridable Sub ckPersonaFisica_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckPersonaFisica.CheckedChanged
+        Try
+            '**** soggetto tenuto alla comunicazione: persona fisica o denominazione
+            AbilitaCampi(ckSelTab.Checked And ckPersonaFisica.Checked, True, Label1, LabelB45, edB45, LabelB46, edB46, fmFrame5, opB47_0, opB47_1, LabelB48, edB48, LabelB49, edB49, LabelB50, edB50)
+            AbilitaCampi(ckSelTab.Checked And Not ckPersonaFisica.Checked, True, Label2, LabelB51, edB51)
+        Catch ex As Exception
+            Dim sTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
+    Public Overridable Sub ckStampaModello_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ckStampaModello.CheckedChanged
+        Try
+            AbilitaCampi(ckStampaModello.Checked, False, ckStampaQuadri)
+            If Not ckStampaModello.Checked Then ckStampaQuadri.Checked = False
+        Catch ex As Exception
+            Dim sTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
+    ''' <summary>16 characters: a natural person (surname, name, sex, birth); otherwise a denomination.</summary>
+    Public Overridable Sub edB2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edB2.Validated
+        Try
+            edB2.Text = edB2.Text.Trim.ToUpper
+            If edB2.Text <> "" And Not oApp.CheckCfpi(3, edB2.Text) Then Avvisa(LabelB2, "non e' un codice fiscale valido")
+            bPersonaFisica = (edB2.Text.Length = 16)
+            AbilitaCampi(bPersonaFisica, True, LabelB32, edB32, LabelB33, edB33, fmFrame3, opB34_0, opB34_1, LabelB35, edB35, LabelB36, edB36, LabelB37, edB37)
+            AbilitaCampi(Not bPersonaFisica, True, LabelB38, edB38)
+        Catch ex As Exception
+            Dim sTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
+    Public Overridable Sub edB27_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edB27.Validated
+        Try
+            edB27.Text = edB27.Text.Trim
+            If edB27.Text <> "" And Not oApp.CheckCfpi(2, edB27.Text) Then Avvisa(LabelB27, "non e' una partita IVA valida")
+        Catch ex As Exception
+            Dim sTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
+    Public Overridable Sub edB28_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edB28.Validated
+        Try
+            edB28.Text = edB28.Text.Trim
+            If edB28.Text <> "" And Not (edB28.Text.Length = 6 And edB28.Text.All(AddressOf Char.IsDigit)) Then Avvisa(LabelB28, "deve essere di 6 cifre")
+        Catch ex As Exception
+            Dim sTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
+    ''' <summary>Prefix and number: only the digits are kept.</summary>
+    Public Overridable Sub edB29_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edB29.Validated, edB30.Validated
+        Try
+            Dim ed As NTSTextBoxStr = CType(sender, NTSTextBoxStr)
+            ed.Text = ed.Text.Replace(" ", "").Replace("/", "").Replace("-", "").Replace(".", "")
+            If Not ed.Text.All(AddressOf Char.IsDigit) Then Avvisa(IIf(ed Is edB29, LabelB29, LabelB30), "deve contenere solo cifre")
+        Catch ex As Exception
+            Dim sTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
+    ''' <summary>Names are sent in capitals without accented vowels: the field shows them so.</summary>
+    Public Overridable Sub edB32_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edB32.Validated, edB33.Validated, edB45.Validated, edB46.Validated
+        Try
+            Dim ed As NTSTextBoxStr = CType(sender, NTSTextBoxStr)
+            ed.Text = ConvCaratteriSpeciali(ed.Text.Trim).ToUpper
+        Catch ex As Exception
+            Dim sTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
+    Public Overridable Sub edB41_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edB41.Validated, edB52.Validated
+        Try
+            Dim ed As NTSTextBoxStr = CType(sender, NTSTextBoxStr)
+            ed.Text = ed.Text.Trim.ToUpper
+            If ed.Text <> "" And Not oApp.CheckCfpi(3, ed.Text) Then Avvisa(IIf(ed Is edB41, LabelB41, LabelB52), "non e' un codice fiscale valido")
+        Catch ex As Exception
+            Dim sTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
+    Public Overridable Sub edB53_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles edB53.Validated
+        Try
+            edB53.Text = edB53.Text.Trim
+            If edB53.Text <> "" And Not (edB53.Text.Length <= 5 And edB53.Text.All(AddressOf Char.IsDigit)) Then
+                Avvisa(LabelB53, "deve essere un numero di al massimo 5 cifre")
+                edB53.Text = ""
+            End If
+        Catch ex As Exception
+            Dim sTmp As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
 #End Region
 
     ''' <summary>

@@ -401,6 +401,19 @@ Partial Public Class FRMEFSPES
         End Try
     End Sub
     ''' <summary>
+    ''' Writes strRiga as one line of the export file, ended by CR LF on every system, and counts it
+    ''' for the split of the files at the configured number of lines.
+    ''' </summary>
+    Public Overridable Sub ScriviRigaInFile()
+        Try
+            lw1.NewLine = vbCrLf
+            lw1.WriteLine(strRiga)
+            nNumeroRighePerFile += 1
+        Catch ex As Exception
+            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+    ''' <summary>
     ''' Flushes buffered lines, then closes the writer, which releases the file handle. It must be
     ''' called once after the last line is written.
     ''' </summary>

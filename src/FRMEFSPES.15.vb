@@ -914,4 +914,73 @@ Partial Public Class FRMEFSPES
 
     End Sub
 
+    ''' <summary>The description of a section (quadro) code; an unknown code is returned as it is.</summary>
+    Public Overridable Function DecodificaQuadro(ByVal strQuadro As String) As String
+        Select Case strQuadro
+            Case "FA" : Return "FA - Operazioni documentate da fattura esposte in forma aggregata"
+            Case "SA" : Return "SA - Operazioni senza fattura esposte in forma aggregata"
+            Case "BL" : Return "BL - Operazioni con paesi Black-List/con soggetti non residenti/Acquisti servizi da non residenti"
+            Case "FE" : Return "FE - Fatture emesse"
+            Case "FR" : Return "FR - Fatture ricevute"
+            Case "NE" : Return "NE - Note di variazione emesse"
+            Case "NR" : Return "NR - Note di variazione ricevute"
+            Case "DF" : Return "DF - Operazioni senza fattura"
+            Case "FN" : Return "FN - Operazioni con soggetti non residenti"
+            Case "SE" : Return "SE - Acquisti di servizi da non residenti/Acquisti da operatori di San Marino"
+            Case "TU" : Return "TU - Operazioni legate al turismo"
+        End Select
+        Return strQuadro
+    End Function
+
+    ''' <summary>
+    ''' When FRMEFDATI asked for it, mails the generated files (or their zip) and the PDF of the model
+    ''' to one or two addresses, with the program's mail settings (system.net/mailSettings of its
+    ''' configuration file; a relative pickup folder is taken inside the program's folder).
+    ''' </summary>
+    Public Overridable Sub InviaEMail(ByVal dttFiles As DataTable)
+        Dim cfgSmtp As System.Net.Configuration.SmtpSection
+        Try
+            If Not oCleSpes.bDatiInviaEmail Then Exit Sub
+            If oCleSpes.strDatiEmail1.Trim = "" And oCleSpes.strDatiEmail2.Trim = "" Then Exit Sub
+
+            cfgSmtp = CType(System.Configuration.ConfigurationManager.GetSection("system.net/mailSettings/smtp"), System.Net.Configuration.SmtpSection)
+            Using smtp As New System.Net.Mail.SmtpClient, msg As New System.Net.Mail.MailMessage
+                smtp.DeliveryMethod = cfgSmtp.DeliveryMethod
+                If cfgSmtp.DeliveryMethod = System.Net.Mail.SmtpDeliveryMethod.SpecifiedPickupDirectory Then
+                    smtp.PickupDirectoryLocation = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, cfgSmtp.SpecifiedPickupDirectory.PickupDirectoryLocation)
+                    Directory.CreateDirectory(smtp.PickupDirectoryLocation)
+                Else
+                    smtp.Host = cfgSmtp.Network.Host
+                    smtp.Port = cfgSmtp.Network.Port
+                    smtp.EnableSsl = cfgSmtp.Network.EnableSsl
+                    If cfgSmtp.Network.UserName <> "" Then smtp.Credentials = New System.Net.NetworkCredential(cfgSmtp.Network.UserName, cfgSmtp.Network.Password)
+                End If
+
+                msg.From = New System.Net.Mail.MailAddress(cfgSmtp.From)
+                msg.To.Add(oCleSpes.strDatiEmail1.Trim)
+                If oCleSpes.strDatiEmail2.Trim <> "" And oCleSpes.strDatiEmail2.Trim.ToLower <> oCleSpes.strDatiEmail1.Trim.ToLower Then
+                    msg.To.Add(oCleSpes.strDatiEmail2.Trim)
+                End If
+                msg.Subject = oApp.Tr(Me, 0, "Spesometro - file telematico della ditta |" & DittaCorrente & "|")
+                msg.Body = oApp.Tr(Me, 0, "In allegato il file telematico della comunicazione polivalente.")
+
+                '**** i file (o il loro zip) e il pdf del modello
+                If oCleSpes.bDatiZipFile Then
+                    msg.Attachments.Add(New System.Net.Mail.Attachment(oCleSpes.strDatiPath & strNomFileZip))
+                Else
+                    For Each dtrFile As DataRow In dttFiles.Rows
+                        msg.Attachments.Add(New System.Net.Mail.Attachment(CLN__STD.NTSCStr(dtrFile("NomeFile"))))
+                    Next
+                End If
+                If oCleSpes.strNamePathFilePDF <> "" Then
+                    msg.Attachments.Add(New System.Net.Mail.Attachment(oCleSpes.strNamePathFilePDF))
+                End If
+
+                smtp.Send(msg)
+            End Using
+        Catch ex As Exception
+            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
 End Class

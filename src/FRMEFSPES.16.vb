@@ -369,6 +369,52 @@ Partial Public Class FRMEFSPES
     End Sub
 
     ''' <summary>
+    ''' Appends to strRiga the element of a text field: code quadro + section (3) + field (3) and the
+    ''' value left-aligned in 16 characters; a longer text goes on in more elements with the same
+    ''' code, each starting with "+". A blank value adds nothing.
+    ''' </summary>
+    Public Overridable Sub RitornaRiga(ByVal strQuadro As String, ByVal strSezione As String, ByVal strCampo As String, ByVal strValore As String)
+        Dim strCodice As String
+        Try
+            strValore = CLN__STD.NTSCStr(strValore).Trim
+            If strValore = "" Then Exit Sub
+            strCodice = strQuadro & Strings.Right("000" & strSezione, 3) & Strings.Right("000" & strCampo, 3)
+            strRiga += strCodice & Strings.Left(strValore & New String(" ", 16), 16)
+            strValore = Mid(strValore, 17)
+            Do While strValore <> ""
+                strRiga += strCodice & Strings.Left("+" & strValore & New String(" ", 16), 16)
+                strValore = Mid(strValore, 16)
+            Loop
+        Catch ex As Exception
+            Dim strErrore As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Replaces grave and acute vowels, upper and lower case, with the plain vowel, as FRMEFDATI does;
+    ''' the result is also left in strOut.
+    ''' </summary>
+    Public Overridable Function ConvCaratteriSpeciali(ByVal strIn As String) As String
+        strOut = ""
+        For i As Integer = 1 To Len(strIn)
+            Select Case Mid(strIn, i, 1)
+                Case "À", "Á" : strOut += "A"
+                Case "È", "É" : strOut += "E"
+                Case "Ì", "Í" : strOut += "I"
+                Case "Ò", "Ó" : strOut += "O"
+                Case "Ù", "Ú" : strOut += "U"
+                Case "à", "á" : strOut += "a"
+                Case "è", "é" : strOut += "e"
+                Case "ì", "í" : strOut += "i"
+                Case "ò", "ó" : strOut += "o"
+                Case "ù", "ú" : strOut += "u"
+                Case Else : strOut += Mid(strIn, i, 1)
+            End Select
+        Next
+        Return strOut
+    End Function
+
+    ''' <summary>
     ''' Appends to the strRiga that InserisciRecordC_D started, without writing it out. Each field
     ''' is an "FA00" + strSezione + three-digit code key followed by a 16-character value. Numbers
     ''' are right-aligned with spaces and text is left-aligned.

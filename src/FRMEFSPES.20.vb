@@ -304,6 +304,26 @@ Partial Public Class FRMEFSPES
 
     End Sub
 
+    ''' <summary>
+    ''' Closing record of a file: the numbers of B, C, D and E records it holds (9 digits each); a
+    ''' cancellation file has no E record.
+    ''' </summary>
+    Public Overridable Sub InserisciRecordZ()
+        Try
+            strRiga = "Z"
+            strRiga &= "".PadLeft(14)
+            strRiga &= Strings.Right("".PadLeft(9, "0"c) & IIf(bRecordB, "1", "0").ToString, 9)
+            strRiga &= Strings.Right("".PadLeft(9, "0"c) & nCountRecordC.ToString, 9)
+            strRiga &= Strings.Right("".PadLeft(9, "0"c) & nCountRecordD.ToString, 9)
+            strRiga &= Strings.Right("".PadLeft(9, "0"c) & IIf(strTipocom = "A", "0", "1").ToString, 9)
+            strRiga &= "".PadLeft(1897 - strRiga.Length) & "A"
+            ScriviRigaInFile()
+        Catch ex As Exception
+            Dim strNameFile As String
+            strNameFile = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
 #End Region
 
 End Class

@@ -14,22 +14,4 @@ Partial Public Class FRMEFSPES
     Public Overridable Sub StampaBrogliaccio(ByVal nDestinazione As Integer)
         Throw New NotImplementedException("issue 7")
     End Sub
-    Public Overridable Sub ScriviRigaInFile()
-        Throw New NotImplementedException("issue 6")
-    End Sub
-    Public Overridable Sub InserisciRecordZ()
-        Throw New NotImplementedException("issue 6")
-    End Sub
-    Public Overridable Sub RitornaRiga(ByVal strQuadro As String, ByVal strSezione As String, ByVal strCampo As String, ByVal strValore As String)
-        Throw New NotImplementedException("issue 6")
-    End Sub
-    Public Overridable Function ConvCaratteriSpeciali(ByVal strIn As String) As String
-        Throw New NotImplementedException("issue 6")
-    End Function
-    Public Overridable Function DecodificaQuadro(ByVal strQuadro As String) As String
-        Throw New NotImplementedException("issue 6")
-    End Function
-    Public Overridable Sub InviaEMail(ByVal dttFiles As DataTable)
-        Throw New NotImplementedException("issue 6")
-    End Sub
 End Class
