@@ -124,6 +124,22 @@ Namespace SytaVan
         Public Property NTSDbField As String
         Public Sub NTSSetParam(ByVal strCaption As String)
         End Sub
+
+        ''' <summary>The value of the chosen row; a value is found among the rows by its text, so "0" chooses the row whose code is 0.</summary>
+        Public Shadows Property SelectedValue As Object
+            Get
+                Return MyBase.SelectedValue
+            End Get
+            Set(ByVal value As Object)
+                For i As Integer = 0 To Items.Count - 1
+                    If CLN__STD.NTSCStr(FilterItemOnProperty(Items(i), ValueMember)) = CLN__STD.NTSCStr(value) Then
+                        SelectedIndex = i
+                        Return
+                    End If
+                Next
+                MyBase.SelectedValue = value
+            End Set
+        End Property
     End Class
 
     Public Class NTSTabControl

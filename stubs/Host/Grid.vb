@@ -89,6 +89,36 @@ Namespace DevExpress.XtraGrid
             End If
         End Sub
 
+        ''' <summary>Check columns show their check/uncheck values as a tick; list columns show the description of their code.</summary>
+        Protected Overrides Sub OnCellFormatting(ByVal e As DataGridViewCellFormattingEventArgs)
+            Dim col As DevExpress.XtraGrid.Columns.GridColumn = If(e.ColumnIndex >= 0, TryCast(Columns(e.ColumnIndex).Tag, DevExpress.XtraGrid.Columns.GridColumn), Nothing)
+            If col IsNot Nothing AndAlso col.ParamKind = "CHK" Then
+                e.Value = If(SytaVan.CLN__STD.NTSCStr(e.Value) = SytaVan.CLN__STD.NTSCStr(col.CheckValue), "[X]", "[  ]")
+                e.CellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+                e.FormattingApplied = True
+            ElseIf col IsNot Nothing AndAlso col.ParamKind = "CMB" AndAlso col.ComboSource IsNot Nothing Then
+                For Each r As DataRow In col.ComboSource.Rows
+                    If SytaVan.CLN__STD.NTSCStr(r(col.ComboValue)) = SytaVan.CLN__STD.NTSCStr(e.Value) Then
+                        e.Value = SytaVan.CLN__STD.NTSCStr(r(col.ComboDisplay))
+                        e.FormattingApplied = True
+                    End If
+                Next
+            End If
+            MyBase.OnCellFormatting(e)
+        End Sub
+
+        ''' <summary>A click on an editable check cell switches it between the check and uncheck values.</summary>
+        Protected Overrides Sub OnCellClick(ByVal e As DataGridViewCellEventArgs)
+            MyBase.OnCellClick(e)
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse View Is Nothing Then Return
+            Dim col As DevExpress.XtraGrid.Columns.GridColumn = TryCast(Columns(e.ColumnIndex).Tag, DevExpress.XtraGrid.Columns.GridColumn)
+            If col Is Nothing OrElse col.ParamKind <> "CHK" OrElse Not View.ColonnaModificabile(col) Then Return
+            Dim v As DataRowView = TryCast(Rows(e.RowIndex).DataBoundItem, DataRowView)
+            If v Is Nothing Then Return
+            v(col.FieldName) = If(SytaVan.CLN__STD.NTSCStr(v(col.FieldName)) = SytaVan.CLN__STD.NTSCStr(col.CheckValue), col.UnCheckValue, col.CheckValue)
+            InvalidateCell(e.ColumnIndex, e.RowIndex)
+        End Sub
+
         Protected Overrides Sub OnDataError(ByVal displayErrorDialogIfNoHandler As Boolean, ByVal e As DataGridViewDataErrorEventArgs)
             e.ThrowException = False
         End Sub
@@ -476,8 +506,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Private Sub ApplyColumn(ByVal dc As DataGridViewColumn, ByVal col As DevExpress.XtraGrid.Columns.GridColumn)
             dc.HeaderText = col.Caption
-            dc.ReadOnly = Not (col.Editable AndAlso AllowUpdate)
+            dc.ReadOnly = Not ColonnaModificabile(col) OrElse col.ParamKind = "CHK"
         End Sub
+
+        Friend Function ColonnaModificabile(ByVal col As DevExpress.XtraGrid.Columns.GridColumn) As Boolean
+            Return col.Editable AndAlso AllowUpdate
+        End Function
 
         ''' <summary>Rebuilds the grid's columns from the visible columns of the view, in VisibleIndex order.</summary>
         Public Sub SyncColumns()
@@ -486,14 +520,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Try
                 Dim g As DevExpress.XtraGrid.GridControl = GridControl
                 Dim focused As DevExpress.XtraGrid.Columns.GridColumn = FocusedColumn
-                Dim shown = m_columnsInOrder()
+                Dim shown = ColonneInOrdine()
                 g.AllowUserToAddRows = AllowInsert AndAlso AllowUpdate
                 g.Columns.Clear()
                 For Each col In shown
                     Dim dc As DataGridViewColumn
                     Select Case col.ParamKind
-                        Case "CHK"
-                            dc = New DataGridViewCheckBoxColumn With {.TrueValue = col.CheckValue, .FalseValue = col.UnCheckValue, .IndeterminateValue = col.UnCheckValue}
                         Case "CMB"
                             dc = New DataGridViewComboBoxColumn With {.DataSource = col.ComboSource, .DisplayMember = col.ComboDisplay, .ValueMember = col.ComboValue, .DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing}
                         Case Else
@@ -515,7 +547,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Try
         End Sub
 
-        Private Function m_columnsInOrder() As List(Of DevExpress.XtraGrid.Columns.GridColumn)
+        Private Function ColonneInOrdine() As List(Of DevExpress.XtraGrid.Columns.GridColumn)
             Dim l As New List(Of DevExpress.XtraGrid.Columns.GridColumn)
             For Each c In Columns
                 If c.Visible Then l.Add(c)
