@@ -311,6 +311,30 @@ Partial Public Class FRMEFSPES
             Call GestError(ex, Me)
         End Try
     End Sub
+    ' Brogliaccio dello spesometro aperto (salvato prima) o di quello scelto: 0 = anteprima, 1 = stampante
+    Public Overridable Sub StampaBrogliaccio(ByVal nDestinazione As Integer)
+        Dim frmEfSesp As FRMEFSESP = Nothing
+        Dim dsStampa As DataSet = Nothing
+        Try
+            If pnSpes.Visible Then
+                If Not Salva(False) Then Exit Sub
+            Else
+                frmEfSesp = CType(NTSNewFormModal("FRMEFSESP"), FRMEFSESP)
+                frmEfSesp.Init(oMenu, New CLE__CLDP, DittaCorrente, Nothing)
+                frmEfSesp.InitEntity(oCleSpes)
+                frmEfSesp.ShowDialog()
+                If oCleSpes.bSespAnnullato Then Exit Sub
+                oCleSpes.lIdelab = oCleSpes.lSespIdelab
+            End If
+            If Not oCleSpes.RitornaDatiStampa(oCleSpes.lIdelab, dsStampa) Then Exit Sub
+            oMenu.ReportStampa(Me, "BSEFSPES", oApp.Tr(Me, 130390954403651245, "Brogliaccio spesometro"), dsStampa, nDestinazione)
+        Catch ex As Exception
+            Call GestError(ex, Me)
+        Finally
+            If Not (frmEfSesp Is Nothing) Then frmEfSesp.Dispose()
+            frmEfSesp = Nothing
+        End Try
+    End Sub
     ' ---------------------------------------------------------------------------------------
     ' IMPOSTA STAMPANTE
     Public Overridable Sub tlbImpostaStampante_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbImpostaStampante.ItemClick

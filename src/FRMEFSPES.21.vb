@@ -11,9 +11,6 @@ Partial Public Class FRMEFSPES
     Public Overridable Sub AggiornaImporti()
         Throw New NotImplementedException("issue 5")
     End Sub
-    Public Overridable Sub StampaBrogliaccio(ByVal nDestinazione As Integer)
-        Throw New NotImplementedException("issue 7")
-    End Sub
     Public Overridable Sub ScriviRigaInFile()
         Throw New NotImplementedException("issue 6")
     End Sub

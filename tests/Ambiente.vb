@@ -22,7 +22,7 @@ Public Class Ambiente
                                      Finestre.Add(f.GetType.Name)
                                      If Azioni.ContainsKey(f.GetType.Name) Then Azioni(f.GetType.Name)(f)
                                  End Sub
-        Menu = CLE__MENU.Avvia({"--db", Path.Combine(Cartella, "test.db"), "--log", Path.Combine(Cartella, "errori.log"), "--ditta", "DEMO"})
+        Menu = CLE__MENU.Avvia({"--db", Path.Combine(Cartella, "test.db"), "--log", Path.Combine(Cartella, "errori.log"), "--ditta", "DEMO", "--print", Path.Combine(Cartella, "print")})
     End Sub
 
     ReadOnly Property Db As CLDB__APP.CLA__DBAS

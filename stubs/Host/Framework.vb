@@ -51,6 +51,8 @@ Namespace SytaVan
         Public NetDir As String = ""
         Public ChildImageDir As String = ""
         Public ErrorLogFile As String = ""
+        ''' <summary>Folder of the printer stand-in: a printed report is a text file there.</summary>
+        Public PrintDir As String = ""
         Public InfoError As String = ""
         Public FormatImporti As String = "#,##0.00"
         Public NomeProcedura As String = "Contabilità"
@@ -150,6 +152,7 @@ Namespace SytaVan
             app.NetDir = baseDir
             app.ChildImageDir = Path.GetFullPath(Path.Combine(baseDir, cfg("images", "images")))
             app.ErrorLogFile = Path.GetFullPath(Path.Combine(baseDir, cfg("log", Path.Combine("log", "errori.log"))))
+            app.PrintDir = Path.GetFullPath(Path.Combine(baseDir, cfg("print", "print")))
             Directory.CreateDirectory(Path.GetDirectoryName(app.ErrorLogFile))
             app.Db = New CLDB__APP.CLA__DBAS(Path.GetFullPath(Path.Combine(baseDir, cfg("db", Path.Combine("data", "contabilita.db")))))
             Return New CLE__MENU(app)
@@ -203,6 +206,45 @@ Namespace SytaVan
             Dim w As New FRMHOSTPROG(Me, strBusDll, strDitta, strOpzioni)
             w.Show()
         End Sub
+
+        ''' <summary>The report engine: prints the rows of the report's data set, each followed by its child rows;
+        ''' 0 shows them in a preview window, 1 sends them to the printer (a text file in PrintDir, whose path it returns).</summary>
+        Public Function ReportStampa(ByVal frm As Form, ByVal strReport As String, ByVal strTitolo As String, ByVal dsDati As DataSet, ByVal nDestinazione As Integer) As String
+            Dim sb As New System.Text.StringBuilder(strTitolo & vbCrLf)
+            Dim scrivi As Action(Of DataRow, Integer) = Nothing
+            scrivi = Sub(r, nLivello)
+                         Dim campi As New List(Of String)
+                         For Each c As DataColumn In r.Table.Columns
+                             Dim v As Object = r(c)
+                             If TypeOf v Is Date Then v = CDate(v).ToShortDateString
+                             If IsNumeric(v) AndAlso Not TypeOf v Is String AndAlso CLN__STD.NTSCDec(v) = 0 Then v = ""
+                             If c.ColumnMapping <> MappingType.Hidden AndAlso CLN__STD.NTSCStr(v).Trim <> "" Then campi.Add(c.ColumnName & ": " & CLN__STD.NTSCStr(v).Trim)
+                         Next
+                         sb.AppendLine(New String(" "c, nLivello * 4) & String.Join("  ", campi))
+                         For Each rel As DataRelation In r.Table.ChildRelations
+                             For Each figlio As DataRow In r.GetChildRows(rel)
+                                 scrivi(figlio, nLivello + 1)
+                             Next
+                         Next
+                     End Sub
+            For Each t As DataTable In dsDati.Tables
+                If t.ParentRelations.Count > 0 Then Continue For
+                For Each r As DataRow In t.Rows
+                    scrivi(r, 0)
+                Next
+            Next
+            If nDestinazione = 0 Then
+                Using w As New FRMHOSTINFO("Anteprima di stampa - " & strTitolo, sb.ToString)
+                    w.Size = New Size(900, 600)
+                    w.ShowDialog()
+                End Using
+                Return ""
+            End If
+            Directory.CreateDirectory(m_app.PrintDir)
+            Dim strFile As String = Path.Combine(m_app.PrintDir, strReport & "_" & Now.ToString("yyyyMMdd_HHmmss_fff") & ".txt")
+            File.WriteAllText(strFile, sb.ToString)
+            Return strFile
+        End Function
 
         Public Sub ReportImposta(ByVal frm As Form)
             Using w As New FRMHOSTINFO("Imposta stampante", "Stampante per i report di '" & frm.Text & "': " & New Drawing.Printing.PrinterSettings().PrinterName)

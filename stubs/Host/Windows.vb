@@ -50,7 +50,7 @@ Namespace SytaVan
     ''' <summary>A small window that says what the host was asked to do.</summary>
     Public Class FRMHOSTINFO
         Inherits Form
-        Public ReadOnly lbTesto As New Label With {.Dock = DockStyle.Fill, .Padding = New Padding(10)}
+        Public ReadOnly lbTesto As New TextBox With {.Dock = DockStyle.Fill, .Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .WordWrap = False}
 
         Public Sub New(ByVal strTitolo As String, ByVal strTesto As String)
             Text = strTitolo
