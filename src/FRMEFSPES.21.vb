@@ -11,7 +11,4 @@ Partial Public Class FRMEFSPES
     Public Overridable Sub AggiornaImporti()
         Throw New NotImplementedException("issue 5")
     End Sub
-    Public Overridable Sub StampaBrogliaccio(ByVal nDestinazione As Integer)
-        Throw New NotImplementedException("issue 7")
-    End Sub
 End Class
