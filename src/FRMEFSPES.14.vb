@@ -31,6 +31,7 @@ Partial Public Class FRMEFSPES
             If bAnnullamento Then
                 Me.strTipocom = "A"
                 ' E.g. company "DITTA A", run 12: DITTA_A_12_<year>_ANNULL.spe.
+                strNomFileZip = Me.strNomFile & NTSCStr(oCleSpes.nNuspAnno) & "_ANNULL.zip"
                 Me.strNomFile = Me.strNomFile & NTSCStr(oCleSpes.nNuspAnno) & "_ANNULL.spe"
                 Me.strProtcom = oCleSpes.strNuspProtcom
                 Me.lProtdoc = oCleSpes.lNuspProtdoc

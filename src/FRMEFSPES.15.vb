@@ -176,6 +176,7 @@ Partial Public Class FRMEFSPES
                                         "NON SARA', PERTANTO, POSSIBILE GENERARE L'EVENTUALE FILE TELEMATICO" & vbCrLf & _
                                         "PER AZIENDE CON PARTITA IVA DIVERSA DA QUELLA PRESENTE" & vbCrLf & _
                                         "NELLA CHIAVE DI ATTIVAZIONE."))
+                If bAnnullamento Then oCleSpes.CancellaSPTESTATE_Annullamento()
                 Exit Sub
             End If
 

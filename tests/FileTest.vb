@@ -157,6 +157,38 @@ Public Class FileTest
     End Sub
 
     <Test>
+    Public Sub DatiDiUnaPersonaFisicaEScelteRiproposte()
+        Using amb As New Ambiente
+            amb.Menu.App.ActKey.bRive = "N"
+            amb.Apri()
+            Dim bPersona As Boolean
+            Genera(amb, Sub(d)
+                            d.edB2.Focus()
+                            d.edB2.Text = " rssmra80a01h501u"
+                            d.edB27.Focus()
+                            bPersona = d.bPersonaFisica And d.edB32.Enabled And d.opB34_0.Enabled And Not d.edB38.Enabled And d.edB38.Text = ""
+                            d.edB32.Text = "ROSSI" : d.edB33.Text = "MARIO" : d.edB35.Text = "01/01/1980" : d.edB36.Text = "ROMA" : d.edB37.Text = "RM"
+                            d.ckZipFile.Checked = True
+                            d.edEmail1.Text = "studio@example.it"
+                        End Sub)
+            Assert.That(bPersona, [Is].True)
+            Dim r As String() = Righe(Path.Combine(amb.Cartella, "DEMO_1_2011_1.spe"))
+            Assert.That(Mid(r(0), 23, 16) & Mid(r(1), 2, 16), [Is].EqualTo("RSSMRA80A01H501URSSMRA80A01H501U"))
+            Assert.That(Mid(r(1), 221, 44).TrimEnd & "|" & Mid(r(1), 265, 51).TrimEnd & "|" & Mid(r(1), 316, 60).Trim, [Is].EqualTo("ROSSI                   MARIO|M01011980ROMA                                    RM|"))
+
+            Dim strProposte As String = ""
+            amb.Azioni("FRMEFDATI") = Sub(f)
+                                          Dim d As FRMEFDATI = CType(f, FRMEFDATI)
+                                          strProposte = String.Join("|", d.edB2.Text, d.edB38.Enabled, d.opA4_0.Checked, d.edPath.Text, d.ckZipFile.Checked, d.edEmail1.Text, d.edEmail1.Enabled, d.ckStampaQuadri.Enabled)
+                                          CLE__APP.RisposteTest.Enqueue(DialogResult.Yes)
+                                          d.cmdAnnulla.PerformClick()
+                                      End Sub
+            amb.Form.tlbGeneraFile.PerformClick()
+            Assert.That(strProposte, [Is].EqualTo("01234567897|True|True|" & amb.Cartella & "\|True|studio@example.it|False|True"))
+        End Using
+    End Sub
+
+    <Test>
     Public Sub FileDiAnnullamentoSoloSeConfermato()
         Using amb As New Ambiente
             amb.Menu.App.ActKey.bRive = "N"
@@ -172,7 +204,10 @@ Public Class FileTest
             Assert.That(Directory.GetFiles(amb.Cartella, "*.spe"), [Is].Empty)
             Assert.That(NTSCInt(amb.Db.ExecuteScalar("SELECT COUNT(*) FROM spelab WHERE spt_idelab = 5")), [Is].EqualTo(0))
 
-            AzioniDati(amb, Sub(d) d.ckStampaModello.Checked = False)
+            AzioniDati(amb, Sub(d)
+                                d.ckStampaModello.Checked = False
+                                d.ckZipFile.Checked = True
+                            End Sub)
             frm.GeneraFile(True)
             Dim r As String() = Righe(Path.Combine(amb.Cartella, "DEMO_5_2015_ANNULL.spe"))
             Assert.That(r.Length, [Is].EqualTo(3))
@@ -181,6 +216,10 @@ Public Class FileTest
             RecordZ(r(2), 0, 0, 0)
             Assert.That(amb.Db.ExecuteScalar("SELECT spt_tipocom FROM spelab WHERE spt_idelab = 5"), [Is].EqualTo("A"))
             Assert.That(Directory.GetFiles(amb.Cartella, "*.pdf"), [Is].Empty)
+            Using z As ZipArchive = ZipFile.OpenRead(Path.Combine(amb.Cartella, "DEMO_5_2015_ANNULL.zip"))
+                Assert.That(z.Entries.Single.Name, [Is].EqualTo("DEMO_5_2015_ANNULL.spe"))
+            End Using
+            Assert.That(CLE__APP.MessaggiTest.Last, Does.Contain("DEMO_5_2015_ANNULL.spe"))
         End Using
     End Sub
 
@@ -201,6 +240,11 @@ Public Class FileTest
             Assert.That(CLE__APP.MessaggiTest.Last, Does.Contain("CHIAVE RIVENDITORE"))
             Assert.That(Directory.GetFiles(amb.Cartella, "DEMO*"), [Is].Empty)
             Assert.That(amb.Db.ExecuteScalar("SELECT spt_codfis FROM spelab"), [Is].EqualTo(""))
+            amb.Form.oCleSpes.lNuspIdelab = 2
+            amb.Form.GeneraFile(True)
+            Assert.That(CLE__APP.MessaggiTest.Last, Does.Contain("CHIAVE RIVENDITORE"))
+            Assert.That(Directory.GetFiles(amb.Cartella, "DEMO*"), [Is].Empty)
+            Assert.That(NTSCInt(amb.Db.ExecuteScalar("SELECT COUNT(*) FROM spelab")), [Is].EqualTo(1))
         End Using
     End Sub
 End Class
