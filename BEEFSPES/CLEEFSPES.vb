@@ -151,9 +151,11 @@ Partial Public Class CLEEFSPES
         Return "C" & nConto.ToString
     End Function
 
+    ''' <summary>The amount columns of headers (spt_ + name) and rows (sp_ + name).</summary>
+    Protected Shared ReadOnly importi As String() = {"imponibatt", "impostaatt", "ivanonespatt", "impserv", "imponibvaratt", "impvaratt", "imponibpass", "impostapass", "ivanonesppass", "imponibvarpass", "impvarpass"}
+
     ''' <summary>Recomputes a header's totals and operation counts from its rows in dsShared.</summary>
     Public Sub CalcolaTotaliTestata(ByVal dtrT As DataRow)
-        Dim importi As String() = {"imponibatt", "impostaatt", "ivanonespatt", "impserv", "imponibvaratt", "impvaratt", "imponibpass", "impostapass", "ivanonesppass", "imponibvarpass", "impvarpass"}
         Dim nAtt As Integer = 0, nPass As Integer = 0
         For Each c As String In importi
             dtrT("spt_" & c) = 0D
