@@ -69,7 +69,11 @@ Public Class EstrazioneTest
             Assert.That(Sezione(frm, "SPTESTATE", "TU"), [Is].EqualTo({"SMTJHN75C12Z404X imponibatt=2500 impostaatt=525 opattive=1 picfok=S"}))
             Dim t As DataRow = ces.dsShared.Tables("SPTESTATE").Select("spt_quadro = 'TU'")(0)
             Assert.That({t("spt_cognome"), t("spt_nome"), t("spt_ragsoc"), t("spt_statest"), t("xx_desstat"), t("xx_conto")}, [Is].EqualTo({"SMITH", "JOHN", "", "69", "USA", "SMITH JOHN"}))
-            Assert.That(ces.dttTestata.Rows.Count, [Is].EqualTo(0))
+            ' the run is on the second sheet, not saved, with the header row the form adds after the extraction
+            Assert.That(frm.pnSpes.Visible And ces.bNew, [Is].True)
+            Assert.That(ces.dttTestata.Rows.Count, [Is].EqualTo(1))
+            Assert.That({ces.dttTestata.Rows(0)("spt_quadrofa"), ces.dttTestata.Rows(0)("spt_quadrofe")}, [Is].EqualTo({"S", "N"}))
+            Assert.That(NTSCInt(amb.Db.ExecuteScalar("SELECT COUNT(*) FROM spelab")), [Is].EqualTo(0))
             ' the wrong VAT number is logged and the user is asked whether to open the log
             Assert.That(CLE__APP.MessaggiTest, Has.Some.Contains("dati incongruenti"))
             Assert.That(IO.File.ReadAllText(ces.strNomeFileLOG), Does.Contain("partita iva '12345678901' errata"))
