@@ -16,3 +16,26 @@ Public Class StrumentiTest
         End Using
     End Sub
 End Class
+
+Public Class ApriProgrammiTest
+    <Test>
+    Public Sub SchedaDellaTestataERegistrazioneDellaRiga()
+        Using amb As New Ambiente
+            amb.Menu.App.ActKey.bRive = "N"
+            amb.Azioni("FRMEFAPSP") = Sub(f)
+                                          CType(f, FRMEFAPSP).edIdelab.Text = "1"
+                                          CType(f, FRMEFAPSP).cmdOk.PerformClick()
+                                      End Sub
+            Dim frm = amb.Apri()
+            amb.Db.Execute("UPDATE sprighe SET sp_datregpn = '2011-03-10', sp_numregpn = 42 WHERE sp_progr = 1")
+            frm.tlbApri.PerformClick()
+            frm.grTestate.Focus()
+            frm.tlbApriAnagra.PerformClick()
+            frm.grRighe.Focus()
+            frm.tlbApriPrinot.PerformClick()
+            Dim aperti = Application.OpenForms.OfType(Of FRMHOSTPROG).ToList
+            Assert.That(aperti.Select(Function(p) p.Programma & " " & p.Chiave).ToArray, [Is].EqualTo({"BS--CLIE APRI;C;000001001", "BSCGPRIN APRI;" & #3/10/2011#.ToShortDateString & ";000042"}))
+            aperti.ForEach(Sub(p) p.Close())
+        End Using
+    End Sub
+End Class

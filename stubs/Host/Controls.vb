@@ -38,9 +38,11 @@ Namespace SytaVan
     Public Class NTSRadioButton
         Inherits DevExpress.XtraEditors.CheckEdit
         Public Property NTSCheckValue As String = "S"
-        Public Sub New()
-            Properties.CheckStyle = DevExpress.XtraEditors.Controls.CheckStyles.Radio
-        End Sub
+        Protected Overrides ReadOnly Property IsRadio As Boolean
+            Get
+                Return True
+            End Get
+        End Property
         Public Sub NTSSetParam(ByRef oMenu As CLE__MENU, ByVal strCaption As String, ByVal strCheckValue As String)
             NTSCheckValue = strCheckValue
         End Sub
@@ -123,6 +125,12 @@ Namespace SytaVan
         Inherits DevExpress.XtraEditors.ComboBoxEdit
         Public Property NTSDbField As String
         Public Sub NTSSetParam(ByVal strCaption As String)
+        End Sub
+
+        ''' <summary>No change of selection is reported while the list is bound and its value column not yet named.</summary>
+        Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
+            If DataSource IsNot Nothing AndAlso ValueMember = "" Then Return
+            MyBase.OnSelectedIndexChanged(e)
         End Sub
 
         ''' <summary>The value of the chosen row; a value is found among the rows by its text, so "0" chooses the row whose code is 0.</summary>

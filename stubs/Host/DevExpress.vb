@@ -259,18 +259,24 @@ Namespace DevExpress.XtraEditors
                 Checked = CBool(value)
             End Set
         End Property
+        ''' <summary>An option button, excluding the other option buttons of its container.</summary>
+        Protected Overridable ReadOnly Property IsRadio As Boolean
+            Get
+                Return m_props.CheckStyle = DevExpress.XtraEditors.Controls.CheckStyles.Radio
+            End Get
+        End Property
         Protected Overrides Sub OnClick(ByVal e As EventArgs)
-            If m_props.CheckStyle = DevExpress.XtraEditors.Controls.CheckStyles.Radio Then
+            If IsRadio Then
                 AutoCheck = False
                 Checked = True
             End If
             MyBase.OnClick(e)
         End Sub
         Protected Overrides Sub OnCheckedChanged(ByVal e As EventArgs)
-            If Checked AndAlso m_props.CheckStyle = DevExpress.XtraEditors.Controls.CheckStyles.Radio AndAlso Parent IsNot Nothing Then
+            If Checked AndAlso IsRadio AndAlso Parent IsNot Nothing Then
                 For Each c As Control In Parent.Controls
                     Dim other As CheckEdit = TryCast(c, CheckEdit)
-                    If other IsNot Nothing AndAlso other IsNot Me AndAlso other.Properties.CheckStyle = DevExpress.XtraEditors.Controls.CheckStyles.Radio Then other.Checked = False
+                    If other IsNot Nothing AndAlso other IsNot Me AndAlso other.IsRadio Then other.Checked = False
                 Next
             End If
             MyBase.OnCheckedChanged(e)

@@ -557,12 +557,14 @@ Namespace SytaVan.CLDB__APP
         Private Function Comando(ByVal strSql As String, ByVal valori As Object()) As Mono.Data.Sqlite.SqliteCommand
             Dim cmd As New Mono.Data.Sqlite.SqliteCommand(strSql, m_conn, m_trans)
             For i As Integer = 0 To valori.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, If(valori(i), DBNull.Value))
+                Dim v As Object = If(valori(i), DBNull.Value)
+                If TypeOf v Is Date AndAlso CDate(v).TimeOfDay = TimeSpan.Zero Then v = CDate(v).ToString("yyyy-MM-dd")
+                cmd.Parameters.AddWithValue("@p" & i, v)
             Next
             Return cmd
         End Function
 
-        ''' <summary>The rows of a query whose values are @p0, @p1, ... in order; integer columns come back as Integer.</summary>
+        ''' <summary>The rows of a query whose values are @p0, @p1, ... in order (a date is written 'yyyy-MM-dd'); integer columns come back as Integer.</summary>
         Public Function OpenRecordset(ByVal strSql As String, ByVal ParamArray valori As Object()) As DataTable
             Dim dt As New DataTable
             Using cmd = Comando(strSql, valori), rd = cmd.ExecuteReader()
