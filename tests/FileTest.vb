@@ -188,38 +188,55 @@ Public Class FileTest
         End Using
     End Sub
 
+    ''' <summary>Nuovo of type A: cancellation of protocol 15012345678901234/123456, year 2015, second quarter; FRMEFDATI as set before.</summary>
+    Private Shared Sub Annullamento(ByVal amb As Ambiente)
+        amb.Azioni("FRMEFNUSP") = Sub(f)
+                                      Dim n As FRMEFNUSP = CType(f, FRMEFNUSP)
+                                      n.edDescriz.Text = "Annullamento"
+                                      n.edAnno.Text = "2015"
+                                      n.cbTipocom.SelectedValue = "A"
+                                      n.edProtcom.Text = "15012345678901234"
+                                      n.edProtdoc.Text = "123456"
+                                      n.cbMeseAnnullamento.SelectedValue = 14
+                                      n.cmdOk.PerformClick()
+                                  End Sub
+        amb.Form.tlbNuovo.PerformClick()
+    End Sub
+
     <Test>
     Public Sub FileDiAnnullamentoSoloSeConfermato()
         Using amb As New Ambiente
             amb.Menu.App.ActKey.bRive = "N"
             Dim frm As FRMEFSPES = amb.Apri()
-            With frm.oCleSpes
-                .lNuspIdelab = 5 : .nNuspAnno = 2015 : .nNuspMeseAnnullamento = 14 : .strNuspTipocom = "A" : .strNuspProtcom = "15012345678901234" : .lNuspProtdoc = 123456
-            End With
             amb.Azioni("FRMEFDATI") = Sub(f)
                                           CLE__APP.RisposteTest.Enqueue(DialogResult.Yes)
                                           CType(f, FRMEFDATI).cmdAnnulla.PerformClick()
                                       End Sub
-            frm.GeneraFile(True)
+            Annullamento(amb)
+            Dim n As Integer = frm.oCleSpes.lNuspIdelab
+            Assert.That(amb.Finestre, [Is].EqualTo({"FRMEFNUSP", "FRMEFDATI"}))
             Assert.That(Directory.GetFiles(amb.Cartella, "*.spe"), [Is].Empty)
-            Assert.That(NTSCInt(amb.Db.ExecuteScalar("SELECT COUNT(*) FROM spelab WHERE spt_idelab = 5")), [Is].EqualTo(0))
+            Assert.That(NTSCInt(amb.Db.ExecuteScalar("SELECT COUNT(*) FROM spelab WHERE spt_idelab = @p0", n)), [Is].EqualTo(0))
 
             AzioniDati(amb, Sub(d)
                                 d.ckStampaModello.Checked = False
                                 d.ckZipFile.Checked = True
                             End Sub)
-            frm.GeneraFile(True)
-            Dim r As String() = Righe(Path.Combine(amb.Cartella, "DEMO_5_2015_ANNULL.spe"))
+            Annullamento(amb)
+            Assert.That(frm.oCleSpes.lNuspIdelab, [Is].EqualTo(n))
+            Dim strFile As String = "DEMO_" & n & "_2015_ANNULL"
+            Dim r As String() = Righe(Path.Combine(amb.Cartella, strFile & ".spe"))
             Assert.That(r.Length, [Is].EqualTo(3))
             Assert.That(r(0).Substring(0, 38), [Is].EqualTo("A" & Space(14) & "NSP0001" & CF))
             Assert.That(r(1).Substring(89, 40) & Mid(r(1), 376, 6), [Is].EqualTo("001" & "15012345678901234" & "123456" & "00" & New String("0"c, 12) & "2015T2"))
             RecordZ(r(2), 0, 0, 0)
-            Assert.That(amb.Db.ExecuteScalar("SELECT spt_tipocom FROM spelab WHERE spt_idelab = 5"), [Is].EqualTo("A"))
+            Assert.That(amb.Db.ExecuteScalar("SELECT spt_tipocom FROM spelab WHERE spt_idelab = @p0", n), [Is].EqualTo("A"))
             Assert.That(Directory.GetFiles(amb.Cartella, "*.pdf"), [Is].Empty)
-            Using z As ZipArchive = ZipFile.OpenRead(Path.Combine(amb.Cartella, "DEMO_5_2015_ANNULL.zip"))
-                Assert.That(z.Entries.Single.Name, [Is].EqualTo("DEMO_5_2015_ANNULL.spe"))
+            Using z As ZipArchive = ZipFile.OpenRead(Path.Combine(amb.Cartella, strFile & ".zip"))
+                Assert.That(z.Entries.Single.Name, [Is].EqualTo(strFile & ".spe"))
             End Using
-            Assert.That(CLE__APP.MessaggiTest.Last, Does.Contain("DEMO_5_2015_ANNULL.spe"))
+            Assert.That(CLE__APP.MessaggiTest.Last, Does.Contain(strFile & ".spe"))
+            Assert.That(frm.pnSpes.Visible, [Is].False)
         End Using
     End Sub
 
@@ -260,8 +277,7 @@ Public Class FileTest
             Assert.That(CLE__APP.MessaggiTest.Last, Does.Contain("CHIAVE RIVENDITORE"))
             Assert.That(Directory.GetFiles(amb.Cartella, "DEMO*"), [Is].Empty)
             Assert.That(amb.Db.ExecuteScalar("SELECT spt_codfis FROM spelab"), [Is].EqualTo(""))
-            amb.Form.oCleSpes.lNuspIdelab = 2
-            amb.Form.GeneraFile(True)
+            Annullamento(amb)
             Assert.That(CLE__APP.MessaggiTest.Last, Does.Contain("CHIAVE RIVENDITORE"))
             Assert.That(Directory.GetFiles(amb.Cartella, "DEMO*"), [Is].Empty)
             Assert.That(NTSCInt(amb.Db.ExecuteScalar("SELECT COUNT(*) FROM spelab")), [Is].EqualTo(1))
