@@ -115,7 +115,15 @@ Partial Public Class CLEEFSPES
             strSql = "SELECT r.*, " & strAnagraficaRighe & ", t.spt_opattive AS sp_opattive, t.spt_oppassive AS sp_oppassive" & strJoinTestate &
                 "WHERE r.codditt = @p0 AND r.sp_idelab = @p1 AND r.sp_quadro = @p2 ORDER BY r.sp_idencf, r.sp_progr"
         End If
-        Return Db.OpenRecordset(strSql, Ditta, lIdelab, strQ)
+        Dim dt As DataTable = Db.OpenRecordset(strSql, Ditta, lIdelab, strQ)
+        If Not bAggregate Then
+            '**** Un documento ha un solo importo e una sola imposta: li scrive sp_imponibatt/sp_impostaatt, in qualunque colonna la riga li tenga
+            For Each r As DataRow In dt.Rows
+                r("sp_imponibatt") = {"imponibatt", "imponibpass", "imponibvaratt", "imponibvarpass", "ivanonespatt", "ivanonesppass"}.Sum(Function(c) NTSCDec(r("sp_" & c)))
+                r("sp_impostaatt") = {"impostaatt", "impostapass", "impvaratt", "impvarpass"}.Sum(Function(c) NTSCDec(r("sp_" & c)))
+            Next
+        End If
+        Return dt
     End Function
 
     ''' <summary>Appends up to nMax rows of dtt to dttOut, column by name (the sums come as real numbers).</summary>

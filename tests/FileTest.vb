@@ -62,7 +62,9 @@ Public Class FileTest
         amb.Db.Execute("INSERT INTO sprighe (codditt, sp_idelab, sp_progr, sp_quadro, sp_idencf, sp_pariva, sp_tipmov, sp_tipdoc, sp_datdoc, sp_datreg, sp_alfdoc, sp_numdoc, sp_imponibatt, sp_impostaatt, sp_tipopbl) VALUES " &
             "('DEMO', 1, 1, 'BL', 'FR12345678901', '', 'V', 'F', '2015-02-01', '2015-02-01', '', 3, 3000, 0, 'B'), ('DEMO', 1, 2, 'BL', 'FR12345678901', '', 'V', 'N', '2015-02-20', '2015-02-20', '', 4, 500, 0, 'B'), " &
             "('DEMO', 1, 3, 'FE', '00000010215', '00000010215', 'V', 'F', '2015-03-10', '2015-03-12', 'A', 12, 1000.40, 220, ''), ('DEMO', 1, 4, 'FE', '00000010215', '00000010215', 'V', 'F', '2015-03-20', '2015-03-20', '', 13, 2500, 550, ''), " &
-            "('DEMO', 1, 5, 'FR', '00000020214', '00000020214', 'A', 'F', '2015-05-02', '2015-05-04', '', 77, 4000, 880, ''), ('DEMO', 1, 6, 'TU', 'RSSMRA80A01H501U', '', 'V', 'F', '2015-07-01', '2015-07-01', '', 5, 1500, 330, '')")
+            "('DEMO', 1, 5, 'FR', '00000020214', '00000020214', 'A', 'F', '2015-05-02', '2015-05-04', '', 77, 0, 0, ''), ('DEMO', 1, 6, 'TU', 'RSSMRA80A01H501U', '', 'V', 'F', '2015-07-01', '2015-07-01', '', 5, 1500, 330, '')")
+        '**** il documento ricevuto ha gli importi fra quelli passivi
+        amb.Db.Execute("UPDATE sprighe SET sp_imponibpass = 4000, sp_impostapass = 880 WHERE sp_quadro = 'FR'")
     End Sub
 
     <Test>
