@@ -61,7 +61,7 @@ Partial Public Class CLEEFSPES
             dttTestata.Rows.Clear()
             Dim dtT As DataTable = dsShared.Tables("SPTESTATE"), dtR As DataTable = dsShared.Tables("SPRIGHE")
             Dim dicTestate As New Dictionary(Of String, DataRow), dicRighe As New Dictionary(Of String, DataRow)
-            Dim dicConti As Dictionary(Of Integer, DataRow) = DatiAnagrafici()
+            Dim dicConti As Dictionary(Of Integer, DataRow) = DatiAnagrafici(nNuspAnno)
             Dim dicStati As New Dictionary(Of Integer, DataRow)
             For Each s As DataRow In Db.OpenRecordset("SELECT * FROM tabstat").Rows
                 dicStati(NTSCInt(s("tb_codstat"))) = s
@@ -87,16 +87,7 @@ Partial Public Class CLEEFSPES
                 If Not dicTestate.ContainsKey(strQuadroMov & "|" & strId) Then
                     Dim t As DataRow = dtT.NewRow
                     t("codditt") = Ditta : t("spt_idelab") = lIdelab : t("spt_quadro") = strQuadroMov : t("spt_idencf") = strId : t("spt_tipopbl") = strTipopbl
-                    t("spt_tipoconto") = NTSCStr(a("an_tipo")) : t("spt_conto") = nConto : t("spt_pariva") = strPariva : t("spt_codfis") = strCodfis
-                    t("spt_cognome") = NTSCStr(a("an_cognome")) : t("spt_nome") = NTSCStr(a("an_nome"))
-                    t("spt_ragsoc") = If(strCodfis.Length = 16, "", NTSCStr(a("an_descr1")))
-                    t("spt_datnasc") = NTSCStr(a("an_datnasc")) : t("spt_comuest") = NTSCStr(a("an_comnasc")) : t("spt_provest") = NTSCStr(a("an_prvnasc"))
-                    t("spt_statestnasc") = If(NTSCInt(a("an_statnasc")) = 0, "", NTSCStr(a("an_statnasc")))
-                    t("spt_cittest") = NTSCStr(a("an_citta")) : t("spt_indirest") = NTSCStr(a("an_indir")) : t("spt_idiva") = NTSCStr(a("an_idiva"))
-                    t("spt_statest") = If(NTSCInt(a("an_stato")) = 0, "", NTSCStr(a("an_stato")))
-                    t("spt_picfok") = strPicfok
-                    t("xx_conto") = NTSCStr(a("an_descr1"))
-                    t("xx_desstat") = If(dicStati.ContainsKey(NTSCInt(a("an_stato"))), NTSCStr(dicStati(NTSCInt(a("an_stato")))("tb_desstat")), "")
+                    CompilaAnagraficaTestata(t, a)
                     dtT.Rows.Add(t)
                     dicTestate(strQuadroMov & "|" & strId) = t
                 End If
@@ -163,21 +154,6 @@ Partial Public Class CLEEFSPES
             GestError(ex, Nothing, "", oApp.InfoError, oApp.ErrorLogFile, True)
             Return False
         End Try
-    End Function
-
-    ''' <summary>The registry of the company's accounts: ANAGRA or, with bAggiornaDaANASTO, the version of ANASTO in force at the end of the year.</summary>
-    Private Function DatiAnagrafici() As Dictionary(Of Integer, DataRow)
-        Dim dic As New Dictionary(Of Integer, DataRow)
-        For Each a As DataRow In Db.OpenRecordset("SELECT * FROM anagra WHERE codditt = @p0", Ditta).Rows
-            dic(NTSCInt(a("an_conto"))) = a
-        Next
-        If bAggiornaDaANASTO Then
-            '---- In ordine di validita': per ogni conto resta l'ultima versione iniziata entro l'anno
-            For Each a As DataRow In Db.OpenRecordset("SELECT * FROM anasto WHERE codditt = @p0 AND as_datini <= @p1 ORDER BY an_conto, as_datini", Ditta, nNuspAnno & "-12-31").Rows
-                dic(NTSCInt(a("an_conto"))) = a
-            Next
-        End If
-        Return dic
     End Function
 
     ''' <summary>The section of movement m (account a) for the data chosen in FRMEFNUSP, "" when none; strTipopbl gets the BL operation type.</summary>

@@ -1,16 +1,46 @@
 Partial Public Class CLEEFSPES
 
+    ''' <summary>Rewrites the registry data of every header of saved run lIdelab from ANAGRA (from the history ANASTO when bAggiornaDaANASTO), and saves it.</summary>
     Public Sub AggiornaAnagrafiche()
-        Throw New NotImplementedException("issue 7")
+        Try
+            If Not ApriElaborazione(lIdelab) Then Exit Sub
+            Dim dicConti As Dictionary(Of Integer, DataRow) = DatiAnagrafici(NTSCInt(dttTestata.Rows(0)("spt_anno")))
+            For Each t As DataRow In dsShared.Tables("SPTESTATE").Rows
+                If Not dicConti.ContainsKey(NTSCInt(t("spt_conto"))) Then Continue For
+                CompilaAnagraficaTestata(t, dicConti(NTSCInt(t("spt_conto"))))
+                For Each r As DataRow In dsShared.Tables("SPRIGHE").Select("sp_quadro = " & CStrSQL(t("spt_quadro")) & " AND sp_idencf = " & CStrSQL(t("spt_idencf")))
+                    r("sp_pariva") = t("spt_pariva")
+                    r("sp_codfis") = t("spt_codfis")
+                    r("sp_picfok") = t("spt_picfok")
+                Next
+            Next
+            SalvaElaborazione()
+        Catch ex As Exception
+            GestError(ex, Nothing, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
     End Sub
 
+    ''' <summary>True when year nAnno has VAT movements that the extraction of the open run leaves out.</summary>
     Public Function CheckEsistenzaRegEscluse(ByVal nAnno As Integer) As Boolean
-        Throw New NotImplementedException("issue 7")
+        Return MovimentiIva("m.mi_numreg", nAnno, UsaDellElaborazione(), False).Rows.Count > 0
     End Function
 
+    ''' <summary>The VAT movements of year nAnno that the extraction of the open run leaves out: table moviva of dsRees.</summary>
     Public Sub GetDatiRegEscluse(ByVal nAnno As Integer, ByRef dsRees As DataSet)
-        Throw New NotImplementedException("issue 7")
+        Dim dt As DataTable = MovimentiIva("m.mi_datreg, m.mi_numreg, m.mi_datreg3, m.mi_tregiva, m.mi_nregiva, m.mi_numpro, m.mi_darave, m.mi_imponib AS xx_imponib, " &
+            "m.mi_imposta AS xx_importo, m.mi_datdoc, m.mi_alfdoc, m.mi_numdoc, m.mi_codiva, IFNULL(ci.tb_desciva, '') AS xx_codiva, m.mi_contocf, IFNULL(an.an_descr1, '') AS xx_contocf, " &
+            "m.mi_flcee, m.mi_causale, IFNULL(ca.tb_descaus, '') AS xx_causale, an.an_stato, an.an_tpsogiva, an.an_codnscol", nAnno, UsaDellElaborazione(), False)
+        dt.TableName = "moviva"
+        If dsRees Is Nothing Then dsRees = New DataSet
+        dsRees.Tables.Clear()
+        dsRees.Tables.Add(dt)
     End Sub
+
+    ''' <summary>Which movements the open run took: spt_opzestr A = by VAT type (CLU__SPES.EnOpzEstr.ANNO), E = by the VAT lists flag.</summary>
+    Private Function UsaDellElaborazione() As Integer
+        If dttTestata.Rows.Count > 0 AndAlso NTSCStr(dttTestata.Rows(0)("spt_opzestr")) = "E" Then Return CLU__SPES.EnOpzEstr.ELENCHI
+        Return CLU__SPES.EnOpzEstr.ANNO
+    End Function
 
     ''' <summary>The listing of saved run lIdelab: its header, its counterparty headers by section with their totals, each with its rows.</summary>
     Public Function RitornaDatiStampa(ByVal lIdelab As Integer, ByRef dsStampa As DataSet) As Boolean

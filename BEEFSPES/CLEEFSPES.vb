@@ -175,6 +175,37 @@ Partial Public Class CLEEFSPES
     ''' <summary>The amount columns of headers (spt_ + name) and rows (sp_ + name).</summary>
     Protected Shared ReadOnly importi As String() = {"imponibatt", "impostaatt", "ivanonespatt", "impserv", "imponibvaratt", "impvaratt", "imponibpass", "impostapass", "ivanonesppass", "imponibvarpass", "impvarpass"}
 
+    ''' <summary>The registry of the company's accounts: ANAGRA or, with bAggiornaDaANASTO, the version of ANASTO in force at the end of the year.</summary>
+    Protected Function DatiAnagrafici(ByVal nAnno As Integer) As Dictionary(Of Integer, DataRow)
+        Dim dic As New Dictionary(Of Integer, DataRow)
+        For Each a As DataRow In Db.OpenRecordset("SELECT * FROM anagra WHERE codditt = @p0", Ditta).Rows
+            dic(NTSCInt(a("an_conto"))) = a
+        Next
+        If bAggiornaDaANASTO Then
+            '---- In ordine di validita': per ogni conto resta l'ultima versione iniziata entro l'anno
+            For Each a As DataRow In Db.OpenRecordset("SELECT * FROM anasto WHERE codditt = @p0 AND as_datini <= @p1 ORDER BY an_conto, as_datini", Ditta, nAnno & "-12-31").Rows
+                dic(NTSCInt(a("an_conto"))) = a
+            Next
+        End If
+        Return dic
+    End Function
+
+
+    ''' <summary>Fills a header's registry fields from an account (a row of ANAGRA or ANASTO), with the PI/CF check and the descriptions.</summary>
+    Protected Sub CompilaAnagraficaTestata(ByVal t As DataRow, ByVal a As DataRow)
+        Dim strPariva As String = NTSCStr(a("an_pariva")).Trim, strCodfis As String = NTSCStr(a("an_codfis")).Trim.ToUpper
+        t("spt_tipoconto") = NTSCStr(a("an_tipo")) : t("spt_conto") = NTSCInt(a("an_conto")) : t("spt_pariva") = strPariva : t("spt_codfis") = strCodfis
+        t("spt_cognome") = NTSCStr(a("an_cognome")) : t("spt_nome") = NTSCStr(a("an_nome"))
+        t("spt_ragsoc") = If(strCodfis.Length = 16, "", NTSCStr(a("an_descr1")))
+        t("spt_datnasc") = NTSCStr(a("an_datnasc")) : t("spt_comuest") = NTSCStr(a("an_comnasc")) : t("spt_provest") = NTSCStr(a("an_prvnasc"))
+        t("spt_statestnasc") = If(NTSCInt(a("an_statnasc")) = 0, "", NTSCStr(a("an_statnasc")))
+        t("spt_cittest") = NTSCStr(a("an_citta")) : t("spt_indirest") = NTSCStr(a("an_indir")) : t("spt_idiva") = NTSCStr(a("an_idiva"))
+        t("spt_statest") = If(NTSCInt(a("an_stato")) = 0, "", NTSCStr(a("an_stato")))
+        t("spt_picfok") = If(oApp.CheckCfpi(2, strPariva) OrElse oApp.CheckCfpi(3, strCodfis), "S", "N")
+        t("xx_conto") = NTSCStr(a("an_descr1"))
+        t("xx_desstat") = NTSCStr(Db.ExecuteScalar("SELECT tb_desstat FROM tabstat WHERE tb_codstat = @p0", NTSCInt(a("an_stato"))))
+    End Sub
+
     ''' <summary>Recomputes a header's totals and operation counts from its rows in dsShared.</summary>
     Public Sub CalcolaTotaliTestata(ByVal dtrT As DataRow)
         Dim nAtt As Integer = 0, nPass As Integer = 0

@@ -39,6 +39,25 @@ Public Class Ambiente
         Return Form
     End Function
 
+    ''' <summary>Opens the module and presses Nuovo; the dialog gets description and year 2012, then imposta, then Conferma (or Annulla). risposte answer the message boxes that follow, in order.</summary>
+    Public Function Nuovo(ByVal imposta As Action(Of FRMEFNUSP), ByVal bConferma As Boolean, ByVal ParamArray risposte As DialogResult()) As FRMEFSPES
+        Menu.ModuliExt = Menu.ModuliExt Or EnumModuliExt.SP Or EnumModuliExt.BL
+        Azioni("FRMEFMSG1") = Sub(f) CType(f, FRMEFMSG1).cmdOk.PerformClick()
+        Azioni("FRMEFNUSP") = Sub(f)
+                                      Dim n As FRMEFNUSP = CType(f, FRMEFNUSP)
+                                      n.edDescriz.Text = "Prova"
+                                      n.edAnno.Text = "2012"
+                                      imposta(n)
+                                      For Each r As DialogResult In risposte
+                                          CLE__APP.RisposteTest.Enqueue(r)
+                                      Next
+                                      If bConferma Then n.cmdOk.PerformClick() Else n.cmdAnnulla.PerformClick()
+                                  End Sub
+        Dim frm As FRMEFSPES = Apri()
+        frm.tlbNuovo.PerformClick()
+        Return frm
+    End Function
+
     Public Shared Sub Attendi(Optional ByVal nMs As Integer = 300)
         Dim fine As Date = Now.AddMilliseconds(nMs)
         Do

@@ -1,24 +1,5 @@
 ''' <summary>Nuovo: the dialog FRMEFNUSP and the extraction of the demo movements of 2012.</summary>
 Public Class EstrazioneTest
-    ''' <summary>Opens the module and presses Nuovo; the dialog gets description and year 2012, then imposta, then Conferma (or Annulla). risposte answer the message boxes that follow, in order.</summary>
-    Private Shared Function Nuovo(ByVal amb As Ambiente, ByVal imposta As Action(Of FRMEFNUSP), ByVal bConferma As Boolean, ByVal ParamArray risposte As DialogResult()) As FRMEFSPES
-        amb.Menu.ModuliExt = amb.Menu.ModuliExt Or EnumModuliExt.SP Or EnumModuliExt.BL
-        amb.Azioni("FRMEFMSG1") = Sub(f) CType(f, FRMEFMSG1).cmdOk.PerformClick()
-        amb.Azioni("FRMEFNUSP") = Sub(f)
-                                      Dim n As FRMEFNUSP = CType(f, FRMEFNUSP)
-                                      n.edDescriz.Text = "Prova"
-                                      n.edAnno.Text = "2012"
-                                      imposta(n)
-                                      For Each r As DialogResult In risposte
-                                          CLE__APP.RisposteTest.Enqueue(r)
-                                      Next
-                                      If bConferma Then n.cmdOk.PerformClick() Else n.cmdAnnulla.PerformClick()
-                                  End Sub
-        Dim frm As FRMEFSPES = amb.Apri()
-        frm.tlbNuovo.PerformClick()
-        Return frm
-    End Function
-
     ''' <summary>The headers (SPTESTATE) or rows (SPRIGHE) of a section, one line each: the counterparty and the values that are not blank, zero or flags N.</summary>
     Private Shared Function Sezione(ByVal frm As FRMEFSPES, ByVal strTabella As String, ByVal strQuadro As String) As String()
         Dim p As String = If(strTabella = "SPTESTATE", "spt_", "sp_")
@@ -41,7 +22,7 @@ Public Class EstrazioneTest
     <Test>
     Public Sub NuovoFormatoAConTurismo()
         Using amb As New Ambiente
-            Dim frm As FRMEFSPES = Nuovo(amb, Sub(n)
+            Dim frm As FRMEFSPES = amb.Nuovo(Sub(n)
                                                    n.ckSpesometro.Checked = True
                                                    n.ckTurismo.Checked = True
                                                End Sub, True, DialogResult.Yes, DialogResult.No)
@@ -85,7 +66,7 @@ Public Class EstrazioneTest
     Public Sub NuovoFormatoBArrotondatoDalloStorico()
         Using amb As New Ambiente
             amb.Menu.ModuliExt = EnumModuliExt.ANG
-            Dim frm As FRMEFSPES = Nuovo(amb, Sub(n)
+            Dim frm As FRMEFSPES = amb.Nuovo(Sub(n)
                                                    n.ckSpesometro.Checked = True
                                                    n.opFormatoB.Checked = True
                                                    n.opFormatoA.Checked = False   ' the stand-in's radio buttons of this dialog do not clear each other
@@ -116,7 +97,7 @@ Public Class EstrazioneTest
     Public Sub CodiciIvaFuoriCampoEProRata()
         ' 'Elenchi Iva': the pro-rata code (17) is in, the out-of-scope one (16) stays out
         Using amb As New Ambiente
-            Dim frm As FRMEFSPES = Nuovo(amb, Sub(n)
+            Dim frm As FRMEFSPES = amb.Nuovo(Sub(n)
                                                    n.ckSpesometro.Checked = True
                                                    n.opUsa1.Checked = True
                                                    n.opUsa0.Checked = False
@@ -132,7 +113,7 @@ Public Class EstrazioneTest
     Public Sub PeriodoDiBlackListEAcquistiSanMarino()
         For Each q In {New With {.Mese = 13, .Reg = 11}, New With {.Mese = 14, .Reg = 12}}
             Using amb As New Ambiente
-                Dim frm As FRMEFSPES = Nuovo(amb, Sub(n)
+                Dim frm As FRMEFSPES = amb.Nuovo(Sub(n)
                                                        n.ckBlackList.Checked = True
                                                        n.cbMeseBL.SelectedValue = q.Mese
                                                    End Sub, True, DialogResult.Yes, DialogResult.No)
@@ -142,7 +123,7 @@ Public Class EstrazioneTest
             End Using
         Next
         Using amb As New Ambiente
-            Dim frm As FRMEFSPES = Nuovo(amb, Sub(n)
+            Dim frm As FRMEFSPES = amb.Nuovo(Sub(n)
                                                    n.ckAcquistiRSM.Checked = True
                                                    n.cbMese.SelectedValue = 3
                                                End Sub, True, DialogResult.Yes, DialogResult.No)
@@ -155,7 +136,7 @@ Public Class EstrazioneTest
     <Test>
     Public Sub AnnullaNonLasciaNulla()
         Using amb As New Ambiente
-            Dim frm As FRMEFSPES = Nuovo(amb, Sub(n) n.ckSpesometro.Checked = True, False)
+            Dim frm As FRMEFSPES = amb.Nuovo(Sub(n) n.ckSpesometro.Checked = True, False)
             Assert.That(amb.Finestre, Has.Member("FRMEFNUSP"))
             Assert.That(frm.oCleSpes.bNuspAnnullato And Not frm.oCleSpes.bNew, [Is].True)
             Assert.That(frm.oCleSpes.dsShared.Tables("SPTESTATE").Rows.Count + frm.oCleSpes.dsShared.Tables("SPRIGHE").Rows.Count + frm.oCleSpes.dttTestata.Rows.Count, [Is].EqualTo(0))

@@ -39,3 +39,38 @@ Public Class ApriProgrammiTest
         End Using
     End Sub
 End Class
+
+Public Class AnagraficheEEscluseTest
+    <Test>
+    Public Sub AggiornaDatiAnagraficiRiprendeIlNomeCambiato()
+        Using amb As New Ambiente
+            Dim frm = amb.Nuovo(Sub(n) n.ckSpesometro.Checked = True, True, DialogResult.Yes, DialogResult.No)
+            amb.Db.Execute("UPDATE anagra SET an_descr1 = 'BETA ITALIA SPA' WHERE an_conto = 1001")
+            CLE__APP.RisposteTest.Enqueue(DialogResult.Yes)
+            frm.tlbAggAnagra.PerformClick()
+            Assert.That(frm.pnSpes.Visible And frm.opFA.Checked, [Is].True)
+            Assert.That(frm.dsTestate.Tables("SPTESTATE").Select("spt_conto = 1001")(0)("spt_ragsoc"), [Is].EqualTo("BETA ITALIA SPA"))
+            Assert.That(amb.Db.ExecuteScalar("SELECT spt_ragsoc FROM sptestate WHERE spt_quadro = 'FA' AND spt_conto = 1001"), [Is].EqualTo("BETA ITALIA SPA"))
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub LeRegistrazioniEscluseSonoIMovimentiLasciatiFuori()
+        Using amb As New Ambiente
+            Dim frm = amb.Nuovo(Sub(n) n.ckSpesometro.Checked = True, True, DialogResult.Yes, DialogResult.No)
+            Dim escluse As String() = Nothing
+            amb.Azioni("FRMEFREES") = Sub(f)
+                                          Dim r As FRMEFREES = CType(f, FRMEFREES)
+                                          escluse = r.dsRees.Tables("moviva").Rows.Cast(Of DataRow).Select(Function(m) NTSCStr(m("mi_numreg"))).ToArray
+                                          r.tlbApriPN.PerformClick()
+                                      End Sub
+            frm.tlbRegistrazioniEscluse.PerformClick()
+            Assert.That(escluse, [Is].EqualTo({"16", "17"}))
+            Assert.That(NTSCInt(amb.Db.ExecuteScalar("SELECT COUNT(*) FROM spelab WHERE spt_anno = 2012")), [Is].EqualTo(1))
+            Dim pn As FRMHOSTPROG = Application.OpenForms.OfType(Of FRMHOSTPROG).Single
+            pn.Close()
+            Assert.That(pn.Programma, [Is].EqualTo("BSCGPRIN"))
+            Assert.That(pn.Dati.Rows.Cast(Of DataRow).Select(Function(m) NTSCInt(m("mi_numreg"))).Distinct, [Is].EqualTo({16}))
+        End Using
+    End Sub
+End Class

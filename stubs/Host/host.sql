@@ -8,7 +8,7 @@ CREATE TABLE tabanaz (codditt TEXT NOT NULL PRIMARY KEY, tb_azragsoc TEXT DEFAUL
 CREATE TABLE anagra (codditt TEXT NOT NULL, an_conto INTEGER NOT NULL, an_tipo TEXT DEFAULT 'C', an_descr1 TEXT DEFAULT '',
   an_pariva TEXT DEFAULT '', an_codfis TEXT DEFAULT '', an_cognome TEXT DEFAULT '', an_nome TEXT DEFAULT '', an_datnasc TEXT DEFAULT '',
   an_comnasc TEXT DEFAULT '', an_prvnasc TEXT DEFAULT '', an_statnasc INTEGER DEFAULT 0, an_indir TEXT DEFAULT '', an_citta TEXT DEFAULT '',
-  an_prov TEXT DEFAULT '', an_stato INTEGER DEFAULT 0, an_idiva TEXT DEFAULT '',
+  an_prov TEXT DEFAULT '', an_stato INTEGER DEFAULT 0, an_idiva TEXT DEFAULT '', an_tpsogiva TEXT DEFAULT '', an_codnscol TEXT DEFAULT '',
   PRIMARY KEY (codditt, an_conto));
 -- Municipalities.
 CREATE TABLE comuni (co_codcomu TEXT NOT NULL PRIMARY KEY, co_denom TEXT DEFAULT '', co_prov TEXT DEFAULT '', co_cap TEXT DEFAULT '');
