@@ -315,7 +315,7 @@ Retrolinea:
             'qui la gestione di salvataggio delle testate che essendo solo 10 per forza risulteranno caricate se non lo sono succede qualcosa di molto grave
             If grTestate.Focused Then
                 'lancia esclusivamente il salvataggio della riga nell'oggetto e lascia che lui faccia tutto il resto
-                SalvaRigaTestata()
+                If Not SalvaRigaTestata() Then Exit Sub
                 ' After the header is saved, its columns are disabled and the detail panel and
                 ' grid are shown and enabled, so detail rows can be entered for it.
                 AbilitaDisabilitaColonneTestata(False)
@@ -452,15 +452,32 @@ Retrolinea:
         End Try
     End Sub
 
+    '**** Seleziona/deseleziona tutte le righe della griglia col fuoco; la selezione non conta come modifica della riga
+    Public Overridable Sub SelezionaDeselezionaRighe(ByVal bSeleziona As Boolean)
+        Dim dtt As DataTable = Nothing, strCampo As String = ""
+        Try
+            If grTestate.Focused Then dtt = dsTestate.Tables("SPTESTATE") : strCampo = "xxx_sel"
+            If grRighe.Focused Then dtt = dsRighe.Tables("SPRIGHE") : strCampo = "xx_sel"
+            If dtt Is Nothing Then Exit Sub
+            For Each r As DataRow In dtt.Rows
+                Dim bInvariata As Boolean = (r.RowState = DataRowState.Unchanged And Not r.HasVersion(DataRowVersion.Proposed))
+                r(strCampo) = IIf(bSeleziona, "S", "N")
+                If bInvariata Then r.AcceptChanges()
+            Next
+        Catch ex As Exception
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
     Public Overridable Sub tlbZoom_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbZoom.ItemClick
 
         Dim oClePaTb As New CLE__PATB
 
         Try
 
-            ' The header grid is checked first. When its focused column is spt_conto, the detail
-            ' grid is not looked at.
-            If grvTestate.FocusedColumn.Name = "spt_conto" Then
+            ' The header grid is checked first, when it has the focus and its focused column is
+            ' spt_conto.
+            If grTestate.Focused AndAlso grvTestate.FocusedColumn.Name = "spt_conto" Then
 
                 'prepara il tracciato per lo zoom
                 SetFastZoom(NTSCStr(grvTestate.EditingValue), oClePaTb)
@@ -501,6 +518,16 @@ Retrolinea:
         Catch ex As Exception
             Dim strRis As String
             strRis = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+
+    '**** Parametri dello zoom rapido: lo zoom parte dal valore in modifica nella cella
+    Public Overridable Sub SetFastZoom(ByVal strValore As String, ByRef oClePaTb As CLE__PATB)
+        Try
+            NTSZOOM.strIn = strValore.Trim
+            oClePaTb.bVisGriglia = True
+        Catch ex As Exception
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 

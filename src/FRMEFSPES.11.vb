@@ -235,6 +235,22 @@ Partial Public Class FRMEFSPES
         End Try
     End Sub
     ' ---------------------------------------------------------------------------------------
+    ' Salva l'impostazione delle righe a zero (riletta in FRMEFSPES_ActivatedFirst) e ricalcola
+    ' totali e contatori delle testate del quadro aperto dalle rispettive righe.
+    ' ---------------------------------------------------------------------------------------
+    Public Overridable Sub RicalcolaImportiTestateQuadro()
+        Try
+            oMenu.SaveSettingBus("BSEFSPES", "RECENT", ".", "ConsRigheAZero", IIf(tlbConsRigheAZero.Down, "-1", "0").ToString, " ", "NS.", "SSS", "...")
+            oCleSpes.bConsRigheAZero = tlbConsRigheAZero.Down
+            If Not pnSpes.Visible Or Not dsTestate.Tables.Contains("SPTESTATE") Then Exit Sub
+            For Each dtrT As DataRow In dsTestate.Tables("SPTESTATE").Rows
+                oCleSpes.AggiornaTotaliTestata(dtrT)
+            Next
+        Catch ex As Exception
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
+    ' ---------------------------------------------------------------------------------------
     ' Apertura dell'elenco delle righe escluse selezionabili dall'utente
     ' ---------------------------------------------------------------------------------------
     Public Overridable Sub tlbRegistrazioniEscluse_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbRegistrazioniEscluse.ItemClick

@@ -386,6 +386,18 @@ Partial Public Class FRMEFSPES
             Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Function
+    ''' <summary>
+    ''' Totali e contatori della testata corrente seguono le sue righe, nello Shared e nella
+    ''' griglia delle testate.
+    ''' </summary>
+    Public Overridable Sub AggiornaImporti()
+        Try
+            If grvTestate.NTSGetCurrentDataRow() Is Nothing Then Exit Sub
+            oCleSpes.AggiornaTotaliTestata(grvTestate.NTSGetCurrentDataRow())
+        Catch ex As Exception
+            Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        End Try
+    End Sub
 #End Region
 
 #Region " Gestione della Creazione del File "

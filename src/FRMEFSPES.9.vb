@@ -56,6 +56,7 @@ Partial Public Class FRMEFSPES
 
       ' Restores the toolbar toggle from the saved company setting. The default "0" leaves it up.
       tlbConsRigheAZero.Down = CBool(oMenu.GetSettingBusDitt(DittaCorrente, "BSEFSPES", "RECENT", ".", "ConsRigheAZero", "0", " ", "0"))
+      oCleSpes.bConsRigheAZero = tlbConsRigheAZero.Down
 
       '**** Verifico che lo studio non sia un rivenditore
       If Not bRivenditore Then

@@ -278,9 +278,13 @@ Namespace SytaVan
             Dim bs As BindingSource = TryCast(GridControl.DataSource, BindingSource)
             If bs Is Nothing OrElse Not m_insert Then Return
             GridControl.EndEdit()
-            bs.AddNew()
+            '---- Mono's grid fails when an item is added to an empty list under its row for appending: the row is taken away meanwhile
+            Dim bAppend As Boolean = GridControl.AllowUserToAddRows
+            GridControl.AllowUserToAddRows = False
+            Dim n As Integer = bs.IndexOf(bs.AddNew())
+            GridControl.AllowUserToAddRows = bAppend
             Dim c As Integer = FirstVisibleColumn()
-            If c >= 0 AndAlso bs.Position >= 0 AndAlso bs.Position < GridControl.Rows.Count Then GridControl.CurrentCell = GridControl.Rows(bs.Position).Cells(c)
+            If c >= 0 AndAlso n >= 0 AndAlso n < GridControl.Rows.Count Then GridControl.CurrentCell = GridControl.Rows(n).Cells(c)
             CheckFocusedRow()
             GridControl.Focus()
         End Sub

@@ -132,11 +132,15 @@ Namespace DevExpress.XtraEditors.Repository
         Inherits Component
         Implements ISupportInitialize
         Friend Owner As Control
+        ''' <summary>Between BeginInit and EndInit the editor raises no change events.</summary>
+        Friend Initializing As Integer
         Public ReadOnly Property Appearance As New DevExpress.Utils.AppearanceObject
         Public ReadOnly Property AppearanceDisabled As New DevExpress.Utils.AppearanceObject
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            Initializing += 1
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            Initializing -= 1
             If Owner IsNot Nothing AndAlso Appearance.Options.UseBackColor AndAlso Not Appearance.BackColor.IsEmpty Then Owner.BackColor = Appearance.BackColor
         End Sub
     End Class
@@ -279,7 +283,7 @@ Namespace DevExpress.XtraEditors
                     If other IsNot Nothing AndAlso other IsNot Me AndAlso other.IsRadio Then other.Checked = False
                 Next
             End If
-            MyBase.OnCheckedChanged(e)
+            If m_props.Initializing = 0 Then MyBase.OnCheckedChanged(e)
         End Sub
     End Class
 

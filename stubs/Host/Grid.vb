@@ -119,6 +119,15 @@ Namespace DevExpress.XtraGrid
             InvalidateCell(e.ColumnIndex, e.RowIndex)
         End Sub
 
+        ''' <summary>Mono's CurrencyManager keeps its position when its list is reset to a shorter one, and then fails on the next move; the grid brings it back in range first.</summary>
+        Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+            Dim bs As BindingSource = TryCast(DataSource, BindingSource)
+            If bs IsNot Nothing AndAlso bs.CurrencyManager.Position >= bs.CurrencyManager.Count Then
+                GetType(CurrencyManager).GetField("listposition", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(bs.CurrencyManager, bs.CurrencyManager.Count - 1)
+            End If
+            Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        End Function
+
         Protected Overrides Sub OnDataError(ByVal displayErrorDialogIfNoHandler As Boolean, ByVal e As DataGridViewDataErrorEventArgs)
             e.ThrowException = False
         End Sub
