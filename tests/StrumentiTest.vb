@@ -74,3 +74,18 @@ Public Class AnagraficheEEscluseTest
         End Using
     End Sub
 End Class
+
+Public Class StampanteEGuidaTest
+    <Test>
+    Public Sub ImpostaStampanteEGuidaApronoLeFinestreDellHost()
+        Using amb As New Ambiente
+            Dim frm = amb.Apri()
+            frm.tlbImpostaStampante.PerformClick()
+            frm.tlbGuida.PerformClick()
+            Dim guida As Form = Application.OpenForms.OfType(Of FRMHOSTINFO).Single
+            guida.Close()
+            Assert.That(amb.Finestre.Last, [Is].EqualTo("FRMHOSTINFO"))
+            Assert.That(guida.Text, [Is].EqualTo("Guida"))
+        End Using
+    End Sub
+End Class

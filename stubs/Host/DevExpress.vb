@@ -216,6 +216,15 @@ Namespace DevExpress.XtraEditors
             MyBase.OnValidated(e)
             m_old = Text
         End Sub
+
+        ''' <summary>Validates the editor as leaving it does: Validating, then Validated unless cancelled.</summary>
+        Friend Function Valida() As Boolean
+            Dim e As New CancelEventArgs
+            OnValidating(e)
+            If e.Cancel Then Return False
+            OnValidated(EventArgs.Empty)
+            Return True
+        End Function
     End Class
 
     Public Class ButtonEdit

@@ -372,8 +372,18 @@ Namespace SytaVan
             For Each g As DataGridView In Discendenti(Me).OfType(Of DataGridView)()
                 If g.IsCurrentCellInEditMode Then g.EndEdit()
             Next
-            Return Validate()
+            Dim c As Control = ActiveControl
+            While TypeOf c Is ContainerControl AndAlso CType(c, ContainerControl).ActiveControl IsNot Nothing
+                c = CType(c, ContainerControl).ActiveControl
+            End While
+            If TypeOf c Is DevExpress.XtraEditors.TextEdit Then Return CType(c, DevExpress.XtraEditors.TextEdit).Valida()
+            Return True
         End Function
+
+        ''' <summary>A key sent to the form, as if pressed on it.</summary>
+        Friend Sub RiceviTasto(ByVal tasto As Keys)
+            OnKeyDown(New KeyEventArgs(tasto))
+        End Sub
 
         Private Shared Function Discendenti(ByVal c As Control) As IEnumerable(Of Control)
             Dim l As New List(Of Control)
@@ -401,6 +411,20 @@ Namespace SytaVan
             NTSZOOM.strIn = ed.Text
             NTSZOOM.ZoomStrIn(ed.NTSZoom, DittaCorrente, New CLE__PATB)
             If NTSZOOM.strIn.Trim <> "" Then ed.Text = NTSZOOM.strIn.Trim
+        End Sub
+    End Class
+
+    ''' <summary>Keys sent by a program to the window that has the focus (Mono does not deliver the framework's SendKeys under X11).</summary>
+    Public NotInheritable Class SendKeys
+        Public Shared Sub SendWait(ByVal strKeys As String)
+            Dim frm As FRM__CHIL = Application.OpenForms.OfType(Of FRM__CHIL).LastOrDefault(Function(f) f.ContainsFocus OrElse f Is Form.ActiveForm)
+            If frm Is Nothing Then frm = Application.OpenForms.OfType(Of FRM__CHIL).LastOrDefault
+            Dim tasto As Keys
+            If frm IsNot Nothing AndAlso strKeys.StartsWith("{") AndAlso [Enum].TryParse(strKeys.Trim("{"c, "}"c), True, tasto) Then
+                frm.RiceviTasto(tasto)
+            Else
+                System.Windows.Forms.SendKeys.SendWait(strKeys)
+            End If
         End Sub
     End Class
 
