@@ -128,21 +128,21 @@ Partial Public Class FRMEFSPES
 #End Region
 
 #Region " Testate "
-    ''' <summary>Campi del tracciato usati da ciascun quadro: guidano le colonne mostrate nelle griglie.</summary>
+    ''' <summary>Campi usati da ciascun quadro (dati del tracciato e colonne degli importi estratti): guidano le colonne mostrate nelle griglie.</summary>
     Protected Overridable Function CampiQuadro(ByVal strQuadro As String) As String
         Const strAnagrafici As String = " cognome nome datnasc comuest provest statestnasc ragsoc cittest statest indirest "
         Select Case strQuadro
             Case "FA" : Return " pariva codfis riepilogativo opattive oppassive nolleas imponibatt impostaatt ivanonespatt imponibvaratt impvaratt imponibpass impostapass ivanonesppass imponibvarpass impvarpass "
-            Case "SA" : Return " codfis opattive imponibatt nolleas "
+            Case "SA" : Return " codfis opattive imponibatt impostaatt nolleas "
             Case "BL" : Return strAnagrafici & "idiva tipopbl opattive oppassive imponibatt impostaatt ivanonespatt impserv imponibvaratt impvaratt imponibpass impostapass ivanonesppass imponibvarpass impvarpass "
-            Case "FE" : Return " pariva codfis riepilogativo autfatt ivanonesp datdoc datreg alfdoc numdoc imponibatt impostaatt nolleas "
-            Case "FR" : Return " pariva riepilogativo autfatt revcharge ivanonesp datdoc datreg imponibatt impostaatt "
-            Case "NE" : Return " pariva codfis ivanonesp datdoc datreg alfdoc numdoc imponibatt impostaatt "
-            Case "NR" : Return " pariva ivanonesp datdoc datreg imponibatt impostaatt "
-            Case "DF" : Return " codfis datreg imponibatt nolleas "
-            Case "FN" : Return strAnagrafici & "datdoc datreg alfdoc numdoc imponibatt impostaatt nolleas "
-            Case "SE" : Return strAnagrafici & "idiva datdoc datreg alfdoc numdoc imponibatt impostaatt "
-            Case "TU" : Return strAnagrafici & "datdoc datreg alfdoc numdoc imponibatt impostaatt "
+            Case "FE" : Return " pariva codfis riepilogativo autfatt ivanonesp datdoc datreg alfdoc numdoc imponibatt impostaatt ivanonespatt nolleas "
+            Case "FR" : Return " pariva riepilogativo autfatt revcharge ivanonesp datdoc datreg imponibpass impostapass ivanonesppass "
+            Case "NE" : Return " pariva codfis ivanonesp datdoc datreg alfdoc numdoc imponibvaratt impvaratt "
+            Case "NR" : Return " pariva ivanonesp datdoc datreg imponibvarpass impvarpass "
+            Case "DF" : Return " codfis datreg imponibatt impostaatt ivanonespatt nolleas "
+            Case "FN" : Return strAnagrafici & "datdoc datreg alfdoc numdoc imponibatt impostaatt ivanonespatt nolleas "
+            Case "SE" : Return strAnagrafici & "idiva datdoc datreg alfdoc numdoc imponibpass impostapass ivanonesppass "
+            Case "TU" : Return strAnagrafici & "datdoc datreg alfdoc numdoc imponibatt impostaatt ivanonespatt "
         End Select
         Return ""
     End Function
