@@ -81,7 +81,7 @@ Partial Public Class CLEEFSPES
 
                 Dim strPariva As String = NTSCStr(a("an_pariva")).Trim, strCodfis As String = NTSCStr(a("an_codfis")).Trim.ToUpper
                 Dim strId As String = IdentificativoCF(strPariva, strCodfis, nConto)
-                Dim strPicfok As String = If(oApp.CheckCfpi(2, strPariva) OrElse oApp.CheckCfpi(3, strCodfis), "S", "N")
+                Dim strPicfok As String = PicfOk(strPariva, strCodfis)
 
                 '---- Testata della controparte nel quadro
                 If Not dicTestate.ContainsKey(strQuadroMov & "|" & strId) Then

@@ -93,27 +93,11 @@ Partial Public Class CLEEFSPES
         Return "spt_quadro = " & CStrSQL(strQuadro) & " AND spt_idencf = " & CStrSQL(strIdencf)
     End Function
 
-    Private Function PicfOk(ByVal strPariva As Object, ByVal strCodfis As Object) As String
-        Return If(oApp.CheckCfpi(2, NTSCStr(strPariva)) OrElse oApp.CheckCfpi(3, NTSCStr(strCodfis)), "S", "N")
-    End Function
-
     ''' <summary>Fills the blank registry columns of a header row from the customer/supplier account; False when the account is not one.</summary>
-    Protected Function DatiAnagrafici(ByVal dtrT As DataRow, ByVal nConto As Integer) As Boolean
-        Dim dt As DataTable = Db.OpenRecordset("SELECT a.*, IFNULL(s.tb_desstat, '') AS xx_desstat FROM anagra a LEFT JOIN tabstat s ON s.tb_codstat = a.an_stato " &
-                                               "WHERE a.codditt = @p0 AND a.an_conto = @p1 AND a.an_tipo IN ('C', 'F')", Ditta, nConto)
+    Protected Function AnagraficaConto(ByVal dtrT As DataRow, ByVal nConto As Integer) As Boolean
+        Dim dt As DataTable = Db.OpenRecordset("SELECT * FROM anagra WHERE codditt = @p0 AND an_conto = @p1 AND an_tipo IN ('C', 'F')", Ditta, nConto)
         If dt.Rows.Count = 0 Then Return False
-        Dim a As DataRow = dt.Rows(0)
-        Dim strCodfis As String = NTSCStr(a("an_codfis")).Trim.ToUpper
-        Dim valori As New Dictionary(Of String, Object) From {
-            {"spt_tipoconto", a("an_tipo")}, {"spt_pariva", NTSCStr(a("an_pariva")).Trim}, {"spt_codfis", strCodfis},
-            {"spt_cognome", a("an_cognome")}, {"spt_nome", a("an_nome")}, {"spt_ragsoc", If(strCodfis.Length = 16, "", a("an_descr1"))},
-            {"spt_datnasc", a("an_datnasc")}, {"spt_comuest", a("an_comnasc")}, {"spt_provest", a("an_prvnasc")},
-            {"spt_statestnasc", If(NTSCInt(a("an_statnasc")) = 0, "", a("an_statnasc"))}, {"spt_cittest", a("an_citta")},
-            {"spt_statest", If(NTSCInt(a("an_stato")) = 0, "", a("an_stato"))}, {"spt_indirest", a("an_indir")}, {"spt_idiva", a("an_idiva")},
-            {"xx_conto", a("an_descr1")}, {"xx_desstat", a("xx_desstat")}}
-        For Each v As KeyValuePair(Of String, Object) In valori
-            If NTSCStr(dtrT(v.Key)).Trim = "" Then dtrT(v.Key) = NTSCStr(v.Value)
-        Next
+        CompilaAnagraficaTestata(dtrT, dt.Rows(0), True)
         Return True
     End Function
 
@@ -143,7 +127,7 @@ Partial Public Class CLEEFSPES
             Dim dtT As DataTable = dsShared.Tables("SPTESTATE")
             Dim bNuova As Boolean = (dtrTestata.RowState = DataRowState.Added)
             If bNuova Then
-                If Not DatiAnagrafici(dtrTestata, NTSCInt(dtrTestata("spt_conto"))) Then
+                If Not AnagraficaConto(dtrTestata, NTSCInt(dtrTestata("spt_conto"))) Then
                     oApp.MsgBoxInfo("Attenzione!" & vbCrLf & "Indicare il conto di un cliente o di un fornitore.")
                     Return False
                 End If
@@ -228,9 +212,8 @@ Partial Public Class CLEEFSPES
         Dim t As DataRow = dsShared.Tables("SPTESTATE").NewRow
         t("spt_quadro") = strInquQuadro
         t("spt_conto") = nConto
-        DatiAnagrafici(t, nConto)
+        AnagraficaConto(t, nConto)
         t("spt_idencf") = IdentificativoCF(NTSCStr(t("spt_pariva")), NTSCStr(t("spt_codfis")), nConto)
-        t("spt_picfok") = PicfOk(t("spt_pariva"), t("spt_codfis"))
         dsShared.Tables("SPTESTATE").Rows.Add(t)
     End Sub
 

@@ -191,20 +191,27 @@ Partial Public Class CLEEFSPES
     End Function
 
 
-    ''' <summary>Fills a header's registry fields from an account (a row of ANAGRA or ANASTO), with the PI/CF check and the descriptions.</summary>
-    Protected Sub CompilaAnagraficaTestata(ByVal t As DataRow, ByVal a As DataRow)
-        Dim strPariva As String = NTSCStr(a("an_pariva")).Trim, strCodfis As String = NTSCStr(a("an_codfis")).Trim.ToUpper
-        t("spt_tipoconto") = NTSCStr(a("an_tipo")) : t("spt_conto") = NTSCInt(a("an_conto")) : t("spt_pariva") = strPariva : t("spt_codfis") = strCodfis
-        t("spt_cognome") = NTSCStr(a("an_cognome")) : t("spt_nome") = NTSCStr(a("an_nome"))
-        t("spt_ragsoc") = If(strCodfis.Length = 16, "", NTSCStr(a("an_descr1")))
-        t("spt_datnasc") = NTSCStr(a("an_datnasc")) : t("spt_comuest") = NTSCStr(a("an_comnasc")) : t("spt_provest") = NTSCStr(a("an_prvnasc"))
-        t("spt_statestnasc") = If(NTSCInt(a("an_statnasc")) = 0, "", NTSCStr(a("an_statnasc")))
-        t("spt_cittest") = NTSCStr(a("an_citta")) : t("spt_indirest") = NTSCStr(a("an_indir")) : t("spt_idiva") = NTSCStr(a("an_idiva"))
-        t("spt_statest") = If(NTSCInt(a("an_stato")) = 0, "", NTSCStr(a("an_stato")))
-        t("spt_picfok") = If(oApp.CheckCfpi(2, strPariva) OrElse oApp.CheckCfpi(3, strCodfis), "S", "N")
-        t("xx_conto") = NTSCStr(a("an_descr1"))
-        t("xx_desstat") = NTSCStr(Db.ExecuteScalar("SELECT tb_desstat FROM tabstat WHERE tb_codstat = @p0", NTSCInt(a("an_stato"))))
+    ''' <summary>Fills a header's registry fields from an account (a row of ANAGRA or ANASTO), with the descriptions and the PI/CF check;
+    ''' with bSoloVuoti only the fields still blank.</summary>
+    Protected Sub CompilaAnagraficaTestata(ByVal t As DataRow, ByVal a As DataRow, Optional ByVal bSoloVuoti As Boolean = False)
+        Dim strCodfis As String = NTSCStr(a("an_codfis")).Trim.ToUpper
+        Dim valori As New Dictionary(Of String, Object) From {
+            {"spt_tipoconto", a("an_tipo")}, {"spt_conto", NTSCInt(a("an_conto"))}, {"spt_pariva", NTSCStr(a("an_pariva")).Trim}, {"spt_codfis", strCodfis},
+            {"spt_cognome", a("an_cognome")}, {"spt_nome", a("an_nome")}, {"spt_ragsoc", If(strCodfis.Length = 16, "", a("an_descr1"))},
+            {"spt_datnasc", a("an_datnasc")}, {"spt_comuest", a("an_comnasc")}, {"spt_provest", a("an_prvnasc")},
+            {"spt_statestnasc", If(NTSCInt(a("an_statnasc")) = 0, "", a("an_statnasc"))}, {"spt_cittest", a("an_citta")},
+            {"spt_statest", If(NTSCInt(a("an_stato")) = 0, "", a("an_stato"))}, {"spt_indirest", a("an_indir")}, {"spt_idiva", a("an_idiva")},
+            {"xx_conto", a("an_descr1")}, {"xx_desstat", Db.ExecuteScalar("SELECT tb_desstat FROM tabstat WHERE tb_codstat = @p0", NTSCInt(a("an_stato")))}}
+        For Each v As KeyValuePair(Of String, Object) In valori
+            If Not bSoloVuoti OrElse NTSCStr(t(v.Key)).Trim = "" OrElse NTSCStr(t(v.Key)) = "0" Then t(v.Key) = NTSCStr(v.Value)
+        Next
+        t("spt_picfok") = PicfOk(t("spt_pariva"), t("spt_codfis"))
     End Sub
+
+    ''' <summary>"S" when the VAT number or the fiscal code passes the check.</summary>
+    Protected Function PicfOk(ByVal strPariva As Object, ByVal strCodfis As Object) As String
+        Return If(oApp.CheckCfpi(2, NTSCStr(strPariva)) OrElse oApp.CheckCfpi(3, NTSCStr(strCodfis)), "S", "N")
+    End Function
 
     ''' <summary>Recomputes a header's totals and operation counts from its rows in dsShared.</summary>
     Public Sub CalcolaTotaliTestata(ByVal dtrT As DataRow)
@@ -333,16 +340,15 @@ Partial Public Class CLEEFSPES
             End With
             Dim dtT As DataTable = dsShared.Tables("SPTESTATE"), dtR As DataTable = dsShared.Tables("SPRIGHE")
             Dim nProgr As Integer = 0
-            For Each s As DataRow In Db.OpenRecordset("SELECT t.*, a.an_tipo, a.an_pariva, a.an_codfis, a.an_descr1 FROM tscaden t LEFT JOIN anagra a ON a.codditt = t.codditt AND a.an_conto = t.ts_conto " &
+            For Each s As DataRow In Db.OpenRecordset("SELECT t.ts_conto, t.ts_tipmov, t.ts_tipdoc, t.ts_datdoc, t.ts_datreg, t.ts_alfdoc, t.ts_numdoc, t.ts_imponib, t.ts_imposta, a.* FROM tscaden t LEFT JOIN anagra a ON a.codditt = t.codditt AND a.an_conto = t.ts_conto " &
                                                       "WHERE t.codditt = @p0 AND t.ts_anno = @p1 ORDER BY t.ts_numero", strDitta, nAnno).Rows
                 Dim nConto As Integer = NTSCInt(s("ts_conto"))
                 Dim strId As String = IdentificativoCF(NTSCStr(s("an_pariva")), NTSCStr(s("an_codfis")), nConto)
                 If dtT.Select("spt_idencf = " & CStrSQL(strId)).Length = 0 Then
                     Dim t As DataRow = dtT.NewRow
-                    t("spt_quadro") = "FA" : t("spt_idencf") = strId : t("spt_tipoconto") = NTSCStr(s("an_tipo")) : t("spt_conto") = nConto
-                    t("spt_pariva") = NTSCStr(s("an_pariva")) : t("spt_codfis") = NTSCStr(s("an_codfis")) : t("spt_tipopbl") = ""
-                    t("spt_picfok") = If(oApp.CheckCfpi(2, NTSCStr(s("an_pariva"))) OrElse oApp.CheckCfpi(3, NTSCStr(s("an_codfis"))), "S", "N")
-                    t("xx_conto") = NTSCStr(s("an_descr1"))
+                    t("spt_quadro") = "FA" : t("spt_idencf") = strId : t("spt_tipopbl") = ""
+                    CompilaAnagraficaTestata(t, s)
+                    t("spt_conto") = nConto
                     dtT.Rows.Add(t)
                 End If
                 nProgr += 1
