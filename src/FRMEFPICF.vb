@@ -2,6 +2,9 @@ Public Class FRMEFPICF
     Inherits FRM__CHIL
     Public oCallParams As CLE__CLDP
     Public oCleSpes As CLEEFSPES
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New()
+    End Sub
     Public Function Init(ByRef Menu As CLE__MENU, ByRef Param As CLE__CLDP, Optional ByVal Ditta As String = "", Optional ByRef SharedControls As CLE__EVNT = Nothing) As Boolean
         oMenu = Menu
         oApp = oMenu.App

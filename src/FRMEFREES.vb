@@ -12,6 +12,10 @@ Partial Public Class FRMEFREES
     Public dsRees As DataSet
 
     Public dcRees As New BindingSource
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New()
+    End Sub
     '-----------------------------------------
     '  Funzione per l'inizializzazione del
     '  modulo Figlio

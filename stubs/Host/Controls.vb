@@ -275,16 +275,7 @@ Namespace SytaVan
 
         ''' <summary>Appends an empty row to the bound list and focuses it.</summary>
         Public Sub NTSNuovo(ByVal strParam As String)
-            Dim bs As BindingSource = TryCast(GridControl.DataSource, BindingSource)
-            If bs Is Nothing OrElse Not m_insert Then Return
-            GridControl.EndEdit()
-            '---- Mono's grid fails when an item is added to an empty list under its row for appending: the row is taken away meanwhile
-            Dim bAppend As Boolean = GridControl.AllowUserToAddRows
-            GridControl.AllowUserToAddRows = False
-            Dim n As Integer = bs.IndexOf(bs.AddNew())
-            GridControl.AllowUserToAddRows = bAppend
-            Dim c As Integer = FirstVisibleColumn()
-            If c >= 0 AndAlso n >= 0 AndAlso n < GridControl.Rows.Count Then GridControl.CurrentCell = GridControl.Rows(n).Cells(c)
+            If Not m_insert OrElse Not GridControl.AggiungiRiga(FirstVisibleColumn()) Then Return
             CheckFocusedRow()
             GridControl.Focus()
         End Sub

@@ -428,7 +428,7 @@ Namespace SytaVan
         End Sub
     End Class
 
-    ''' <summary>Lookup windows: ZoomStrIn lists a table and leaves the chosen key in strIn ("" on cancel).</summary>
+    ''' <summary>Lookup windows: ZoomStrIn lists a table and leaves the chosen key in strIn (as the caller set it on cancel).</summary>
     Public Class NTSZOOM
         Public Shared strIn As String = ""
 
@@ -447,7 +447,7 @@ Namespace SytaVan
                     Return
             End Select
             Using w As New FRMZOOM(strZoom, dt)
-                strIn = If(w.ShowDialog() = DialogResult.OK, w.Scelto, "")
+                If w.ShowDialog() = DialogResult.OK Then strIn = w.Scelto
             End Using
         End Sub
     End Class

@@ -27,6 +27,7 @@ Namespace DevExpress.XtraGrid
     Public Class GridControl
         Inherits DataGridView
         Private m_view As DevExpress.XtraGrid.Views.Base.BaseView
+        Private m_aggiungendo As Boolean
         Public ReadOnly Property EmbeddedNavigator As New ControlNavigator
         Public ReadOnly Property ViewCollection As New ViewRepositoryCollection
 
@@ -67,10 +68,36 @@ Namespace DevExpress.XtraGrid
             If View IsNot Nothing Then View.CheckFocusedRow()
         End Sub
 
-        Protected Overrides Sub OnRowValidating(ByVal e As DataGridViewCellCancelEventArgs)
-            MyBase.OnRowValidating(e)
-            If View IsNot Nothing AndAlso Not View.CanLeaveRow(e.RowIndex) Then e.Cancel = True
+        ''' <summary>The row for appending holds no item of the list until a value is entered in it.</summary>
+        Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
         End Sub
+
+        ''' <summary>Editing a cell of the row for appending first makes it a new item of the list.</summary>
+        Public Overrides Function BeginEdit(ByVal selectAll As Boolean) As Boolean
+            If CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = NewRowIndex AndAlso Not CurrentCell.ReadOnly AndAlso Rows(NewRowIndex).DataBoundItem Is Nothing Then
+                If Not AggiungiRiga(CurrentCell.ColumnIndex) Then Return False
+            End If
+            Return MyBase.BeginEdit(selectAll)
+        End Function
+
+        ''' <summary>Appends an empty item to the bound list and focuses its cell in column nCol, once the focused row may be left.</summary>
+        Friend Function AggiungiRiga(ByVal nCol As Integer) As Boolean
+            Dim bs As BindingSource = TryCast(DataSource, BindingSource)
+            If bs Is Nothing OrElse (CurrentCell IsNot Nothing AndAlso View IsNot Nothing AndAlso Not View.CanLeaveRow(CurrentCell.RowIndex)) Then Return False
+            EndEdit()
+            m_aggiungendo = True
+            Try
+                '---- Mono's grid fails when an item is added to an empty list under its row for appending: the row is taken away meanwhile
+                Dim bAppend As Boolean = AllowUserToAddRows
+                AllowUserToAddRows = False
+                Dim n As Integer = bs.IndexOf(bs.AddNew())
+                AllowUserToAddRows = bAppend
+                If nCol >= 0 AndAlso n >= 0 AndAlso n < Rows.Count Then CurrentCell = Rows(n).Cells(nCol)
+            Finally
+                m_aggiungendo = False
+            End Try
+            Return True
+        End Function
 
         Protected Overrides Sub OnCellPainting(ByVal e As DataGridViewCellPaintingEventArgs)
             MyBase.OnCellPainting(e)
@@ -121,6 +148,9 @@ Namespace DevExpress.XtraGrid
 
         ''' <summary>Mono's CurrencyManager keeps its position when its list is reset to a shorter one, and then fails on the next move; the grid brings it back in range first.</summary>
         Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+            '---- An edited row is posted, through the view, before another row gets the focus: Mono raises no RowValidating
+            Dim nRiga As Integer = If(CurrentCell Is Nothing, -1, CurrentCell.RowIndex)
+            If Not m_aggiungendo AndAlso View IsNot Nothing AndAlso rowIndex >= 0 AndAlso nRiga >= 0 AndAlso nRiga <> rowIndex AndAlso nRiga < Rows.Count AndAlso Not View.CanLeaveRow(nRiga) Then Return False
             Dim bs As BindingSource = TryCast(DataSource, BindingSource)
             If bs IsNot Nothing AndAlso bs.CurrencyManager.Position >= bs.CurrencyManager.Count Then
                 GetType(CurrencyManager).GetField("listposition", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(bs.CurrencyManager, bs.CurrencyManager.Count - 1)
@@ -135,6 +165,18 @@ Namespace DevExpress.XtraGrid
 End Namespace
 
 Namespace DevExpress.XtraGrid.Columns
+    ''' <summary>A cell of a list column: it shows the description of its code and stores the code of the description chosen (Mono's cell would store the text).</summary>
+    Friend Class CellaLista
+        Inherits DataGridViewComboBoxCell
+        Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, ByVal formattedValueTypeConverter As TypeConverter, ByVal valueTypeConverter As TypeConverter) As Object
+            Dim col As GridColumn = TryCast(OwningColumn.Tag, GridColumn)
+            For Each r As DataRow In col.ComboSource.Rows
+                If SytaVan.CLN__STD.NTSCStr(r(col.ComboDisplay)) = SytaVan.CLN__STD.NTSCStr(formattedValue) Then Return r(col.ComboValue)
+            Next
+            Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
+        End Function
+    End Class
+
     Public Class OptionsColumn
         Public Property AllowEdit As Boolean = True
         Public Property AllowSort As DevExpress.Utils.DefaultBoolean
@@ -536,7 +578,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     Dim dc As DataGridViewColumn
                     Select Case col.ParamKind
                         Case "CMB"
-                            dc = New DataGridViewComboBoxColumn With {.DataSource = col.ComboSource, .DisplayMember = col.ComboDisplay, .ValueMember = col.ComboValue, .DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing}
+                            dc = New DataGridViewComboBoxColumn With {.CellTemplate = New DevExpress.XtraGrid.Columns.CellaLista, .DataSource = col.ComboSource, .DisplayMember = col.ComboDisplay, .ValueMember = col.ComboValue, .DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing}
                         Case Else
                             dc = New DataGridViewTextBoxColumn With {.MaxInputLength = If(col.MaxLength > 0, col.MaxLength, 32767)}
                             If col.FormatString <> "" Then dc.DefaultCellStyle.Format = col.FormatString
@@ -582,6 +624,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ''' <summary>Asks, through OnBeforeRowUpdate, whether an edited row may be left.</summary>
         Friend Function CanLeaveRow(ByVal rowHandle As Integer) As Boolean
             If m_syncing OrElse m_validating Then Return True
+            GridControl.EndEdit()
             Dim v As DataRowView = RowView(rowHandle)
             Dim dirty As Boolean = GridControl.IsCurrentRowDirty OrElse (v IsNot Nothing AndAlso (v.IsNew OrElse v.IsEdit OrElse v.Row.RowState = DataRowState.Modified OrElse v.Row.RowState = DataRowState.Added))
             If Not dirty Then Return True

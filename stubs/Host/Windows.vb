@@ -3,7 +3,7 @@
 ' (customer/supplier card, accounting entry, notional invoice), which shows the data it was
 ' asked to open.
 Namespace SytaVan
-    ''' <summary>Lists the rows of a table; OK (or a double click) chooses the focused row's code.</summary>
+    ''' <summary>Lists the rows of a table; OK (a double click, Return) chooses the focused row's code.</summary>
     Public Class FRMZOOM
         Inherits Form
         Public ReadOnly grLista As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, .SelectionMode = DataGridViewSelectionMode.FullRowSelect, .MultiSelect = False}
@@ -33,6 +33,15 @@ Namespace SytaVan
                 Return CLN__STD.NTSCStr(grLista.CurrentRow.Cells(0).Value)
             End Get
         End Property
+
+        ''' <summary>Return in the list chooses the focused row, as OK does.</summary>
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+            If keyData = Keys.Return AndAlso grLista.ContainsFocus Then
+                DialogResult = DialogResult.OK
+                Return True
+            End If
+            Return MyBase.ProcessCmdKey(msg, keyData)
+        End Function
 
         ''' <summary>Focuses the row with the given code.</summary>
         Public Sub Seleziona(ByVal strCodice As String)
