@@ -121,10 +121,10 @@ Partial Public Class CLEEFSPES
                 If NTSCStr(m("xx_revchiva")) = "S" OrElse NTSCStr(m("xx_revchcaus")) = "S" Then r("sp_revcharge") = "S"
                 If NTSCStr(m("xx_autfattiva")) = "S" OrElse NTSCStr(m("xx_autfattcaus")) = "S" Then r("sp_autfatt") = "S"
 
-                '---- Importi: vendite nelle colonne *att, acquisti nelle *pass
+                '---- Importi: vendite nelle colonne *att, acquisti nelle *pass (i servizi resi ai non residenti in sp_impserv)
                 Dim strLato As String = If(bAcquisto, "pass", "att")
                 Dim strImponib As String = "sp_imponib" & strLato, strImposta As String = "sp_imposta" & strLato
-                If strQuadroMov = "BL" AndAlso strFlcee = "S" Then
+                If strQuadroMov = "BL" AndAlso strFlcee = "S" AndAlso Not bAcquisto Then
                     strImponib = "sp_impserv"
                 ElseIf strTipdoc = "N" Then
                     strImponib = "sp_imponibvar" & strLato : strImposta = "sp_impvar" & strLato

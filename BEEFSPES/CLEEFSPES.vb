@@ -236,6 +236,18 @@ Partial Public Class CLEEFSPES
     ''' <summary>Writes the run in memory to the database, replacing what it held for run lIdelab.</summary>
     Public Function SalvaElaborazione() As Boolean
         Try
+            '---- Le variazioni delle note di credito aggregate (FA, SA, BL) vanno dalla parte del loro movimento (GeneraFileCheckNoteCred)
+            For Each r As DataRow In dsShared.Tables("SPRIGHE").Select("sp_tipdoc = 'N' AND sp_quadro IN ('FA', 'SA', 'BL')")
+                Dim strLato As String = If(NTSCStr(r("sp_tipmov")) = "A", "pass", "att"), strAltro As String = If(strLato = "att", "pass", "att")
+                If NTSCDec(r("sp_imponibvar" & strAltro)) = 0 AndAlso NTSCDec(r("sp_impvar" & strAltro)) = 0 Then Continue For
+                For Each c As String In {"sp_imponibvar", "sp_impvar"}
+                    r(c & strLato) = NTSCDec(r(c & strLato)) + NTSCDec(r(c & strAltro))
+                    r(c & strAltro) = 0D
+                Next
+                For Each t As DataRow In dsShared.Tables("SPTESTATE").Select("spt_quadro = " & CStrSQL(r("sp_quadro")) & " AND spt_idencf = " & CStrSQL(r("sp_idencf")))
+                    CalcolaTotaliTestata(t)
+                Next
+            Next
             Db.BeginTrans()
             Dim dtrE As DataRow = dttTestata.Rows(0)
             dtrE("codditt") = Ditta

@@ -402,12 +402,12 @@ Partial Public Class FRMEFSPES
 
 #Region " Gestione della Creazione del File "
     ''' <summary>
-    ''' Opens the export file, overwriting any existing file, in the system's default ANSI code
-    ''' page. If opening fails, the error is logged and lw1 keeps whatever it held before.
+    ''' Opens the export file, overwriting any existing file, in the single-byte ANSI code page
+    ''' 1252 on every system. If opening fails, the error is logged and lw1 keeps whatever it held before.
     ''' </summary>
     Public Overridable Sub ApriFile(ByVal strPath As String)
         Try
-            lw1 = New IO.StreamWriter(strPath, False, Encoding.Default)
+            lw1 = New IO.StreamWriter(strPath, False, Encoding.GetEncoding(1252))
         Catch ex As Exception
             Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try

@@ -687,7 +687,7 @@ Partial Public Class FRMEFSPES
                     ' The reader is closed before ApriFile reopens the same path for writing.
                     ' Numbering runs only when more than one file was produced, and never for the
                     ' cancellation file.
-                    lr1 = New System.IO.StreamReader(CLN__STD.NTSCStr(dttFiles.Rows(nIndice)("NomeFile")))
+                    lr1 = New System.IO.StreamReader(CLN__STD.NTSCStr(dttFiles.Rows(nIndice)("NomeFile")), System.Text.Encoding.GetEncoding(1252))
                     strRiga = lr1.ReadToEnd
                     lr1.Close()
                     ApriFile(CLN__STD.NTSCStr(dttFiles.Rows(nIndice)("NomeFile")))
@@ -714,7 +714,7 @@ Partial Public Class FRMEFSPES
 
                 For nIndice = 0 To dttFiles.Rows.Count - 1
 
-                    lr1 = New System.IO.StreamReader(CLN__STD.NTSCStr(dttFiles.Rows(nIndice)("NomeFile")))
+                    lr1 = New System.IO.StreamReader(CLN__STD.NTSCStr(dttFiles.Rows(nIndice)("NomeFile")), System.Text.Encoding.GetEncoding(1252))
 
                     Do
                         ' ReadLine returns Nothing at end of file, which ends the loop.

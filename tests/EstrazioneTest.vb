@@ -22,6 +22,9 @@ Public Class EstrazioneTest
     <Test>
     Public Sub NuovoFormatoAConTurismo()
         Using amb As New Ambiente
+            '**** altri due acquisti dal fornitore non residente 2004: servizi a un codice non imponibile e merce
+            amb.Db.Execute("INSERT INTO moviva (codditt, mi_datreg, mi_numreg, mi_riga, mi_tregiva, mi_imponib, mi_imposta, mi_datdoc, mi_numdoc, mi_codiva, mi_contocf, mi_flcee, mi_causale) VALUES " &
+                           "('DEMO', '2012-11-05', 19, 1, 'A', 400, 0, '2012-11-05', 121, 41, 2004, 'S', 3), ('DEMO', '2012-11-06', 20, 1, 'A', 500, 105, '2012-11-06', 122, 21, 2004, 'M', 3)")
             Dim frm As FRMEFSPES = amb.Nuovo(Sub(n)
                                                    n.ckSpesometro.Checked = True
                                                    n.ckTurismo.Checked = True
@@ -45,8 +48,10 @@ Public Class EstrazioneTest
             Assert.That(Sezione(frm, "SPTESTATE", "SA"), [Is].EqualTo({"RSSMRA80A01H501U imponibatt=1200 impostaatt=252 opattive=1 picfok=S"}))
             ' black-list (2003) and San Marino purchases (2002) stay out; the sale to San Marino (1006) is in
             Assert.That(Sezione(frm, "SPTESTATE", "BL"), [Is].EqualTo({"C1003 tipopbl=B ivanonespatt=4000 opattive=1", "C1006 tipopbl=B ivanonespatt=800 opattive=1",
-                                                                     "C2004 tipopbl=C impserv=3000 impostapass=630 oppassive=1"}))
-            Assert.That(Sezione(frm, "SPRIGHE", "BL")(2), [Is].EqualTo("C2004 tipmov=A tipdoc=F numregpn=15 revcharge=S autfatt=S tipopbl=C impserv=3000 impostapass=630"))
+                                                                     "C2004 tipopbl=C imponibpass=3500 impostapass=735 ivanonesppass=400 oppassive=3"}))
+            ' the purchases of services from a non-resident on the passive side, as any other purchase
+            Assert.That(Sezione(frm, "SPRIGHE", "BL").Skip(2), [Is].EqualTo({"C2004 tipmov=A tipdoc=F numregpn=15 revcharge=S autfatt=S tipopbl=C imponibpass=3000 impostapass=630",
+                "C2004 tipmov=A tipdoc=F numregpn=19 ivanonesp=S tipopbl=C ivanonesppass=400", "C2004 tipmov=A tipdoc=F numregpn=20 tipopbl=B imponibpass=500 impostapass=105"}))
             Assert.That(Sezione(frm, "SPTESTATE", "TU"), [Is].EqualTo({"SMTJHN75C12Z404X imponibatt=2500 impostaatt=525 opattive=1 picfok=S"}))
             Dim t As DataRow = ces.dsShared.Tables("SPTESTATE").Select("spt_quadro = 'TU'")(0)
             Assert.That({t("spt_cognome"), t("spt_nome"), t("spt_ragsoc"), t("spt_statest"), t("xx_desstat"), t("xx_conto")}, [Is].EqualTo({"SMITH", "JOHN", "", "69", "USA", "SMITH JOHN"}))
@@ -119,7 +124,7 @@ Public Class EstrazioneTest
                                                    End Sub, True, DialogResult.Yes, DialogResult.No)
                 Assert.That(frm.oCleSpes.nNuspMeseBL, [Is].EqualTo(q.Mese))
                 Assert.That(Quadri(frm), [Is].EqualTo("BL"))
-                Assert.That(Sezione(frm, "SPRIGHE", "BL"), [Is].EqualTo({"C2003 tipmov=A tipdoc=F numregpn=" & q.Reg & " tipopbl=A impserv=" & If(q.Mese = 13, "600 impostapass=126", "900 impostapass=189")}))
+                Assert.That(Sezione(frm, "SPRIGHE", "BL"), [Is].EqualTo({"C2003 tipmov=A tipdoc=F numregpn=" & q.Reg & " tipopbl=A imponibpass=" & If(q.Mese = 13, "600 impostapass=126", "900 impostapass=189")}))
             End Using
         Next
         Using amb As New Ambiente

@@ -27,11 +27,11 @@ Public Class FileTest
         Return strCodice & If(bDestra, strValore.PadLeft(16), strValore.PadRight(16))
     End Function
 
-    ''' <summary>The lines of a file, each checked: CR LF, 1898 characters, "A" last.</summary>
+    ''' <summary>The lines of a file read in its code page 1252, each checked: CR LF, 1898 bytes, "A" last.</summary>
     Private Shared Function Righe(ByVal strFile As String) As String()
-        Dim s As String = File.ReadAllText(strFile)
+        Dim s As String = System.Text.Encoding.GetEncoding(1252).GetString(File.ReadAllBytes(strFile))
         Assert.That(s.EndsWith(vbCrLf) And s.Split(ChrW(10)).Length = s.Split({vbCrLf}, StringSplitOptions.None).Length, [Is].True)
-        Dim r As String() = File.ReadAllLines(strFile)
+        Dim r As String() = s.Remove(s.Length - 2).Split({vbCrLf}, StringSplitOptions.None)
         Assert.That(r.All(Function(l) l.Length = 1898 And l.EndsWith("A")), [Is].True)
         Return r
     End Function
@@ -127,6 +127,8 @@ Public Class FileTest
             '**** chiave rivenditore con la partita iva della ditta
             amb.Menu.App.ActKey.strPartitaIva = "01234567897"
             ElaborazioneB(amb)
+            '**** una lettera che ConvCaratteriSpeciali lascia: un byte, come le altre
+            amb.Db.Execute("UPDATE sptestate SET spt_cognome = 'MÜLLER' WHERE spt_quadro = 'TU'")
             amb.Menu.SaveSettingBus("BSEFSPES", "OPZIONI", ".", "NumeroRighePerFile", "5", " ", "NS.", "SSS", "...")
             amb.Apri()
             Genera(amb, Sub(d) d.ckStampaQuadri.Checked = True)
@@ -148,7 +150,7 @@ Public Class FileTest
             Record(r(1)(3), "E", 1, El("TA004001", "2", True))
             RecordZ(r(1)(4), 0, 1, 1)
             Record(r(2)(2), "D", 1, El("FR001001", "00000020214") & El("FR001003", "02052015", True) & El("FR001004", "04052015", True) & El("FR001008", "4000", True) & El("FR001009", "880", True))
-            Record(r(3)(2), "D", 1, El("TU001001", "ROSSI") & El("TU001002", "MARIO") & El("TU001003", "01011980", True) & El("TU001004", "ROMA") & El("TU001005", "RM") &
+            Record(r(3)(2), "D", 1, El("TU001001", "MÜLLER") & El("TU001002", "MARIO") & El("TU001003", "01011980", True) & El("TU001004", "ROMA") & El("TU001005", "RM") &
                    El("TU001009", "01072015", True) & El("TU001010", "01072015", True) & El("TU001011", "5") & El("TU001012", "1500", True) & El("TU001013", "330", True))
             Record(r(3)(3), "E", 1, El("TA011001", "1", True))
             Assert.That(CLE__APP.MessaggiTest.Last, Does.Contain("DEMO_1_2015_4.spe").And.Contain("terminata"))
@@ -259,6 +261,28 @@ Public Class FileTest
             Assert.That(File.ReadAllText(Path.Combine(amb.Cartella, "Spesometro_DEMO_1_PreScritturaFile.log")), Does.Contain("Quadro FR - Conto C/F 00000020214: manca partita IVA"))
             Assert.That(prova("UPDATE sptestate SET spt_pariva = '1'; UPDATE sprighe SET sp_impvarpass = 10 WHERE sp_progr = 2"), Does.Contain("note di accredito"))
             Assert.That(amb.Finestre.Contains("FRMEFDATI"), [Is].False)
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub NoteDiAccreditoCorretteRisalvando()
+        Using amb As New Ambiente
+            amb.Menu.App.ActKey.bRive = "N"
+            ElaborazioneB(amb)
+            '**** la nota di credito di vendita (BL) con la variazione d'imposta fra le passive
+            amb.Db.Execute("UPDATE sprighe SET sp_impvarpass = 10 WHERE sp_progr = 2")
+            amb.Apri()
+            amb.Azioni("FRMEFAPSP") = Sub(f)
+                                          CType(f, FRMEFAPSP).edIdelab.Text = "1"
+                                          CType(f, FRMEFAPSP).cmdOk.PerformClick()
+                                      End Sub
+            amb.Form.tlbApri.PerformClick()
+            amb.Form.tlbSalva.PerformClick()
+            Dim dt As DataTable = amb.Db.OpenRecordset("SELECT sp_impvaratt, sp_impvarpass, spt_impvaratt, spt_impvarpass FROM sprighe JOIN sptestate ON spt_idelab = sp_idelab AND spt_quadro = sp_quadro AND spt_idencf = sp_idencf WHERE sp_idelab = 1 AND sp_progr = 2")
+            Assert.That(dt.Rows(0).ItemArray.Select(Function(v) NTSCDec(v)), [Is].EqualTo({10D, 0D, 10D, 0D}))
+            Genera(amb, Sub(d)
+                        End Sub)
+            Assert.That(Righe(Path.Combine(amb.Cartella, "DEMO_1_2015_1.spe"))(2), Does.Contain(El("BL005001", "500", True) & El("BL005002", "10", True) & Space(8)))
         End Using
     End Sub
 
