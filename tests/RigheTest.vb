@@ -26,6 +26,15 @@ Public Class RigheTest
         gr.Focus()
     End Sub
 
+    ''' <summary>A key pressed on a grid, as the grid receives it from the keyboard.</summary>
+    Private Shared Sub Tasto(ByVal gr As NTSGrid, ByVal k As Keys)
+        GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(gr, {New KeyEventArgs(k)})
+    End Sub
+
+    Private Shared Function Conta(ByVal amb As Ambiente, ByVal strSql As String) As Decimal
+        Return NTSCDec(amb.Db.ExecuteScalar(strSql))
+    End Function
+
     Private Shared Function Testata(ByVal frm As FRMEFSPES, ByVal strIdencf As String) As DataRow
         Return frm.oCleSpes.dsShared.Tables("SPTESTATE").Select("spt_idencf = '" & strIdencf & "'")(0)
     End Function
@@ -161,6 +170,53 @@ Public Class RigheTest
             Assert.That(frm.fmSA.Visible Or frm.fmSA.Top >= 0 Or Not frm.opFA.Checked, [Is].False)
             Assert.That(frm.oCleSpes.dsShared.Tables("SPTESTATE").Select("spt_quadro = 'SA'"), [Is].Empty)
             Assert.That(frm.oCleSpes.dttTestata.Rows(0)("spt_quadrosa"), [Is].EqualTo("N"))
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub UnaRigaModificataELasciataColTastoGiuRestaDopoSalva()
+        Using amb As New Ambiente
+            Dim frm As FRMEFSPES = ApriRun1(amb)
+            frm.grRighe.Focus()
+            frm.grvRighe.FocusedColumn = frm.sp_imponibatt
+            frm.grRighe.BeginEdit(True)
+            frm.grRighe.EditingControl.Text = "7000"
+            Tasto(frm.grRighe, Keys.Down)
+            Assert.That(frm.dsTestate.Tables("SPTESTATE").Rows(0)("spt_imponibatt"), [Is].EqualTo(7000D))
+            frm.tlbSalva.PerformClick()
+            Assert.That({Conta(amb, "SELECT sp_imponibatt FROM sprighe WHERE sp_progr = 1"), Conta(amb, "SELECT spt_imponibatt FROM sptestate WHERE spt_conto = 1001"), Conta(amb, "SELECT COUNT(*) FROM sprighe")}, [Is].EqualTo({7000D, 7000D, 2D}))
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub LaRigaPerAccodareLasciataVuotaNonSiSalva()
+        Using amb As New Ambiente
+            Dim frm As FRMEFSPES = ApriRun1(amb)
+            frm.grRighe.Focus()
+            Cella(frm.grvRighe, frm.xx_sel, "S")
+            CLE__APP.RisposteTest.Enqueue(DialogResult.Yes)
+            frm.tlbRecordCancella.PerformClick()
+            Assert.That(frm.grvRighe.NTSGetCurrentDataRow, [Is].Null)
+            frm.grTestate.Focus()
+            Tasto(frm.grTestate, Keys.Down)
+            Tasto(frm.grTestate, Keys.Down)
+            frm.tlbSalva.PerformClick()
+            Assert.That({Conta(amb, "SELECT COUNT(*) FROM sprighe"), Conta(amb, "SELECT COUNT(*) FROM sptestate")}, [Is].EqualTo({1D, 2D}))
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub LaRicercaTrovaLaTestataDalCodiceFiscale()
+        Using amb As New Ambiente
+            Dim frm As FRMEFSPES = ApriRun1(amb)
+            '**** the controls of the window that the user sees first
+            amb.Azioni("FRMEFPICF") = Sub(f)
+                                          CType(f.Controls.Find("opCF", True)(0), NTSRadioButton).Checked = True
+                                          f.Controls.Find("edText", True)(0).Text = "0020214"
+                                          CType(f.Controls.Find("cmdOk", True)(0), NTSButton).PerformClick()
+                                      End Sub
+            frm.tlbTrovaPICF.PerformClick()
+            Assert.That({frm.dcTestate.Position, frm.oCleSpes.nPiCfTipoRicerca}, [Is].EqualTo({1, 1}))
         End Using
     End Sub
 

@@ -61,7 +61,8 @@ Public Class AnagraficheEEscluseTest
             Dim escluse As String() = Nothing
             amb.Azioni("FRMEFREES") = Sub(f)
                                           Dim r As FRMEFREES = CType(f, FRMEFREES)
-                                          escluse = r.dsRees.Tables("moviva").Rows.Cast(Of DataRow).Select(Function(m) NTSCStr(m("mi_numreg"))).ToArray
+                                          Dim gr As NTSGrid = CType(r.Controls.Find("grRees", True)(0), NTSGrid)
+                                          escluse = gr.Rows.Cast(Of DataGridViewRow).Where(Function(g) Not g.IsNewRow).Select(Function(g) NTSCStr(g.Cells("mi_numreg").Value)).ToArray
                                           r.tlbApriPN.PerformClick()
                                       End Sub
             frm.tlbRegistrazioniEscluse.PerformClick()

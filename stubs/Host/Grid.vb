@@ -150,13 +150,21 @@ Namespace DevExpress.XtraGrid
         Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
             '---- An edited row is posted, through the view, before another row gets the focus: Mono raises no RowValidating
             Dim nRiga As Integer = If(CurrentCell Is Nothing, -1, CurrentCell.RowIndex)
-            If Not m_aggiungendo AndAlso View IsNot Nothing AndAlso rowIndex >= 0 AndAlso nRiga >= 0 AndAlso nRiga <> rowIndex AndAlso nRiga < Rows.Count AndAlso Not View.CanLeaveRow(nRiga) Then Return False
+            If Not m_aggiungendo AndAlso View IsNot Nothing AndAlso rowIndex >= 0 AndAlso nRiga >= 0 AndAlso nRiga <> rowIndex AndAlso nRiga < Rows.Count Then
+                If Not View.CanLeaveRow(nRiga) OrElse rowIndex >= Rows.Count OrElse columnIndex >= Columns.Count Then Return False
+            End If
             Dim bs As BindingSource = TryCast(DataSource, BindingSource)
             If bs IsNot Nothing AndAlso bs.CurrencyManager.Position >= bs.CurrencyManager.Count Then
                 GetType(CurrencyManager).GetField("listposition", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(bs.CurrencyManager, bs.CurrencyManager.Count - 1)
             End If
             Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
         End Function
+
+        ''' <summary>Scrolls the columns to an offset as the scroll bar does: Mono's HorizontalScrollingOffset only records the value.</summary>
+        Friend Sub Scorri(ByVal nOffset As Integer)
+            HorizontalScrollBar.Value = Math.Max(HorizontalScrollBar.Minimum, Math.Min(nOffset, HorizontalScrollBar.Maximum))
+            GetType(DataGridView).GetMethod("OnHScrollBarScroll", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Me, New Object() {HorizontalScrollBar, New ScrollEventArgs(ScrollEventType.ThumbPosition, HorizontalScrollBar.Value)})
+        End Sub
 
         Protected Overrides Sub OnDataError(ByVal displayErrorDialogIfNoHandler As Boolean, ByVal e As DataGridViewDataErrorEventArgs)
             e.ThrowException = False
@@ -521,7 +529,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Return If(GridControl Is Nothing, 0, GridControl.HorizontalScrollingOffset)
             End Get
             Set(ByVal value As Integer)
-                If GridControl IsNot Nothing Then GridControl.HorizontalScrollingOffset = Math.Max(0, value)
+                If GridControl IsNot Nothing Then GridControl.Scorri(Math.Max(0, value))
             End Set
         End Property
 
@@ -548,10 +556,10 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Friend Overrides Sub ColumnChanged(ByVal col As DevExpress.XtraGrid.Columns.GridColumn, ByVal bLayout As Boolean)
             If InitCount > 0 OrElse GridControl Is Nothing Then Return
-            If bLayout OrElse Not GridControl.Columns.Contains(col.Name) Then
-                SyncColumns()
-            Else
+            If Not bLayout AndAlso GridControl.Columns.Contains(col.Name) Then
                 ApplyColumn(GridControl.Columns(col.Name), col)
+            ElseIf bLayout OrElse col.Visible Then
+                SyncColumns()
             End If
         End Sub
 
@@ -573,6 +581,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 Dim focused As DevExpress.XtraGrid.Columns.GridColumn = FocusedColumn
                 Dim shown = ColonneInOrdine()
                 g.AllowUserToAddRows = AllowInsert AndAlso AllowUpdate
+                g.Scorri(0)
                 g.Columns.Clear()
                 For Each col In shown
                     Dim dc As DataGridViewColumn
@@ -610,6 +619,9 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Friend Sub CheckFocusedRow()
             If m_syncing OrElse GridControl Is Nothing Then Return
             Dim h As Integer = FocusedRowHandle
+            '---- no focused cell while the list still has items: Mono's grid is rebuilding its rows, and focuses the same item again after
+            Dim bs As BindingSource = TryCast(GridControl.DataSource, BindingSource)
+            If h < 0 AndAlso bs IsNot Nothing AndAlso bs.Count > 0 Then Return
             Dim item As Object = If(h >= 0 AndAlso h < GridControl.Rows.Count, GridControl.Rows(h).DataBoundItem, Nothing)
             If h = m_lastHandle AndAlso item Is m_lastRow Then Return
             Dim prev As Integer = m_lastHandle
