@@ -36,7 +36,7 @@ Public Class AvvioTest
             amb.Menu.App.ActKey.bRive = "N"
             amb.Apri()
             Assert.That(amb.Finestre, [Is].Empty)
-            Assert.That(CLE__APP.MessaggiTest(0), Does.Contain("anni |2011|"))
+            Assert.That(CLE__APP.MessaggiTest(0), Does.Contain("anni 2011"))
             Dim dt As DataTable = amb.Db.OpenRecordset("SELECT * FROM spelab WHERE codditt = 'DEMO'")
             Assert.That(dt.Rows.Count, [Is].EqualTo(1))
             Assert.That(NTSCInt(dt.Rows(0)("spt_anno")), [Is].EqualTo(2011))

@@ -254,7 +254,7 @@ Public Class FileTest
                             amb.Form.tlbGeneraFile.PerformClick()
                             Return CLE__APP.MessaggiTest.Last
                         End Function
-            Assert.That(prova("UPDATE sptestate SET spt_idiva = '' WHERE spt_quadro = 'BL'"), Does.Contain("|BL - Operazioni con paesi Black-List").And.Contain("|FR12345678901|"))
+            Assert.That(prova("UPDATE sptestate SET spt_idiva = '' WHERE spt_quadro = 'BL'"), Does.Contain("'BL - Operazioni con paesi Black-List").And.Contain("'FR12345678901'"))
             Assert.That(prova("UPDATE sptestate SET spt_idiva = 'FR1' WHERE spt_quadro = 'BL'; UPDATE sptestate SET spt_pariva = '' WHERE spt_quadro = 'FR'"), Does.Contain("dati incongruenti"))
             Assert.That(File.ReadAllText(Path.Combine(amb.Cartella, "Spesometro_DEMO_1_PreScritturaFile.log")), Does.Contain("Quadro FR - Conto C/F 00000020214: manca partita IVA"))
             Assert.That(prova("UPDATE sptestate SET spt_pariva = '1'; UPDATE sprighe SET sp_impvarpass = 10 WHERE sp_progr = 2"), Does.Contain("note di accredito"))

@@ -59,8 +59,9 @@ Namespace SytaVan
         Public Db As Object
         Public ActKey As New ActKeyInfo
 
+        ''' <summary>The text, with the bars that mark its values for translation taken out.</summary>
         Public Function Tr(ByVal frm As Object, ByVal lId As Long, ByVal strText As String) As String
-            Return strText
+            Return strText.Replace("|", "")
         End Function
 
         ''' <summary>Shows a message box, or in a test takes the next queued answer (else the default button).</summary>
