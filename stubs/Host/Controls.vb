@@ -116,7 +116,8 @@ Namespace SytaVan
             SetParam(10, bAllowEmpty)
         End Sub
         Protected Overrides Sub OnValidating(ByVal e As CancelEventArgs)
-            If Text.Trim <> "" AndAlso IsDate(Text) Then Text = CDate(Text).ToShortDateString
+            If Text.Trim <> "" AndAlso Not IsDate(Text) Then Text = If(IsDate(OldEditValue), CStr(OldEditValue), "")
+            If Text.Trim <> "" Then Text = CDate(Text).ToShortDateString
             MyBase.OnValidating(e)
         End Sub
     End Class
