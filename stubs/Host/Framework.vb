@@ -331,12 +331,11 @@ Namespace SytaVan
                 e.Handled = True
                 Return
             End If
-            If e.KeyCode = Keys.Enter AndAlso e.Modifiers = Keys.None AndAlso m_enterComeTab AndAlso Not TypeOf ActiveControl Is Button AndAlso Not TypeOf ActiveControl Is DataGridView Then
+            MyBase.OnKeyDown(e)
+            If Not e.Handled AndAlso e.KeyCode = Keys.Enter AndAlso e.Modifiers = Keys.None AndAlso m_enterComeTab AndAlso Not TypeOf ActiveControl Is Button AndAlso Not TypeOf ActiveControl Is DataGridView Then
                 SelectNextControl(ActiveControl, True, True, True, True)
                 e.Handled = True
-                Return
             End If
-            MyBase.OnKeyDown(e)
         End Sub
 
         Public Sub NTSDisableEnterComeTab()
