@@ -595,7 +595,7 @@ Namespace DevExpress.XtraBars
     ''' <summary>Builds a tool strip per bar in the first dock control and routes the items' shortcut keys.</summary>
     Public Class BarManager
         Inherits Component
-        Implements ISupportInitialize
+        Implements ISupportInitialize, IMessageFilter
         Private m_form As Control
         Public Property AllowCustomization As Boolean
         Public Property MaxItemId As Integer
@@ -610,22 +610,32 @@ Namespace DevExpress.XtraBars
             Set(ByVal value As Control)
                 m_form = value
                 If TypeOf value Is Form Then
-                    CType(value, Form).KeyPreview = True
-                    AddHandler value.KeyDown, AddressOf Form_KeyDown
+                    Application.AddMessageFilter(Me)
+                    AddHandler value.Disposed, Sub() Application.RemoveMessageFilter(Me)
                 End If
             End Set
         End Property
 
-        Private Sub Form_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+        ''' <summary>The form a key goes to: that of the control that gets it. Mono under X11 hands a key to no control
+        ''' once a dialog has closed: it goes to the active form, else to the last form shown that takes input.</summary>
+        Friend Shared Function FormDelTasto(ByVal hWnd As IntPtr) As Form
+            Dim c As Control = Control.FromChildHandle(hWnd)
+            If c IsNot Nothing Then Return c.FindForm()
+            Return If(System.Windows.Forms.Form.ActiveForm, Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Enabled))
+        End Function
+
+        ''' <summary>A shortcut key pressed in the form clicks its item, whichever control has the focus (or none, or a grid's cell editor); the key goes no further.</summary>
+        Private Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+            If (m.Msg <> &H100 AndAlso m.Msg <> &H104) OrElse FormDelTasto(m.HWnd) IsNot m_form Then Return False
+            Dim tasto As Keys = CType(m.WParam.ToInt32, Keys) Or Control.ModifierKeys
             For Each it As BarItem In Items
-                If it.ItemShortcut IsNot Nothing AndAlso it.ItemShortcut.Key = e.KeyData AndAlso it.Enabled AndAlso it.Visible Then
-                    e.Handled = True
-                    e.SuppressKeyPress = True
+                If it.ItemShortcut IsNot Nothing AndAlso it.ItemShortcut.Key = tasto AndAlso it.Enabled AndAlso it.Visible Then
                     it.PerformClick()
-                    Exit For
+                    Return True
                 End If
             Next
-        End Sub
+            Return False
+        End Function
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub

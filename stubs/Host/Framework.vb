@@ -275,6 +275,7 @@ Namespace SytaVan
     ''' <summary>Base form of the host's child programs.</summary>
     Public Class FRM__CHIL
         Inherits DevExpress.XtraEditors.XtraForm
+        Implements IMessageFilter
         ''' <summary>A test's hook, run on every modal window of the host once it is shown.</summary>
         Public Shared OnModaleTest As Action(Of Form)
 
@@ -296,6 +297,8 @@ Namespace SytaVan
         Public Sub New()
             KeyPreview = True
             StartPosition = FormStartPosition.CenterScreen
+            Application.AddMessageFilter(Me)
+            AddHandler Disposed, Sub() Application.RemoveMessageFilter(Me)
         End Sub
 
         Protected Overrides Sub OnActivated(ByVal e As EventArgs)
@@ -337,6 +340,18 @@ Namespace SytaVan
                 e.Handled = True
             End If
         End Sub
+
+        ''' <summary>F1 reaches the form that has the keys whichever control has the focus. A key that Mono hands to no control
+        ''' (so it does once a dialog has closed) gives the focus back to the form's active control and reaches the form as if pressed on it.</summary>
+        Private Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+            If m.Msg <> &H100 AndAlso m.Msg <> &H104 Then Return False
+            Dim c As Control = Control.FromChildHandle(m.HWnd)
+            Dim e As New KeyEventArgs(CType(m.WParam.ToInt32, Keys) Or ModifierKeys)
+            If (c IsNot Nothing AndAlso e.KeyData <> Keys.F1) OrElse DevExpress.XtraBars.BarManager.FormDelTasto(m.HWnd) IsNot Me Then Return False
+            If c Is Nothing AndAlso ActiveControl IsNot Nothing Then ActiveControl.Focus()
+            OnKeyDown(e)
+            Return e.Handled
+        End Function
 
         Public Sub NTSDisableEnterComeTab()
             m_enterComeTab = False

@@ -56,6 +56,13 @@ Namespace DevExpress.XtraGrid
             End Get
         End Property
 
+        ''' <summary>The grid counts as focused while its cell editor has the focus.</summary>
+        Public Overrides ReadOnly Property Focused As Boolean
+            Get
+                Return MyBase.Focused OrElse (EditingControl IsNot Nothing AndAlso EditingControl.Focused)
+            End Get
+        End Property
+
         Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
             If View IsNot Nothing Then View.SyncColumns()
             MyBase.OnDataSourceChanged(e)
