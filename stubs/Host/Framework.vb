@@ -342,12 +342,10 @@ Namespace SytaVan
         End Sub
 
         ''' <summary>F1 reaches the form that has the keys whichever control has the focus. A key that Mono hands to no control
-        ''' (so it does once a dialog has closed) gives the focus back to the form's active control and reaches the form as if pressed on it;
-        ''' a click in the form while nothing in it has the focus gives it back too, before the click goes on.</summary>
+        ''' (so it does once a dialog has closed) gives the focus back to the form's active control and reaches the form as if pressed on it.</summary>
         Private Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
-            Dim c As Control = Control.FromChildHandle(m.HWnd)
-            If m.Msg = &H201 AndAlso c IsNot Nothing AndAlso c.FindForm() Is Me AndAlso Not ContainsFocus AndAlso ActiveControl IsNot Nothing Then ActiveControl.Focus()
             If m.Msg <> &H100 AndAlso m.Msg <> &H104 Then Return False
+            Dim c As Control = Control.FromChildHandle(m.HWnd)
             Dim e As New KeyEventArgs(CType(m.WParam.ToInt32, Keys) Or ModifierKeys)
             If (c IsNot Nothing AndAlso e.KeyData <> Keys.F1) OrElse DevExpress.XtraBars.BarManager.FormDelTasto(m.HWnd) IsNot Me Then Return False
             If c Is Nothing AndAlso ActiveControl IsNot Nothing Then ActiveControl.Focus()
