@@ -312,6 +312,14 @@ Namespace SytaVan
             If Modal Then ApplicaHookTest(Me)
         End Sub
 
+        ''' <summary>Mono gives the focus back to no control once a dialog over the form has closed: the form's active control (or the form) takes it again.</summary>
+        Protected Overrides Sub OnEnabledChanged(ByVal e As EventArgs)
+            MyBase.OnEnabledChanged(e)
+            If Enabled AndAlso IsHandleCreated Then BeginInvoke(New MethodInvoker(Sub()
+                                                                                     If Enabled AndAlso Not ContainsFocus Then If ActiveControl IsNot Nothing Then ActiveControl.Focus() Else Focus()
+                                                                                 End Sub))
+        End Sub
+
         Private Sub RaiseActivatedFirst()
             If m_activated Then Return
             m_activated = True
