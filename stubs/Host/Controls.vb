@@ -318,7 +318,6 @@ Namespace SytaVan
         End Sub
 
         Protected Overrides Sub OnBeforeRowUpdate(ByVal e As RowAllowEventArgs)
-            GridControl.EndEdit()
             RaiseEvent NTSBeforeRowUpdate(Me, e)
         End Sub
     End Class
