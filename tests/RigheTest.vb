@@ -145,20 +145,26 @@ Public Class RigheTest
         End Using
     End Sub
 
+    ''' <summary>Inserisci quadro on run 1, choosing section SA and account 1002.</summary>
+    Private Shared Function InserisciQuadroSA(ByVal amb As Ambiente) As FRMEFSPES
+        amb.Menu.ModuliExt = EnumModuliExt.SP
+        Dim frm As FRMEFSPES = ApriRun1(amb)
+        amb.Azioni("FRMEFINQU") = Sub(f)
+                                      CType(f, FRMEFINQU).cbQuadro.SelectedValue = "SA"
+                                      CType(f, FRMEFINQU).cmdOk.PerformClick()
+                                  End Sub
+        amb.Azioni("FRMZOOM") = Sub(f)
+                                    CType(f, FRMZOOM).Seleziona("1002")
+                                    CType(f, FRMZOOM).cmdOk.PerformClick()
+                                End Sub
+        frm.tlbInsQuadro.PerformClick()
+        Return frm
+    End Function
+
     <Test>
     Public Sub InserisciQuadroConIlContoSceltoEdEliminaQuadro()
         Using amb As New Ambiente
-            amb.Menu.ModuliExt = EnumModuliExt.SP
-            Dim frm As FRMEFSPES = ApriRun1(amb)
-            amb.Azioni("FRMEFINQU") = Sub(f)
-                                          CType(f, FRMEFINQU).cbQuadro.SelectedValue = "SA"
-                                          CType(f, FRMEFINQU).cmdOk.PerformClick()
-                                      End Sub
-            amb.Azioni("FRMZOOM") = Sub(f)
-                                        CType(f, FRMZOOM).Seleziona("1002")
-                                        CType(f, FRMZOOM).cmdOk.PerformClick()
-                                    End Sub
-            frm.tlbInsQuadro.PerformClick()
+            Dim frm As FRMEFSPES = InserisciQuadroSA(amb)
             Assert.That(frm.opSA.Checked And frm.fmSA.Visible And frm.fmSA.Top >= 0 And Not frm.opFA.Checked, [Is].True)
             Dim t As DataRow = frm.dsTestate.Tables("SPTESTATE").Rows(0)
             Assert.That({t("spt_quadro"), t("spt_conto"), t("spt_idencf"), t("spt_cognome"), t("spt_picfok")}, [Is].EqualTo({"SA", 1002, "RSSMRA80A01H501U", "ROSSI", "S"}))
@@ -170,6 +176,31 @@ Public Class RigheTest
             Assert.That(frm.fmSA.Visible Or frm.fmSA.Top >= 0 Or Not frm.opFA.Checked, [Is].False)
             Assert.That(frm.oCleSpes.dsShared.Tables("SPTESTATE").Select("spt_quadro = 'SA'"), [Is].Empty)
             Assert.That(frm.oCleSpes.dttTestata.Rows(0)("spt_quadrosa"), [Is].EqualTo("N"))
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub IlQuadroInseritoESalvatoHaLaTestataESenzaValoriNessunaRiga()
+        Using amb As New Ambiente
+            Dim frm As FRMEFSPES = InserisciQuadroSA(amb)
+            Tasto(frm.grRighe, Keys.F2)
+            frm.tlbSalva.PerformClick()
+            Assert.That({Conta(amb, "SELECT COUNT(*) FROM sptestate WHERE spt_quadro = 'SA'"), Conta(amb, "SELECT COUNT(*) FROM sprighe WHERE sp_quadro = 'SA'")}, [Is].EqualTo({1D, 0D}))
+        End Using
+    End Sub
+
+    <Test>
+    Public Sub LaRigaPerAccodareSceltaDallaPrimaRigaHaIlFuocoENonLUltimaRiga()
+        Using amb As New Ambiente
+            Dim frm As FRMEFSPES = ApriRun1(amb)
+            frm.grRighe.Focus()
+            frm.tlbRecordNuovo.PerformClick()
+            Cella(frm.grvRighe, frm.sp_tipmov, "V")
+            frm.tlbRecordSalva.PerformClick()
+            frm.grRighe.CurrentCell = frm.grRighe.Rows(0).Cells("sp_tipmov")
+            frm.grRighe.CurrentCell = frm.grRighe.Rows(frm.grRighe.NewRowIndex).Cells("sp_tipmov")
+            Assert.That({frm.grRighe.Rows.Count, frm.grRighe.CurrentCell.RowIndex}, [Is].EqualTo({3, 2}))
+            Assert.That(frm.grvRighe.NTSGetCurrentDataRow, [Is].Null)
         End Using
     End Sub
 

@@ -303,7 +303,7 @@ Namespace SytaVan
 
         ''' <summary>Commits the focused row's pending edit: Yes when it was changed (and, with bAsk, confirmed).</summary>
         Public Function NTSSalvaRigaCorrente(ByVal dcBinding As BindingSource, ByVal bRecordIsChanged As Boolean, ByVal bAsk As Boolean) As DialogResult
-            If Not bRecordIsChanged Then Return DialogResult.None
+            If Not bRecordIsChanged OrElse GridControl.ScartaRigaVuota() Then Return DialogResult.None
             If bAsk AndAlso m_menu IsNot Nothing Then
                 Dim r As DialogResult = m_menu.App.MsgBoxInfoYesNoCancel_DefYes("Salvare le modifiche della riga corrente?")
                 If r <> DialogResult.Yes Then Return r

@@ -28,6 +28,8 @@ Namespace DevExpress.XtraGrid
         Inherits DataGridView
         Private m_view As DevExpress.XtraGrid.Views.Base.BaseView
         Private m_aggiungendo As Boolean
+        Private m_vuota As DataRowView
+        Private m_valori As Object()
         Public ReadOnly Property EmbeddedNavigator As New ControlNavigator
         Public ReadOnly Property ViewCollection As New ViewRepositoryCollection
 
@@ -79,12 +81,26 @@ Namespace DevExpress.XtraGrid
         Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
         End Sub
 
-        ''' <summary>Editing a cell of the row for appending first makes it a new item of the list.</summary>
+        ''' <summary>Editing a cell of the row for appending first makes it a new item of the list, dropped again if no value is entered in it.</summary>
         Public Overrides Function BeginEdit(ByVal selectAll As Boolean) As Boolean
             If CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = NewRowIndex AndAlso Not CurrentCell.ReadOnly AndAlso Rows(NewRowIndex).DataBoundItem Is Nothing Then
                 If Not AggiungiRiga(CurrentCell.ColumnIndex) Then Return False
+                m_vuota = TryCast(CurrentRow.DataBoundItem, DataRowView)
+                If m_vuota IsNot Nothing Then m_valori = m_vuota.Row.ItemArray
             End If
             Return MyBase.BeginEdit(selectAll)
+        End Function
+
+        ''' <summary>Drops the item that an edit begun on the row for appending added, when it still holds the values it was added with: True when dropped.</summary>
+        Friend Function ScartaRigaVuota() As Boolean
+            Dim v As DataRowView = m_vuota
+            m_vuota = Nothing
+            Dim bs As BindingSource = TryCast(DataSource, BindingSource)
+            If v Is Nothing OrElse Not v.IsNew OrElse bs Is Nothing OrElse bs.IndexOf(v) < 0 Then Return False
+            EndEdit()
+            If Not v.Row.ItemArray.SequenceEqual(m_valori) Then Return False
+            v.CancelEdit()
+            Return True
         End Function
 
         ''' <summary>Appends an empty item to the bound list and focuses its cell in column nCol, once the focused row may be left.</summary>
@@ -153,7 +169,8 @@ Namespace DevExpress.XtraGrid
             InvalidateCell(e.ColumnIndex, e.RowIndex)
         End Sub
 
-        ''' <summary>Mono's CurrencyManager keeps its position when its list is reset to a shorter one, and then fails on the next move; the grid brings it back in range first.</summary>
+        ''' <summary>Mono's CurrencyManager keeps its position when its list is reset to a shorter one, and then fails on the next move; the grid brings it back in range first.
+        ''' Focusing the row for appending moves the list to its last item, and Mono's grid would then focus that item: the list is put there first.</summary>
         Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
             '---- An edited row is posted, through the view, before another row gets the focus: Mono raises no RowValidating
             Dim nRiga As Integer = If(CurrentCell Is Nothing, -1, CurrentCell.RowIndex)
@@ -161,7 +178,7 @@ Namespace DevExpress.XtraGrid
                 If Not View.CanLeaveRow(nRiga) OrElse rowIndex >= Rows.Count OrElse columnIndex >= Columns.Count Then Return False
             End If
             Dim bs As BindingSource = TryCast(DataSource, BindingSource)
-            If bs IsNot Nothing AndAlso bs.CurrencyManager.Position >= bs.CurrencyManager.Count Then
+            If bs IsNot Nothing AndAlso (bs.CurrencyManager.Position >= bs.CurrencyManager.Count OrElse (rowIndex = NewRowIndex AndAlso rowIndex = bs.Count)) Then
                 GetType(CurrencyManager).GetField("listposition", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(bs.CurrencyManager, bs.CurrencyManager.Count - 1)
             End If
             Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
@@ -190,6 +207,16 @@ Namespace DevExpress.XtraGrid.Columns
             Next
             Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
         End Function
+
+        ''' <summary>The editor shows the cell's own description (Mono's shows the first of the list).</summary>
+        Public Overrides Sub InitializeEditingControl(ByVal rowIndex As Integer, ByVal initialFormattedValue As Object, ByVal dataGridViewCellStyle As DataGridViewCellStyle)
+            MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+            Dim cb As ComboBox = CType(DataGridView.EditingControl, ComboBox)
+            Dim n As Integer = cb.FindStringExact(SytaVan.CLN__STD.NTSCStr(initialFormattedValue))
+            cb.SelectedIndex = n
+            '---- the list under the editor, moved from another item, brings it back to its first item: no item is asked again
+            If n < 0 Then cb.SelectedIndex = n
+        End Sub
     End Class
 
     Public Class OptionsColumn
@@ -644,6 +671,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Friend Function CanLeaveRow(ByVal rowHandle As Integer) As Boolean
             If m_syncing OrElse m_validating Then Return True
             GridControl.EndEdit()
+            If GridControl.ScartaRigaVuota() Then Return True
             Dim v As DataRowView = RowView(rowHandle)
             Dim dirty As Boolean = GridControl.IsCurrentRowDirty OrElse (v IsNot Nothing AndAlso (v.IsNew OrElse v.IsEdit OrElse v.Row.RowState = DataRowState.Modified OrElse v.Row.RowState = DataRowState.Added))
             If Not dirty Then Return True
