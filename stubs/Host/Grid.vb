@@ -214,7 +214,7 @@ Namespace DevExpress.XtraGrid.Columns
             Dim cb As ComboBox = CType(DataGridView.EditingControl, ComboBox)
             Dim n As Integer = cb.FindStringExact(SytaVan.CLN__STD.NTSCStr(initialFormattedValue))
             cb.SelectedIndex = n
-            '---- the list under the editor, moved from another item, brings it back to its first item: no item is asked again
+            '---- a list left on another item goes back to its first one when asked for none: asked a second time, it stays on none
             If n < 0 Then cb.SelectedIndex = n
         End Sub
     End Class
