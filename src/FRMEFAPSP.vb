@@ -148,6 +148,7 @@ Public Class FRMEFAPSP
             ' An unknown number only raises a warning here and stays in the field; Conferma
             ' rejects it.
             If Not oCleSpes.CheckEsistenzaDati(NTSCInt(edIdelab.Text), descrizElab) Then
+                lbDescriz.Text = ""
                 oApp.MsgBoxInfo(oApp.Tr(Me, 130241352025493717, "Attenzione!" & vbCrLf & "N° Elaborazione inesistente."))
             Else
                 lbDescriz.Text = descrizElab

@@ -341,10 +341,12 @@ Partial Public Class FRMEFNUSP
                 Me.ckSpesometro.Checked = False
                 Me.ckBlackList.Checked = False
                 Me.ckAcquistiRSM.Checked = False
+                Me.ckTurismo.Checked = False
 
                 Me.ckSpesometro.Enabled = False
                 Me.ckBlackList.Enabled = False
                 Me.ckAcquistiRSM.Enabled = False
+                Me.ckTurismo.Enabled = False
                 Me.ckArrotondamentiDifetto.Enabled = False
                 Me.opUsa0.Enabled = False
                 Me.opUsa1.Enabled = False
@@ -356,6 +358,7 @@ Partial Public Class FRMEFNUSP
                 GctlSetVisEnab(Me.ckSpesometro, False)
                 GctlSetVisEnab(Me.ckBlackList, False)
                 GctlSetVisEnab(Me.ckAcquistiRSM, False)
+                GctlSetVisEnab(Me.ckTurismo, False)
 
                 ' The bModuloSP/bModuloBL limits applied at load are applied again after the
                 ' generic re-enable above, so those boxes stay disabled.
@@ -365,6 +368,9 @@ Partial Public Class FRMEFNUSP
                 If Not oCleSpes.bModuloSP And oCleSpes.bModuloBL Then
                     Me.ckSpesometro.Enabled = False
                     Me.ckAcquistiRSM.Enabled = False
+                End If
+                If Not oCleSpes.bModuloSP Then
+                    Me.ckTurismo.Enabled = False
                 End If
 
                 GctlSetVisEnab(Me.ckArrotondamentiDifetto, False)

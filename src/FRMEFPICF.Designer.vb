@@ -145,7 +145,7 @@ Partial Class FRMEFPICF
         '
         'opConto
         '
-        Me.opConto.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.opConto.Cursor = System.Windows.Forms.Cursors.Default
         Me.opConto.Location = New System.Drawing.Point(14, 60)
         Me.opConto.Name = "opConto"
         Me.opConto.NTSCheckValue = "S"

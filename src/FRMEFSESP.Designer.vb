@@ -291,7 +291,7 @@ Partial Class FRMEFSESP
         '
         'ckQuadroDF
         '
-        Me.ckQuadroDF.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.ckQuadroDF.Cursor = System.Windows.Forms.Cursors.Default
         Me.ckQuadroDF.EditValue = True
         Me.ckQuadroDF.Location = New System.Drawing.Point(26, 43)
         Me.ckQuadroDF.Name = "ckQuadroDF"
@@ -422,7 +422,7 @@ Partial Class FRMEFSESP
         '
         'ckQuadroBL
         '
-        Me.ckQuadroBL.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.ckQuadroBL.Cursor = System.Windows.Forms.Cursors.Default
         Me.ckQuadroBL.EditValue = True
         Me.ckQuadroBL.Location = New System.Drawing.Point(27, 43)
         Me.ckQuadroBL.Name = "ckQuadroBL"

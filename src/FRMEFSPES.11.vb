@@ -81,7 +81,7 @@ Partial Public Class FRMEFSPES
             Else
                 If grTestate.Focused Then
                     'Salvataggio del record
-                    Call SalvaRigaTestata()
+                    If Not SalvaRigaTestata() Then Exit Sub
                     ' These guards stop the code before it reads a missing table, an empty table
                     ' or a grid with no focused row.
                     If dsTestate.Tables("SPTESTATE") Is Nothing Then Exit Sub

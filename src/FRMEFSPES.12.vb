@@ -374,9 +374,9 @@ Partial Public Class FRMEFSPES
     Public Overridable Sub grvRighe_NTSFocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grvRighe.NTSFocusedRowChanged
         Try
             If pnSpes.Visible = False Or bInRipristino = True Then Exit Sub
-            ' The manual active and passive columns are turned off at every focus change. Nothing
-            ' in this handler turns them back on, so they stay off for new rows and for rows
-            ' marked as manual entries.
+            ' The manual active and passive columns are turned off at every focus change, and
+            ' GctlSetVisEnab turns them back on (False leaves their visibility as it is) for a new
+            ' row and for rows marked as manual entries.
             sp_opattiveman.Enabled = False
             sp_oppassiveman.Enabled = False
             If dsRighe.Tables("SPRIGHE") Is Nothing Then Exit Sub

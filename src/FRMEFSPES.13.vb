@@ -426,15 +426,16 @@ Partial Public Class FRMEFSPES
         End Try
     End Sub
     ''' <summary>
-    ''' Flushes buffered lines, then closes the writer, which releases the file handle. It must be
-    ''' called once after the last line is written.
+    ''' Flushes buffered lines, then closes the writer, which releases the file handle even when the
+    ''' flush fails. It must be called once after the last line is written.
     ''' </summary>
     Public Overridable Sub ChiudiFile()
         Try
             lw1.Flush()
-            lw1.Close()
         Catch ex As Exception
             Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+        Finally
+            lw1.Close()
         End Try
     End Sub
     ''' <summary>

@@ -229,7 +229,7 @@ Partial Public Class FRMEFSPES
             'Partita IVA (16 spazi)
             strRiga += Strings.Left(oCleSpes.strDatiB41 & New String(" ", 16), 16)
 
-            'Flag identificativo di forma societaria (1 spazio)
+            'Codice carica (2 numerico, da 00 a 12)
             strRiga += oCleSpes.strDatiB42
 
             'Data inizio attività ( o inizio della variazione della partita IVA) in formato gg/mm/aaaa (numerico)

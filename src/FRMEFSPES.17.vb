@@ -170,7 +170,7 @@ Partial Public Class FRMEFSPES
             ' sets the flag.
             If CLN__STD.NTSCDec(dtrT("sp_imponibatt")) > 999999 Then strRiga &= "FE00" & strSezione & "012" & Microsoft.VisualBasic.Right("".PadLeft(16) & "1", 16)
 
-            If CLN__STD.NTSCStr(dtrT("sp_riepilogativo")) = "N" Then
+            If CLN__STD.NTSCStr(dtrT("sp_riepilogativo")) <> "S" Then
                 nCountFE_NoRiepilogativi += 1
             Else
                 nCountFE_SiRiepilogativi += 1

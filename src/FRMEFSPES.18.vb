@@ -70,9 +70,8 @@ Partial Public Class FRMEFSPES
 				strRiga += "FR00" & strSezione & "010" & Strings.Right(Space(16) & "1", 16)
 			End If
 
-			' Any value other than "N", blank included, is counted as summary, though field 002 is
-			' written only for "S".
-			If NTSCStr(dtrT("sp_riepilogativo")) = "N" Then
+			' Only "S" is counted as summary, as field 002 is written only for "S".
+			If NTSCStr(dtrT("sp_riepilogativo")) <> "S" Then
 				nCountFR_NoRiepilogativi += 1
 			Else
 				nCountFR_SiRiepilogativi += 1

@@ -571,7 +571,7 @@ Partial Public Class FRMEFSPES
         '
         'opFR
         '
-        Me.opFR.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.opFR.Cursor = System.Windows.Forms.Cursors.Default
         Me.opFR.Location = New System.Drawing.Point(5, 8)
         Me.opFR.Name = "opFR"
         Me.opFR.NTSCheckValue = "S"

@@ -184,7 +184,7 @@ Partial Public Class FRMEFSPES
             sp_tipmov.NTSSetParamCMB(oMenu, oApp.Tr(Me, 130239613715337053, "Tipo movimento"), dtbDatiTipMov, "val", "cod")
             sp_tipdoc.NTSSetParamCMB(oMenu, oApp.Tr(Me, 130239631595022359, "Tipo documento"), dtbDatiTipDoc, "val", "cod")
             sp_datdoc.NTSSetParamDATA(oMenu, oApp.Tr(Me, 130239623211041830, "Data documento"), True)
-            sp_datreg.NTSSetParamDATA(oMenu, oApp.Tr(Me, 130239623228103032, "Data documento"), True)
+            sp_datreg.NTSSetParamDATA(oMenu, oApp.Tr(Me, 130239623228103032, "Data registrazione"), True)
             ' The series length comes from CLN__STD.SerieMaxLen, so it follows the shared setting
             ' and not a local constant.
             sp_alfdoc.NTSSetParamSTR(oMenu, oApp.Tr(Me, 130239615017356289, "Serie documento"), CLN__STD.SerieMaxLen, True)

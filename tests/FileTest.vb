@@ -192,12 +192,13 @@ Public Class FileTest
         End Using
     End Sub
 
-    ''' <summary>Nuovo of type A: cancellation of protocol 15012345678901234/123456, year 2015, second quarter; FRMEFDATI as set before.</summary>
+    ''' <summary>Nuovo of type A, chosen after ticking tourism: cancellation of protocol 15012345678901234/123456, year 2015, second quarter; FRMEFDATI as set before.</summary>
     Private Shared Sub Annullamento(ByVal amb As Ambiente)
         amb.Azioni("FRMEFNUSP") = Sub(f)
                                       Dim n As FRMEFNUSP = CType(f, FRMEFNUSP)
                                       n.edDescriz.Text = "Annullamento"
                                       n.edAnno.Text = "2015"
+                                      n.ckTurismo.Checked = True
                                       n.cbTipocom.SelectedValue = "A"
                                       n.edProtcom.Text = "15012345678901234"
                                       n.edProtdoc.Text = "123456"
@@ -211,6 +212,7 @@ Public Class FileTest
     Public Sub FileDiAnnullamentoSoloSeConfermato()
         Using amb As New Ambiente
             amb.Menu.App.ActKey.bRive = "N"
+            amb.Menu.ModuliExt = amb.Menu.ModuliExt Or EnumModuliExt.SP
             Dim frm As FRMEFSPES = amb.Apri()
             amb.Azioni("FRMEFDATI") = Sub(f)
                                           CLE__APP.RisposteTest.Enqueue(DialogResult.Yes)
@@ -235,6 +237,7 @@ Public Class FileTest
             Assert.That(r(1).Substring(89, 40) & Mid(r(1), 376, 6), [Is].EqualTo("001" & "15012345678901234" & "123456" & "00" & New String("0"c, 12) & "2015T2"))
             RecordZ(r(2), 0, 0, 0)
             Assert.That(amb.Db.ExecuteScalar("SELECT spt_tipocom FROM spelab WHERE spt_idelab = @p0", n), [Is].EqualTo("A"))
+            Assert.That(frm.oCleSpes.bNuspTurismo, [Is].False)
             Assert.That(Directory.GetFiles(amb.Cartella, "*.pdf"), [Is].Empty)
             Using z As ZipArchive = ZipFile.OpenRead(Path.Combine(amb.Cartella, strFile & ".zip"))
                 Assert.That(z.Entries.Single.Name, [Is].EqualTo(strFile & ".spe"))
