@@ -73,8 +73,22 @@ Namespace SytaVan
                 If def = MessageBoxDefaultButton.Button2 Then Return DialogResult.No
                 Return DialogResult.Yes
             End If
-            Return MessageBox.Show(strMsg, "Messaggio", buttons, icon, def)
+            Dim filtro As New SenzaTastoI
+            Application.AddMessageFilter(filtro)
+            Try
+                Return MessageBox.Show(strMsg, "Messaggio", buttons, icon, def)
+            Finally
+                Application.RemoveMessageFilter(filtro)
+            End Try
         End Function
+
+        ''' <summary>Mono's message box fails on the key I (its Ignore key) when it has fewer than three buttons, and the dialog is lost: the key is dropped while a box is shown.</summary>
+        Private Class SenzaTastoI
+            Implements IMessageFilter
+            Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+                Return m.Msg = &H102 AndAlso Char.ToUpperInvariant(ChrW(m.WParam.ToInt32)) = "I"c
+            End Function
+        End Class
 
         Public Sub MsgBoxInfo(ByVal strMsg As String)
             Mostra(strMsg, MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
