@@ -126,6 +126,7 @@ Partial Public Class CLEEFSPES
         Try
             Dim dtT As DataTable = dsShared.Tables("SPTESTATE")
             Dim bNuova As Boolean = (dtrTestata.RowState = DataRowState.Added)
+            Dim valori As Object() = dtrTestata.ItemArray
             If bNuova Then
                 If Not AnagraficaConto(dtrTestata, NTSCInt(dtrTestata("spt_conto"))) Then
                     oApp.MsgBoxInfo("Attenzione!" & vbCrLf & "Indicare il conto di un cliente o di un fornitore.")
@@ -137,6 +138,8 @@ Partial Public Class CLEEFSPES
             Dim testate As DataRow() = dtT.Select(ChiaveTestata(dtrTestata("spt_quadro"), dtrTestata("spt_idencf")))
             If bNuova AndAlso testate.Length > 0 Then
                 oApp.MsgBoxInfo("Attenzione!" & vbCrLf & "Il cliente/fornitore '" & NTSCStr(dtrTestata("spt_idencf")) & "' e' gia' presente nel quadro " & strQuadro & ".")
+                '---- the registry data just filled in would be kept as the user's own once another account is chosen
+                dtrTestata.ItemArray = valori
                 Return False
             End If
             dtrTestata("spt_picfok") = PicfOk(dtrTestata("spt_pariva"), dtrTestata("spt_codfis"))

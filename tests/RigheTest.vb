@@ -138,10 +138,12 @@ Public Class RigheTest
             Cella(frm.grvTestate, frm.spt_conto, 1001)
             frm.tlbRecordSalva.PerformClick()
             Assert.That(CLE__APP.MessaggiTest.Last, Does.Contain("gia' presente nel quadro FA"))
+            Assert.That(frm.grTestate.Rows.Count, [Is].EqualTo(frm.dcTestate.Count + 1))
             Assert.That(frm.spt_conto.Enabled And Not frm.grRighe.Visible, [Is].True)
             Assert.That(frm.oCleSpes.dsShared.Tables("SPTESTATE").Rows.Count, [Is].EqualTo(2))
-            frm.tlbRecordRipristina.PerformClick()
-            Assert.That(frm.dsTestate.Tables("SPTESTATE").Rows.Count, [Is].EqualTo(2))
+            Cella(frm.grvTestate, frm.spt_conto, 1003)
+            frm.tlbRecordSalva.PerformClick()
+            Assert.That(Testata(frm, "C1003")("spt_ragsoc"), [Is].EqualTo("DUPONT SARL"))
         End Using
     End Sub
 

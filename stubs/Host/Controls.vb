@@ -310,6 +310,8 @@ Namespace SytaVan
             End If
             GridControl.EndEdit()
             dcBinding.EndEdit()
+            '---- Mono's grid shows a new row once more when its item is committed: the rows are built again from the list
+            If GridControl.RowCount > dcBinding.Count + If(GridControl.AllowUserToAddRows, 1, 0) Then dcBinding.ResetBindings(False)
             Return DialogResult.Yes
         End Function
 
