@@ -138,7 +138,7 @@ Partial Public Class CLEEFSPES
             Dim testate As DataRow() = dtT.Select(ChiaveTestata(dtrTestata("spt_quadro"), dtrTestata("spt_idencf")))
             If bNuova AndAlso testate.Length > 0 Then
                 oApp.MsgBoxInfo("Attenzione!" & vbCrLf & "Il cliente/fornitore '" & NTSCStr(dtrTestata("spt_idencf")) & "' e' gia' presente nel quadro " & strQuadro & ".")
-                '---- the registry data just filled in would be kept as the user's own once another account is chosen
+                '---- the row gets its own values back: the registry data of this account would otherwise stay once another account is chosen
                 dtrTestata.ItemArray = valori
                 Return False
             End If
