@@ -12,16 +12,11 @@ Imports DevExpress.XtraBars
 Partial Public Class FRMEFDATI
     Inherits SytaVan.FRM__CHIL
 
-#Region "Codice generato da Progettazione Windows Form"
-
-#End Region
-
 #Region "Eventi/Comandi del programma"
 	
     Public Overridable Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
         Try
             Dim vMsgRit As System.Windows.Forms.DialogResult
-            Dim vRitorno As String
 
             ' When CheckSelection fails the handler stops before any prompt, so no setting is
             ' saved and nothing is copied to oCleSpes.
@@ -86,9 +81,9 @@ Partial Public Class FRMEFDATI
             oMenu.SaveSettingBus("BSEFSPES", "RECENT", ".", "EMail1", edEmail1.Text, " ", "NS.", "SSS", "...")
             oMenu.SaveSettingBus("BSEFSPES", "RECENT", ".", "EMail2", edEmail2.Text, " ", "NS.", "SSS", "...")
 
-            oCleSpes.strDatiB27 = CStr(edB27.Text)
-            oCleSpes.strDatiB2 = CStr(edB2.Text)
-            oCleSpes.strDatiB28 = CStr(edB28.Text)
+            oCleSpes.strDatiB27 = edB27.Text
+            oCleSpes.strDatiB2 = edB2.Text
+            oCleSpes.strDatiB28 = edB28.Text
 
             oCleSpes.strDatiB29 = edB29.Text
             oCleSpes.strDatiB30 = edB30.Text
@@ -107,7 +102,7 @@ Partial Public Class FRMEFDATI
             Else 'altrimenti lo setto a -1
                 oCleSpes.nDatiB34 = -1
             End If
-            oCleSpes.strDatiB35 = CStr(edB35.Text.Trim)
+            oCleSpes.strDatiB35 = edB35.Text.Trim
             oCleSpes.strDatiB36 = ConvCaratteriSpeciali(edB36.Text.Trim)
             oCleSpes.strDatiB37 = edB37.Text.Trim
             oCleSpes.strDatiB38 = ConvCaratteriSpeciali(edB38.Text.Trim)
@@ -119,13 +114,12 @@ Partial Public Class FRMEFDATI
             If ckSelTab.Checked Then
                 oCleSpes.bDatiPersonaFisica = ckPersonaFisica.Checked
             End If
-            oCleSpes.strDatiB41 = CStr(edB41.Text)
+            oCleSpes.strDatiB41 = edB41.Text
             ' SelectedValue is the "cod" column from CaricaCombo, a two-digit code such as "02",
             ' not the description text.
             oCleSpes.strDatiB42 = NTSCStr(cbB42.SelectedValue)
-            oCleSpes.strDatiB41 = CStr(edB41.Text)
-            oCleSpes.strDatiB43 = CStr(edB43.Text)
-            oCleSpes.strDatiB44 = CStr(edB44.Text)
+            oCleSpes.strDatiB43 = edB43.Text
+            oCleSpes.strDatiB44 = edB44.Text
             oCleSpes.strDatiB45 = ConvCaratteriSpeciali(edB45.Text.Trim)
             oCleSpes.strDatiB46 = ConvCaratteriSpeciali(edB46.Text.Trim)
             oCleSpes.nDatiB47 = NTSCInt(IIf(opB47_0.Checked = True, "0", "1"))
@@ -137,7 +131,7 @@ Partial Public Class FRMEFDATI
             oCleSpes.strDatiB53 = edB53.Text.Trim
             oCleSpes.nDatiB54 = NTSCInt(IIf(opB54_0.Checked = True, 1, 2))
 
-            oCleSpes.strDatiB56 = CStr(edB56.Text)
+            oCleSpes.strDatiB56 = edB56.Text
 
             ' The path is already trimmed and ends with a backslash at this point.
             oCleSpes.strDatiPath = edPath.Text.Trim
@@ -384,31 +378,31 @@ Partial Public Class FRMEFDATI
     ''' is only shown to the user.
     ''' </summary>
     Public Overridable Sub CaricaCombo()
-        Dim dTable As New DataTable
+        Dim dttCarica As New DataTable
         Try
-            dTable.Columns.Add("cod", GetType(String))
-            dTable.Columns.Add("val", GetType(String))
+            dttCarica.Columns.Add("cod", GetType(String))
+            dttCarica.Columns.Add("val", GetType(String))
             ' "00" is the explicit no-code choice, so there is always a selectable row.
-            dTable.Rows.Add("00", "00 - (Nessuno)")
-            dTable.Rows.Add("01", "01 - Rappresentante legale, negoziale, o di fatto, socio amministratore")
-            dTable.Rows.Add("02", "02 - Rappresentante di minore, inabilitato o interdetto, ovvero curatore dell'eredità giacente, amministratore di eredità devoluta sotto condizione sospensiva o in favore di nascituro non ancora concepito, amministratore di sostegno per le persone con limitata capacità di agire")
-            dTable.Rows.Add("03", "03 - Curatore fallimentare")
-            dTable.Rows.Add("04", "04 - Commissario liquidatore (liquidazione coatta amministrativa ovvero amministrazione straordinaria)")
-            dTable.Rows.Add("05", "05 - Commissario giudiziale (amministrazione controllata) ovvero custode giudiziario (custodia giudiziaria), ovvero amministratore giudiziario in qualità di rappresentante dei beni sequestrati")
-            dTable.Rows.Add("06", "06 - Rappresentante fiscale di soggetto non residente")
-            dTable.Rows.Add("07", "07 - Erede")
-            dTable.Rows.Add("08", "08 - Liquidatore (liquidazione volontaria)")
-            dTable.Rows.Add("09", "09 - Soggetto tenuto a rappresentare la dichiarazione ai fini IVA per conto del soggetto estinto a seguito di operazioni straordinarie o altre trasformazioni sostanziali soggettive (cessionario d'azienda, società beneficiaria, incorporante, conferitaria, ecc.); ovvero, ai fini delle imposte sui redditi e/o dell'IRAP, rappresentante della sociatà beneficiaria (scissione) o della società risultante dalla fusione o incorporazione")
-            dTable.Rows.Add("10", "10 - Rappresentante fiscale di soggetto non residente con le limitazioni di cui all'art. 44, comma 3, del D.L. n. 331/1993")
-            dTable.Rows.Add("11", "11 - Soggetto esercente l'attività tutoria del minore o interdetto in relazione alla funzione istituzionale rivestita")
-            dTable.Rows.Add("12", "12 - Liquidatore (liquidazione volontaria di ditta individuale - periodo ante messa in liquidazione)")
+            dttCarica.Rows.Add("00", "00 - (Nessuno)")
+            dttCarica.Rows.Add("01", "01 - Rappresentante legale, negoziale, o di fatto, socio amministratore")
+            dttCarica.Rows.Add("02", "02 - Rappresentante di minore, inabilitato o interdetto, ovvero curatore dell'eredità giacente, amministratore di eredità devoluta sotto condizione sospensiva o in favore di nascituro non ancora concepito, amministratore di sostegno per le persone con limitata capacità di agire")
+            dttCarica.Rows.Add("03", "03 - Curatore fallimentare")
+            dttCarica.Rows.Add("04", "04 - Commissario liquidatore (liquidazione coatta amministrativa ovvero amministrazione straordinaria)")
+            dttCarica.Rows.Add("05", "05 - Commissario giudiziale (amministrazione controllata) ovvero custode giudiziario (custodia giudiziaria), ovvero amministratore giudiziario in qualità di rappresentante dei beni sequestrati")
+            dttCarica.Rows.Add("06", "06 - Rappresentante fiscale di soggetto non residente")
+            dttCarica.Rows.Add("07", "07 - Erede")
+            dttCarica.Rows.Add("08", "08 - Liquidatore (liquidazione volontaria)")
+            dttCarica.Rows.Add("09", "09 - Soggetto tenuto a rappresentare la dichiarazione ai fini IVA per conto del soggetto estinto a seguito di operazioni straordinarie o altre trasformazioni sostanziali soggettive (cessionario d'azienda, società beneficiaria, incorporante, conferitaria, ecc.); ovvero, ai fini delle imposte sui redditi e/o dell'IRAP, rappresentante della sociatà beneficiaria (scissione) o della società risultante dalla fusione o incorporazione")
+            dttCarica.Rows.Add("10", "10 - Rappresentante fiscale di soggetto non residente con le limitazioni di cui all'art. 44, comma 3, del D.L. n. 331/1993")
+            dttCarica.Rows.Add("11", "11 - Soggetto esercente l'attività tutoria del minore o interdetto in relazione alla funzione istituzionale rivestita")
+            dttCarica.Rows.Add("12", "12 - Liquidatore (liquidazione volontaria di ditta individuale - periodo ante messa in liquidazione)")
 
             ' This marks the rows as unchanged before binding, so the table starts with no pending
             ' edits.
-            dTable.AcceptChanges()
+            dttCarica.AcceptChanges()
             ' DataSource is set before ValueMember and DisplayMember, so the member names refer to
             ' columns already present in the bound table.
-            cbB42.DataSource = dTable
+            cbB42.DataSource = dttCarica
             cbB42.ValueMember = "cod"
             cbB42.DisplayMember = "val"
         Catch ex As Exception

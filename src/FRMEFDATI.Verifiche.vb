@@ -18,13 +18,13 @@ Partial Public Class FRMEFDATI
         ' False.
         CheckSelection = False
 
-        Dim Msg As String = ""
+        Dim strPath As String = ""
 
         Try
             ' Kept ahead of every check, so all the field reads below happen after it has run.
             ValidaLastControl()
 
-            Dim s As String
+            Dim strPathMaiusc As String
             If Me.edB27.Text.Trim = "" Then
                 ' Mancata indicazione della forma giuridica della ditta
                 oApp.MsgBoxInfo(oApp.Tr(Me, 130244057963216471, "Attenzione!" & vbCrLf & "Indicare un valore corretto in '" & LabelB27.Text & "'," & vbCrLf & "nel tab '" & Mid(tsDati.TabPages(0).Text, 4) & "'."))
@@ -201,12 +201,11 @@ Partial Public Class FRMEFDATI
                 CheckSelection = False
                 Exit Function
             Else
-                ' The folder is checked through this copy, which AddDirSep receives. Msg is reused
-                ' here as the path and is no longer a message.
-                Msg = edPath.Text
-                AddDirSep(Msg)
+                ' The folder is checked through this copy, which AddDirSep receives.
+                strPath = edPath.Text
+                AddDirSep(strPath)
             End If
-            If Msg.Trim = "" Then
+            If strPath.Trim = "" Then
                 ' Mancata indicazione della directory di lavoro
                 oApp.MsgBoxErr(oApp.Tr(Me, 129355224133824171, "Attenzione!" & vbCrLf & "Nome cartella per file telematico obbligatorio."))
                 If tsDati.SelectedTabPageIndex = 2 Then edPath.Focus()
@@ -215,13 +214,13 @@ Partial Public Class FRMEFDATI
             End If
             ' Uses the raw text in upper case, so "a:\" also matches. A value with surrounding
             ' spaces does not match and falls through to the existence check.
-            s = edPath.Text.ToUpper
+            strPathMaiusc = edPath.Text.ToUpper
             ' Drives A: and B: skip the Directory.Exists check entirely.
-            If s = "A:\" OrElse s = "A:" Then
-            ElseIf s = "B:\" OrElse s = "B:" Then
+            If strPathMaiusc = "A:\" OrElse strPathMaiusc = "A:" Then
+            ElseIf strPathMaiusc = "B:\" OrElse strPathMaiusc = "B:" Then
             Else
                 ' Tests the path from AddDirSep, not the raw text.
-                If Not Directory.Exists(Msg) Then
+                If Not Directory.Exists(strPath) Then
                     ' Directory di lavoro non trovata
                     oApp.MsgBoxErr(oApp.Tr(Me, 129355224104096467, "Attenzione!" & vbCrLf & "Percorso '|" & UCase(edPath.Text) & "|' non trovato."))
                     If tsDati.SelectedTabPageIndex = 2 Then edPath.Focus()
@@ -253,7 +252,7 @@ Partial Public Class FRMEFDATI
         Catch ex As Exception
             ' The error is handled by GestError, and the function returns the False set at the
             ' start.
-            Msg = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Function
 

@@ -131,7 +131,7 @@ Partial Public Class FRMEFDUPL
                                   ByVal e As System.Windows.Forms.KeyEventArgs) _
                                   Handles MyBase.KeyDown
 
-        Dim frmSpes As FRMEFSESP = Nothing
+        Dim frmEfSesp As FRMEFSESP = Nothing
 
         Try
 
@@ -143,11 +143,11 @@ Partial Public Class FRMEFDUPL
 
                     e.Handled = True
                     ' Form
-                    frmSpes = CType(NTSNewFormModal("FRMEFSESP"), FRMEFSESP)
-                    frmSpes.Init(oMenu, New CLE__CLDP, DittaCorrente, Nothing)
-                    frmSpes.InitEntity(oCleSpes)
+                    frmEfSesp = CType(NTSNewFormModal("FRMEFSESP"), FRMEFSESP)
+                    frmEfSesp.Init(oMenu, New CLE__CLDP, DittaCorrente, Nothing)
+                    frmEfSesp.InitEntity(oCleSpes)
 
-                    frmSpes.ShowDialog()
+                    frmEfSesp.ShowDialog()
 
                     ' If the lookup is cancelled, the current number stays.
                     If oCleSpes.bSespAnnullato Then Exit Sub
@@ -162,8 +162,8 @@ Partial Public Class FRMEFDUPL
 
         Finally
 
-            If Not frmSpes Is Nothing Then frmSpes.Dispose()
-            frmSpes = Nothing
+            If Not frmEfSesp Is Nothing Then frmEfSesp.Dispose()
+            frmEfSesp = Nothing
         End Try
 
     End Sub
@@ -299,7 +299,7 @@ Partial Public Class FRMEFDUPL
     End Sub
 
     Public Overridable Function CheckSelection() As Boolean
-        Dim dt As New DataTable
+        Dim dttTestata As New DataTable
         Dim bSostitutiva As Boolean
         Try
             ValidaLastControl()
@@ -348,9 +348,9 @@ Partial Public Class FRMEFDUPL
                     Return False
                 End If
 
-            ElseIf oCleSpes.RitornaDatiTestata(NTSCInt(Me.edIdelab.Text), dt) Then
+            ElseIf oCleSpes.RitornaDatiTestata(NTSCInt(Me.edIdelab.Text), dttTestata) Then
 
-                bSostitutiva = NTSCStr(dt.Rows(0).Item("spt_tipocom")) = "S"
+                bSostitutiva = NTSCStr(dttTestata.Rows(0).Item("spt_tipocom")) = "S"
 
                 If bSostitutiva Then
                     If oApp.MsgBoxInfoYesNo_DefNo(oApp.Tr(Me, 130396328884877340, "Attenzione!" & vbNewLine & _
@@ -377,8 +377,8 @@ Partial Public Class FRMEFDUPL
             ' is not confirmed.
             GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
-            dt.Clear()
-            dt.Dispose()
+            dttTestata.Clear()
+            dttTestata.Dispose()
         End Try
 
     End Function

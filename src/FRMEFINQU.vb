@@ -81,9 +81,7 @@ Public Class FRMEFINQU
 
             ' BL is offered for any format, even without bModuloSP.
             If oCleSpes.dsShared.Tables("SPTESTATE").Select("spt_quadro = 'BL'").Length = 0 Then
-                If oCleSpes.dsShared.Tables("SPTESTATE").Select("spt_quadro = 'BL'").Length = 0 Then
-                    dt.Rows.Add("BL", "BL - Operazioni con paesi Black-List/con soggetti non residenti/Acquisti servizi da non residenti")
-                End If
+                dt.Rows.Add("BL", "BL - Operazioni con paesi Black-List/con soggetti non residenti/Acquisti servizi da non residenti")
             End If
 
             ' TU is left out when IsAcquistiRSM is true.

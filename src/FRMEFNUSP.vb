@@ -61,91 +61,91 @@ Partial Public Class FRMEFNUSP
         InitControlsBeginEndInit(Me, False)
 
         'Inizializzazione dei COMBO BOX
-        Dim dt1 As New DataTable
-        Dim dt2 As New DataTable
-        Dim dt3 As New DataTable
-        Dim dt4 As New DataTable
+        Dim dttMeseBL As New DataTable
+        Dim dttMese As New DataTable
+        Dim dttMeseAnnullamento As New DataTable
+        Dim dttTipocom As New DataTable
         Try
-            dt2.Columns.Add("cod", GetType(System.Int32))
-            dt2.Columns.Add("val", GetType(System.String))
+            dttMese.Columns.Add("cod", GetType(System.Int32))
+            dttMese.Columns.Add("val", GetType(System.String))
 
-            dt2.Rows.Add(New Object() {1, "Gennaio"})
-            dt2.Rows.Add(New Object() {2, "Febbraio"})
-            dt2.Rows.Add(New Object() {3, "Marzo"})
-            dt2.Rows.Add(New Object() {4, "Aprile"})
-            dt2.Rows.Add(New Object() {5, "Maggio"})
-            dt2.Rows.Add(New Object() {6, "Giugno"})
-            dt2.Rows.Add(New Object() {7, "Luglio"})
-            dt2.Rows.Add(New Object() {8, "Agosto"})
-            dt2.Rows.Add(New Object() {9, "Settembre"})
-            dt2.Rows.Add(New Object() {10, "Ottobre"})
-            dt2.Rows.Add(New Object() {11, "Novembre"})
-            dt2.Rows.Add(New Object() {12, "Dicembre"})
+            dttMese.Rows.Add(New Object() {1, "Gennaio"})
+            dttMese.Rows.Add(New Object() {2, "Febbraio"})
+            dttMese.Rows.Add(New Object() {3, "Marzo"})
+            dttMese.Rows.Add(New Object() {4, "Aprile"})
+            dttMese.Rows.Add(New Object() {5, "Maggio"})
+            dttMese.Rows.Add(New Object() {6, "Giugno"})
+            dttMese.Rows.Add(New Object() {7, "Luglio"})
+            dttMese.Rows.Add(New Object() {8, "Agosto"})
+            dttMese.Rows.Add(New Object() {9, "Settembre"})
+            dttMese.Rows.Add(New Object() {10, "Ottobre"})
+            dttMese.Rows.Add(New Object() {11, "Novembre"})
+            dttMese.Rows.Add(New Object() {12, "Dicembre"})
 
-            Me.cbMese.DataSource = dt2
+            Me.cbMese.DataSource = dttMese
             Me.cbMese.ValueMember = "cod"
             Me.cbMese.DisplayMember = "val"
 
-            dt1.Columns.Add("cod", GetType(System.Int32))
-            dt1.Columns.Add("val", GetType(System.String))
+            dttMeseBL.Columns.Add("cod", GetType(System.Int32))
+            dttMeseBL.Columns.Add("val", GetType(System.String))
 
-            dt1.Rows.Add(New Object() {1, "Gennaio"})
-            dt1.Rows.Add(New Object() {2, "Febbraio"})
-            dt1.Rows.Add(New Object() {3, "Marzo"})
-            dt1.Rows.Add(New Object() {4, "Aprile"})
-            dt1.Rows.Add(New Object() {5, "Maggio"})
-            dt1.Rows.Add(New Object() {6, "Giugno"})
-            dt1.Rows.Add(New Object() {7, "Luglio"})
-            dt1.Rows.Add(New Object() {8, "Agosto"})
-            dt1.Rows.Add(New Object() {9, "Settembre"})
-            dt1.Rows.Add(New Object() {10, "Ottobre"})
-            dt1.Rows.Add(New Object() {11, "Novembre"})
-            dt1.Rows.Add(New Object() {12, "Dicembre"})
+            dttMeseBL.Rows.Add(New Object() {1, "Gennaio"})
+            dttMeseBL.Rows.Add(New Object() {2, "Febbraio"})
+            dttMeseBL.Rows.Add(New Object() {3, "Marzo"})
+            dttMeseBL.Rows.Add(New Object() {4, "Aprile"})
+            dttMeseBL.Rows.Add(New Object() {5, "Maggio"})
+            dttMeseBL.Rows.Add(New Object() {6, "Giugno"})
+            dttMeseBL.Rows.Add(New Object() {7, "Luglio"})
+            dttMeseBL.Rows.Add(New Object() {8, "Agosto"})
+            dttMeseBL.Rows.Add(New Object() {9, "Settembre"})
+            dttMeseBL.Rows.Add(New Object() {10, "Ottobre"})
+            dttMeseBL.Rows.Add(New Object() {11, "Novembre"})
+            dttMeseBL.Rows.Add(New Object() {12, "Dicembre"})
             ' Quarter codes 13 to 16 exist only in the black list and cancellation combos. cbMese
             ' takes single months only.
-            dt1.Rows.Add(New Object() {13, "Gennaio-Febbraio-Marzo"})
-            dt1.Rows.Add(New Object() {14, "Aprile-Maggio-Giugno"})
-            dt1.Rows.Add(New Object() {15, "Luglio-Agosto-Settembre"})
-            dt1.Rows.Add(New Object() {16, "Ottobre-Novembre-Dicembre"})
+            dttMeseBL.Rows.Add(New Object() {13, "Gennaio-Febbraio-Marzo"})
+            dttMeseBL.Rows.Add(New Object() {14, "Aprile-Maggio-Giugno"})
+            dttMeseBL.Rows.Add(New Object() {15, "Luglio-Agosto-Settembre"})
+            dttMeseBL.Rows.Add(New Object() {16, "Ottobre-Novembre-Dicembre"})
 
-            Me.cbMeseBL.DataSource = dt1
+            Me.cbMeseBL.DataSource = dttMeseBL
             Me.cbMeseBL.ValueMember = "cod"
             Me.cbMeseBL.DisplayMember = "val"
 
-            dt3.Columns.Add("cod", GetType(System.Int32))
-            dt3.Columns.Add("val", GetType(System.String))
+            dttMeseAnnullamento.Columns.Add("cod", GetType(System.Int32))
+            dttMeseAnnullamento.Columns.Add("val", GetType(System.String))
 
             ' 0 means no cancellation month and is the value every other type sends.
-            dt3.Rows.Add(New Object() {0, "(Non definito)"})
-            dt3.Rows.Add(New Object() {1, "Gennaio"})
-            dt3.Rows.Add(New Object() {2, "Febbraio"})
-            dt3.Rows.Add(New Object() {3, "Marzo"})
-            dt3.Rows.Add(New Object() {4, "Aprile"})
-            dt3.Rows.Add(New Object() {5, "Maggio"})
-            dt3.Rows.Add(New Object() {6, "Giugno"})
-            dt3.Rows.Add(New Object() {7, "Luglio"})
-            dt3.Rows.Add(New Object() {8, "Agosto"})
-            dt3.Rows.Add(New Object() {9, "Settembre"})
-            dt3.Rows.Add(New Object() {10, "Ottobre"})
-            dt3.Rows.Add(New Object() {11, "Novembre"})
-            dt3.Rows.Add(New Object() {12, "Dicembre"})
-            dt3.Rows.Add(New Object() {13, "Gennaio-Febbraio-Marzo"})
-            dt3.Rows.Add(New Object() {14, "Aprile-Maggio-Giugno"})
-            dt3.Rows.Add(New Object() {15, "Luglio-Agosto-Settembre"})
-            dt3.Rows.Add(New Object() {16, "Ottobre-Novembre-Dicembre"})
+            dttMeseAnnullamento.Rows.Add(New Object() {0, "(Non definito)"})
+            dttMeseAnnullamento.Rows.Add(New Object() {1, "Gennaio"})
+            dttMeseAnnullamento.Rows.Add(New Object() {2, "Febbraio"})
+            dttMeseAnnullamento.Rows.Add(New Object() {3, "Marzo"})
+            dttMeseAnnullamento.Rows.Add(New Object() {4, "Aprile"})
+            dttMeseAnnullamento.Rows.Add(New Object() {5, "Maggio"})
+            dttMeseAnnullamento.Rows.Add(New Object() {6, "Giugno"})
+            dttMeseAnnullamento.Rows.Add(New Object() {7, "Luglio"})
+            dttMeseAnnullamento.Rows.Add(New Object() {8, "Agosto"})
+            dttMeseAnnullamento.Rows.Add(New Object() {9, "Settembre"})
+            dttMeseAnnullamento.Rows.Add(New Object() {10, "Ottobre"})
+            dttMeseAnnullamento.Rows.Add(New Object() {11, "Novembre"})
+            dttMeseAnnullamento.Rows.Add(New Object() {12, "Dicembre"})
+            dttMeseAnnullamento.Rows.Add(New Object() {13, "Gennaio-Febbraio-Marzo"})
+            dttMeseAnnullamento.Rows.Add(New Object() {14, "Aprile-Maggio-Giugno"})
+            dttMeseAnnullamento.Rows.Add(New Object() {15, "Luglio-Agosto-Settembre"})
+            dttMeseAnnullamento.Rows.Add(New Object() {16, "Ottobre-Novembre-Dicembre"})
 
-            Me.cbMeseAnnullamento.DataSource = dt3
+            Me.cbMeseAnnullamento.DataSource = dttMeseAnnullamento
             Me.cbMeseAnnullamento.ValueMember = "cod"
             Me.cbMeseAnnullamento.DisplayMember = "val"
 
-            dt4.Columns.Add("cod", GetType(System.String))
-            dt4.Columns.Add("val", GetType(System.String))
+            dttTipocom.Columns.Add("cod", GetType(System.String))
+            dttTipocom.Columns.Add("val", GetType(System.String))
 
-            dt4.Rows.Add(New Object() {"O", "Ordinaria"})
-            dt4.Rows.Add(New Object() {"S", "Sostitutiva"})
-            dt4.Rows.Add(New Object() {"A", "Annullamento"})
+            dttTipocom.Rows.Add(New Object() {"O", "Ordinaria"})
+            dttTipocom.Rows.Add(New Object() {"S", "Sostitutiva"})
+            dttTipocom.Rows.Add(New Object() {"A", "Annullamento"})
 
-            Me.cbTipocom.DataSource = dt4
+            Me.cbTipocom.DataSource = dttTipocom
             Me.cbTipocom.ValueMember = "cod"
             Me.cbTipocom.DisplayMember = "val"
 
@@ -665,7 +665,7 @@ Partial Public Class FRMEFNUSP
             oCleSpes.bNuspArrotondamentoDifetto = Me.ckArrotondamentiDifetto.Checked
 
             ' 0 selects the 'Tipo Iva'/'Esente pro-rata' columns, 1 the 'Elenchi Iva' column.
-            oCleSpes.nNuspUsa = NTSCInt(IIf(Me.opUsa0.Checked, 0, 1))
+            oCleSpes.nNuspUsa = NTSCInt(IIf(Me.opUsa0.Checked, CLU__SPES.EnOpzEstr.ANNO, CLU__SPES.EnOpzEstr.ELENCHI))
 
             oCleSpes.bNuspVenditeRSM = Me.ckVenditeRSM.Checked
 
@@ -696,7 +696,6 @@ Partial Public Class FRMEFNUSP
     ''' </summary>
     Public Overridable Function CheckSelection() As Boolean
         Dim sMessage As String
-        Dim bConfContinue As Boolean = True
         Dim strMsg As String = ""
 
         Try
@@ -750,7 +749,7 @@ Partial Public Class FRMEFNUSP
                             Exit Function
                     End Select
                 End If
-            ElseIf Me.ckSpesometro.Checked = bConfContinue Then
+            ElseIf Me.ckSpesometro.Checked Then
                 Select Case NTSCInt(Me.edAnno.Text)
                     Case 2012 To 2015
                     Case Else

@@ -26,7 +26,7 @@ Public Class FRMEFPICF
             edText.NTSSetParam(oMenu, oApp.Tr(Me, 129352378120733684, "Partita Iva\Codice Fiscale"), 16, True)
             NTSScriptExec("InitControls", Me, Nothing)
         Catch Ex As Exception
-            Dim Cmq As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     ''' <summary>
@@ -46,14 +46,14 @@ Public Class FRMEFPICF
             oCleSpes.bPicfAnnullato = True
             GctlSetRoules()
         Catch ex As Exception
-            Dim Cmq As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub FRMEFPICF_ActivatedFirst(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ActivatedFirst
         Try
             edText.Focus()
         Catch Ex As Exception
-            Dim Cmq As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Public Overridable Sub opPI_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles opPI.CheckedChanged
@@ -67,7 +67,7 @@ Public Class FRMEFPICF
                 edText.Focus()
             End If
         Catch Ex As Exception
-            Dim Cmq As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -79,7 +79,7 @@ Public Class FRMEFPICF
                 edText.Focus()
             End If
         Catch Ex As Exception
-            Dim Cmq As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -91,7 +91,7 @@ Public Class FRMEFPICF
                 edText.Focus()
             End If
         Catch Ex As Exception
-            Dim Cmq As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -103,7 +103,7 @@ Public Class FRMEFPICF
                 edText.Focus()
             End If
         Catch Ex As Exception
-            Dim Cmq As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -142,7 +142,7 @@ Public Class FRMEFPICF
 
             Me.Close()
         Catch Ex As Exception
-            Dim Cmq As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(Ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -150,7 +150,7 @@ Public Class FRMEFPICF
         Try
             Me.Close()
         Catch ex As Exception
-            Dim Cmq As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 

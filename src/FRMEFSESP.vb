@@ -164,7 +164,7 @@ Partial Public Class FRMEFSESP
 
         Catch ex As Exception
 
-            Dim Stack As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -199,7 +199,7 @@ Partial Public Class FRMEFSESP
 
         Catch EX As Exception
 
-            Dim Stack As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -214,7 +214,7 @@ Partial Public Class FRMEFSESP
 
         Catch EX As Exception
 
-            Dim Stack As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -243,7 +243,7 @@ Partial Public Class FRMEFSESP
 
         Catch EX As Exception
 
-            Dim Stack As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
     End Sub
@@ -277,7 +277,7 @@ Partial Public Class FRMEFSESP
 
         Catch EX As Exception
 
-            Dim Stack As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
     End Sub
@@ -289,20 +289,13 @@ Partial Public Class FRMEFSESP
 
         Catch EX As Exception
 
-            Dim Stack As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
     End Sub
 
     Public Overridable Sub cmdRicerca_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdRicerca.Click
-        Dim errore As String = ""
-        Dim rows() As System.Data.DataRow = Nothing
-        Dim nrig As Integer = 0
         Try
-
-            Dim tipo As String = ""
-            Dim tiposcarto As String = ""
-            Dim tiposcartoannull As String = ""
 
             ValidaLastControl()
 
@@ -377,7 +370,7 @@ Partial Public Class FRMEFSESP
 
         Catch ex As Exception
 
-            Dim Stack As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -413,7 +406,7 @@ Partial Public Class FRMEFSESP
 
         Catch EX As Exception
 
-            Dim Stack As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -427,7 +420,7 @@ Partial Public Class FRMEFSESP
 
         Catch ex As Exception
 
-            Dim Stack As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
     End Sub

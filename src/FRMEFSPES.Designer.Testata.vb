@@ -1,7 +1,5 @@
 Imports System.Data.OleDb
-Imports SytaVan.Spesometro
 Imports SytaVan.CLN__STD
-Imports SytaVan.Spesometro.SimpleIntegrityChecks
 
 Partial Public Class FRMEFSPES
     Inherits FRM__CHIL
