@@ -23,9 +23,6 @@ Imports SytaVan.CLU__SPES
 Partial Public Class FRMEFSPES
   Inherits SytaVan.FRM__CHIL
   '--------------------------------------------------------------------------------
-#Region " Dichiarazioni "
-
-#End Region
   '--------------------------------------------------------------------------------
 #Region " Init & Load "
   Public Sub FRMEFSPES_ActivatedFirst(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ActivatedFirst
@@ -143,7 +140,7 @@ Partial Public Class FRMEFSPES
       grvRighe.bGestCtrlAltClick = False
 
       '---- Flag utilizzato per capire se le informazioni relative al 2015 sono state inserite 
-      bRelInf2015 = IIf(CLN__STD.NTSCInt(Strings.Left(CType(oApp.Db, CLDB__APP.CLA__DBAS).Release.ToString, 2)) < 21, True, False)
+      bRelInf2015 = CLN__STD.NTSCInt(Strings.Left(CType(oApp.Db, CLDB__APP.CLA__DBAS).Release.ToString, 2)) < 21
 
       ' bRelInf2015 is True when the first two characters of the database release parse to an
       ' integer below 21. For example, a release text starting with "20" gives 20 < 21, which
@@ -391,7 +388,7 @@ Partial Public Class FRMEFSPES
 
   Public Sub tlbNuovo_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbNuovo.ItemClick
     Dim _nMese As Integer = 0
-    Dim dttcDosm As CLE__CLDP
+    Dim oCleClDp As CLE__CLDP
     Dim objForm As FRMEFNUSP = Nothing
 
     Try
@@ -402,9 +399,9 @@ Partial Public Class FRMEFSPES
       oCleSpes.AzzeraNumeratore()
 
       objForm = CType(NTSNewFormModal("FRMEFNUSP"), FRMEFNUSP)
-      dttcDosm = New CLE__CLDP
+      oCleClDp = New CLE__CLDP
 
-      objForm.Init(oMenu, dttcDosm, DittaCorrente, Nothing)
+      objForm.Init(oMenu, oCleClDp, DittaCorrente, Nothing)
       objForm.InitEntity(oCleSpes)
       objForm.ShowDialog()
 
@@ -497,9 +494,9 @@ Partial Public Class FRMEFSPES
         .Item("spt_mese") = 0
         If oCleSpes.bNuspBlackList Or oCleSpes.bNuspAcquistiRSM Then
           If oCleSpes.bNuspBlackList Then
-            .Item("spt_mese") = NTSCInt(oCleSpes.nNuspMeseBL)
+            .Item("spt_mese") = oCleSpes.nNuspMeseBL
           Else
-            .Item("spt_mese") = NTSCInt(oCleSpes.nNuspMeseSE)
+            .Item("spt_mese") = oCleSpes.nNuspMeseSE
           End If
         End If
         If oCleSpes.strNuspTipocom = "A" Then
@@ -510,21 +507,21 @@ Partial Public Class FRMEFSPES
         .Item("spt_protdoc") = oCleSpes.lNuspProtdoc
 
         '-- Recupero quali tabelle sono state estratte 
-        .Item("spt_quadroFA") = IIf(CType(oCleSpes, CLE__BASE).dsShared.Tables("SPRIGHE").Select("sp_quadro = 'FA'").Length = 0, "N", "S").ToString
-        .Item("spt_quadroSA") = IIf(CType(oCleSpes, CLE__BASE).dsShared.Tables("SPRIGHE").Select("sp_quadro = 'SA'").Length = 0, "N", "S").ToString
+        .Item("spt_quadroFA") = IIf(oCleSpes.dsShared.Tables("SPRIGHE").Select("sp_quadro = 'FA'").Length = 0, "N", "S").ToString
+        .Item("spt_quadroSA") = IIf(oCleSpes.dsShared.Tables("SPRIGHE").Select("sp_quadro = 'SA'").Length = 0, "N", "S").ToString
 
-        .Item("spt_quadroBL") = IIf(CType(oCleSpes, CLE__BASE).dsShared.Tables("SPRIGHE").Select("sp_quadro = 'BL'").Length = 0, "N", "S").ToString
+        .Item("spt_quadroBL") = IIf(oCleSpes.dsShared.Tables("SPRIGHE").Select("sp_quadro = 'BL'").Length = 0, "N", "S").ToString
 
-        .Item("spt_quadroFE") = IIf(CType(oCleSpes, CLE__BASE).dsShared.Tables("SPRIGHE").Select("sp_quadro = 'FE'").Length = 0, "N", "S").ToString
-        .Item("spt_quadroFR") = IIf(CType(oCleSpes, CLE__BASE).dsShared.Tables("SPRIGHE").Select("sp_quadro = 'FR'").Length = 0, "N", "S").ToString
+        .Item("spt_quadroFE") = IIf(oCleSpes.dsShared.Tables("SPRIGHE").Select("sp_quadro = 'FE'").Length = 0, "N", "S").ToString
+        .Item("spt_quadroFR") = IIf(oCleSpes.dsShared.Tables("SPRIGHE").Select("sp_quadro = 'FR'").Length = 0, "N", "S").ToString
 
-        .Item("spt_quadroNE") = IIf(CType(oCleSpes, CLE__BASE).dsShared.Tables("SPRIGHE").Select("sp_quadro = 'NE'").Length = 0, "N", "S").ToString
-        .Item("spt_quadroNR") = IIf(CType(oCleSpes, CLE__BASE).dsShared.Tables("SPRIGHE").Select("sp_quadro = 'NR'").Length = 0, "N", "S").ToString
+        .Item("spt_quadroNE") = IIf(oCleSpes.dsShared.Tables("SPRIGHE").Select("sp_quadro = 'NE'").Length = 0, "N", "S").ToString
+        .Item("spt_quadroNR") = IIf(oCleSpes.dsShared.Tables("SPRIGHE").Select("sp_quadro = 'NR'").Length = 0, "N", "S").ToString
 
-        .Item("spt_quadroDF") = IIf(CType(oCleSpes, CLE__BASE).dsShared.Tables("SPRIGHE").Select("sp_quadro = 'DF'").Length = 0, "N", "S").ToString
-        .Item("spt_quadroFN") = IIf(CType(oCleSpes, CLE__BASE).dsShared.Tables("SPRIGHE").Select("sp_quadro = 'FN'").Length = 0, "N", "S").ToString
-        .Item("spt_quadroSE") = IIf(CType(oCleSpes, CLE__BASE).dsShared.Tables("SPRIGHE").Select("sp_quadro = 'SE'").Length = 0, "N", "S").ToString
-        .Item("spt_quadroTU") = IIf(CType(oCleSpes, CLE__BASE).dsShared.Tables("SPRIGHE").Select("sp_quadro = 'TU'").Length = 0, "N", "S").ToString
+        .Item("spt_quadroDF") = IIf(oCleSpes.dsShared.Tables("SPRIGHE").Select("sp_quadro = 'DF'").Length = 0, "N", "S").ToString
+        .Item("spt_quadroFN") = IIf(oCleSpes.dsShared.Tables("SPRIGHE").Select("sp_quadro = 'FN'").Length = 0, "N", "S").ToString
+        .Item("spt_quadroSE") = IIf(oCleSpes.dsShared.Tables("SPRIGHE").Select("sp_quadro = 'SE'").Length = 0, "N", "S").ToString
+        .Item("spt_quadroTU") = IIf(oCleSpes.dsShared.Tables("SPRIGHE").Select("sp_quadro = 'TU'").Length = 0, "N", "S").ToString
 
         .Item("spt_formato") = oCleSpes.strNuspFormato
         .Item("spt_arr") = IIf(oCleSpes.bNuspArrotondamentoDifetto, "S", "N").ToString

@@ -16,7 +16,7 @@ Partial Public Class FRMEFSPES
         Dim strErrore As String
         ' The tables are built fresh on each call. They live only as lookup sources for the combo
         ' columns configured below.
-        Dim dtbDatiTappoTipoConto As New DataTable, dtbDatiTipMov As New DataTable, dtbDatiTipDoc As New DataTable, dtbDatiNolLea As New DataTable
+        Dim dtbDatiTipoConto As New DataTable, dtbDatiTipMov As New DataTable, dtbDatiTipDoc As New DataTable, dtbDatiNolLea As New DataTable
         Dim dtbDatiTipopbl As New DataTable
 
         Try
@@ -63,7 +63,7 @@ Partial Public Class FRMEFSPES
 
             ' Each row pairs a one-letter code with its label. A stored value with no matching
             ' code here has no entry in the combo.
-            With dtbDatiTappoTipoConto
+            With dtbDatiTipoConto
                 .Columns.Add("cod", GetType(String))
                 .Columns.Add("val", GetType(String))
                 .Rows.Add(New Object() {"C", "Cliente"})
@@ -78,7 +78,7 @@ Partial Public Class FRMEFSPES
             xxx_sel.NTSSetParamCHK(oMenu, oApp.Tr(Me, 130239624025643422, "Seleziona"), "S", "N")
             spt_quadro.NTSSetParamSTR(oMenu, oApp.Tr(Me, 130238025236447319, "Quadro"), 0, True)
             spt_idencf.NTSSetParamSTR(oMenu, oApp.Tr(Me, 130238025513246009, "Conto C/F"), 50, False)
-            spt_tipoconto.NTSSetParamCMB(oMenu, oApp.Tr(Me, 130239905068291108, "Tipo conto"), dtbDatiTappoTipoConto, "val", "cod")
+            spt_tipoconto.NTSSetParamCMB(oMenu, oApp.Tr(Me, 130239905068291108, "Tipo conto"), dtbDatiTipoConto, "val", "cod")
             spt_conto.NTSSetParamNUMTabe(oMenu, oApp.Tr(Me, 130239853858593952, "Conto"), 3)
             xx_conto.NTSSetParamSTR(oMenu, oApp.Tr(Me, 130239906973579112, "Descrizione conto"), 0, True)
             ' The Italian VAT number has 11 digits and the fiscal code has 16 characters, which

@@ -3,17 +3,13 @@ Imports SytaVan.CLN__STD
 Partial Public Class FRMEFSPES
     Inherits SytaVan.FRM__CHIL
 
-#Region " Codice generato dalla Progettazione Windows Form "
-
-#End Region
-
     Public Overridable Sub tlbInsQuadro_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbInsQuadro.ItemClick
 
         Dim oFrmEfInQu As FRMEFINQU = Nothing
         Dim oCleClDp As CLE__CLDP = Nothing
         Dim oClePaTb As New CLE__PATB
         Dim dt As New DataTable
-        Dim bZoomConSottoconti As Boolean = True
+        Dim bQuadriInseribili As Boolean = True
         Dim dtMem As New DataTable
         Dim oGroupBy As CLEGROUPBY = Nothing
 
@@ -24,8 +20,8 @@ Partial Public Class FRMEFSPES
             oGroupBy = New CLEGROUPBY
             ' Groups the shared SPTESTATE headers by spt_quadro, so dtMem holds one row per
             ' distinct section already present and its row count is the number of sections in use.
-            ' If the grouping returns False, bZoomConSottoconti stays True and the insert goes on.
-            If oGroupBy.NTSGroupBy(CType(oCleSpes, CLE__BASE).dsShared.Tables("SPTESTATE"), dtMem, "spt_quadro", "", "spt_quadro") Then
+            ' If the grouping returns False, bQuadriInseribili stays True and the insert goes on.
+            If oGroupBy.NTSGroupBy(oCleSpes.dsShared.Tables("SPTESTATE"), dtMem, "spt_quadro", "", "spt_quadro") Then
 
                 Select Case oCleSpes.strFormato
 
@@ -34,7 +30,7 @@ Partial Public Class FRMEFSPES
                     Case "A"
                         'province e comuni
                         If dtMem.Rows.Count >= 4 Then
-                            bZoomConSottoconti = False
+                            bQuadriInseribili = False
                         End If
 
                     ' With format "B" the ceiling is eight sections, so a ninth is refused. Any
@@ -43,7 +39,7 @@ Partial Public Class FRMEFSPES
                     Case "B"
                         'filiali
                         If dtMem.Rows.Count >= 8 Then
-                            bZoomConSottoconti = False
+                            bQuadriInseribili = False
                         End If
 
                 End Select
@@ -51,7 +47,7 @@ Partial Public Class FRMEFSPES
             End If
 
             'zoom anagrafica
-            If Not bZoomConSottoconti Then
+            If Not bQuadriInseribili Then
                 oApp.MsgBoxInfo(oApp.Tr(Me, 130246570189724326, "Attenzione!" & ControlChars.NewLine & _
                       "Non è possibile inserire ulteriori quadri." & ControlChars.NewLine & _
                       "Operazione annullata."))
@@ -83,7 +79,7 @@ Partial Public Class FRMEFSPES
 
 ' Target of the GoTo below. The account lookup reopens until a non-"S" account is picked. An empty
 ' result or a failed ValCodiceDb ends the handler instead.
-Retrolinea:
+RiapriZoom:
             ' Cleared so that an empty result from ZoomStrIn can be detected and a value left by
             ' an earlier zoom is not taken as the chosen account.
             NTSZOOM.strIn = "" 'resetto valore per sicurezza
@@ -103,7 +99,7 @@ Retrolinea:
             If NTSCStr(dt.Rows(0)("an_tipo")) = "S" Then
                 oApp.MsgBoxInfo(oApp.Tr(Me, 130246631700227174, "Attenzione!" & ControlChars.NewLine & _
                     "Il conto indicato non può far parte dei Sottoconti."))
-                GoTo Retrolinea
+                GoTo RiapriZoom
             End If
 
             ' richiamo aggiungiquadro

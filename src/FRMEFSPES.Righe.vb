@@ -8,38 +8,6 @@ Imports DevExpress.XtraGrid.Views.Base
 Partial Public Class FRMEFSPES
     Inherits FRM__CHIL
 
-#Region " Variabili "
-    '------------------------------------------------------
-    '------------------------------------------------------
-    '------------------------------------------------------
-    '------------------------------------------------------
-    '------------------------------------------------------
-    '------------------------------------------------------
-    'Variabili per il controllo dati da esportare in file
-    '------------------------------------------------------
-    '------------------------------------------------------
-    ' Variabile per controllare il numero di righe del
-    ' file di esportazione da generare 
-    '------------------------------------------------------
-    'Variabile per la numerazione dei record di tipo <FA>
-    '------------------------------------------------------
-    'Variabile per la numerazione dei record di tipo <SA>
-    '------------------------------------------------------
-    'Variabile per la numerazione dei record <BL>
-    'Variabili per la numerazione dei record <FE>
-    '------------------------------------------------------
-    'Variabili per la numerazione dei record <FR>
-    '------------------------------------------------------
-    'Variabile per la numerazione dei record di tipo <NE>
-    '------------------------------------------------------
-    'Variabile per la numerazione dei record di tipo <NR>
-    '------------------------------------------------------
-    'Variabile per la numerazione dei record di tipo <DF>
-    '------------------------------------------------------
-    'Variabile di scrittura per il generatore di file
-    '------------------------------------------------------
-#End Region
-
 #Region " Eventi della Griglia RIGHE "
     ''' <summary>
     ''' Cells are painted by hand: fill the background, then draw the text 2 pixels narrower so it
@@ -56,13 +24,13 @@ Partial Public Class FRMEFSPES
                 If oCleSpes.strQuadro = "FA" _
                 Or oCleSpes.strQuadro = "BL" Then
                     Select Case e.Column.FieldName
-                        Case "sp_imponibatt", "sp_imponibatt", "sp_impostaatt", "sp_ivanonespatt", "sp_impserv", "sp_imponibvaratt", "sp_impvaratt"
+                        Case "sp_imponibatt", "sp_impostaatt", "sp_ivanonespatt", "sp_impserv", "sp_imponibvaratt", "sp_impvaratt"
                             .Graphics.FillRectangle(Brushes.LightSteelBlue, r)
                             r.Width -= 2
                             .Appearance.DrawString(.Cache, .DisplayText, r)
                             .Handled = True
 
-                        Case "sp_imponibpass", "sp_imponibpass", "sp_impostapass", "sp_ivanonesppass", "sp_imponibvarpass", "sp_impvarpass"
+                        Case "sp_imponibpass", "sp_impostapass", "sp_ivanonesppass", "sp_imponibvarpass", "sp_impvarpass"
                             .Graphics.FillRectangle(Brushes.Crimson, r)
                             r.Width -= 2
                             .Appearance.DrawString(.Cache, .DisplayText, r)
@@ -123,18 +91,18 @@ Partial Public Class FRMEFSPES
                                 Select Case e.Column.FieldName
                                     Case "sp_pariva"
                                         If CLN__STD.NTSCStr(grvRighe.GetRowCellValue(e.RowHandle, "sp_pariva")).Trim <> "" Then
-                                            Dim op As Boolean = oApp.CheckCfpi(2, CLN__STD.NTSCStr(grvRighe.GetRowCellValue(e.RowHandle, "sp_pariva")))
-                                            If op = False Then .Graphics.FillRectangle(Brushes.DarkOrange, r)
-                                            If op = True Then .Graphics.FillRectangle(Brushes.LightGreen, r)
+                                            Dim bValido As Boolean = oApp.CheckCfpi(2, CLN__STD.NTSCStr(grvRighe.GetRowCellValue(e.RowHandle, "sp_pariva")))
+                                            If bValido = False Then .Graphics.FillRectangle(Brushes.DarkOrange, r)
+                                            If bValido = True Then .Graphics.FillRectangle(Brushes.LightGreen, r)
                                             r.Width -= 2
                                             .Appearance.DrawString(.Cache, .DisplayText, r)
                                             .Handled = True
                                         End If
                                     Case "sp_codfis"
                                         If CLN__STD.NTSCStr(grvRighe.GetRowCellValue(e.RowHandle, "sp_codfis")).Trim <> "" Then
-                                            Dim op As Boolean = oApp.CheckCfpi(3, CLN__STD.NTSCStr(grvRighe.GetRowCellValue(e.RowHandle, "sp_codfis")))
-                                            If op = False Then .Graphics.FillRectangle(Brushes.DarkOrange, r)
-                                            If op = True Then .Graphics.FillRectangle(Brushes.LightGreen, r)
+                                            Dim bValido As Boolean = oApp.CheckCfpi(3, CLN__STD.NTSCStr(grvRighe.GetRowCellValue(e.RowHandle, "sp_codfis")))
+                                            If bValido = False Then .Graphics.FillRectangle(Brushes.DarkOrange, r)
+                                            If bValido = True Then .Graphics.FillRectangle(Brushes.LightGreen, r)
                                         End If
                                         r.Width -= 2
                                         .Appearance.DrawString(.Cache, .DisplayText, r)
@@ -160,15 +128,15 @@ Partial Public Class FRMEFSPES
     ''' prompt.
     ''' </summary>
     Public Overridable Sub CancellaRigheTestata()
-        Dim strInternalAction As String = ""
-        Dim strInternalCode As String = ""
+        Dim strQuadro As String = ""
+        Dim strIdencf As String = ""
         Try
             If dsTestate.Tables("SPTESTATE").Select("xxx_sel = 'S'").Length = 0 Then
                 oApp.MsgBoxInfo(oApp.Tr(Me, 130241643262471035, "Attenzione!" & vbCrLf & "Non esistono righe selezionate per il quadro corrente, cancellazione non possibile."))
                 Exit Sub
             End If
             '-----------------------------------------------------------------------------------------------------------
-            If oApp.MsgBoxInfoYesNo_DefNo(oApp.Tr(Me, 130239657939929182, "Confermare la cancellazione delle righe selezionate e del relativo dettaglio?")) = MsgBoxResult.No Then Exit Sub
+            If oApp.MsgBoxInfoYesNo_DefNo(oApp.Tr(Me, 130239657939929182, "Confermare la cancellazione delle righe selezionate e del relativo dettaglio?")) = DialogResult.No Then Exit Sub
             '-----------------------------------------------------------------------------------------------------------
             For n As Integer = dsTestate.Tables("SPTESTATE").Rows.Count - 1 To 0 Step -1
                 ' The loop runs backwards because Delete followed by AcceptChanges removes the row
@@ -177,21 +145,21 @@ Partial Public Class FRMEFSPES
                     With dsTestate.Tables("SPTESTATE").Rows(n)
                         ' spt_quadro and spt_idencf are read before Delete, because the values of
                         ' a deleted row can no longer be read.
-                        strInternalAction = CLN__STD.NTSCStr(.Item("spt_quadro"))
-                        strInternalCode = CLN__STD.NTSCStr(.Item("spt_idencf"))
+                        strQuadro = CLN__STD.NTSCStr(.Item("spt_quadro"))
+                        strIdencf = CLN__STD.NTSCStr(.Item("spt_idencf"))
                         dsTestate.Tables("SPTESTATE").Rows(n).Delete()
                         dsTestate.Tables("SPTESTATE").AcceptChanges()
                         '-----------------------------------------------------------------------------------------------
-                        oCleSpes.TestateCancella(strInternalAction, strInternalCode)
+                        oCleSpes.TestateCancella(strQuadro, strIdencf)
                         '-----------------------------------------------------------------------------------------------
                     End With
                 End If
             Next
 
-            ' strInternalAction holds the quadro of the last row deleted. If dsShared has no
+            ' strQuadro holds the quadro of the last row deleted. If dsShared has no
             ' header left for that quadro, the header columns are re-enabled and focus moves to
             ' spt_conto. Otherwise the detail is reloaded for the header that is now current.
-            If Me.oCleSpes.dsShared.Tables("SPTESTATE").Select("spt_quadro = " & CLN__STD.CStrSQL(strInternalAction)).Length = 0 Then
+            If Me.oCleSpes.dsShared.Tables("SPTESTATE").Select("spt_quadro = " & CLN__STD.CStrSQL(strQuadro)).Length = 0 Then
                 AbilitaDisabilitaColonneTestata(True)
                 grvTestate.Focus()
                 grvTestate.LeftCoord = 0
@@ -273,25 +241,25 @@ Partial Public Class FRMEFSPES
     ''' order as the header deletion. Afterwards it refreshes the totals through AggiornaImporti.
     ''' </summary>
     Public Overridable Sub CancellaRigheRighe()
-        Dim nInternalCode As Integer = 0
+        Dim nProgr As Integer = 0
         Try
             If dsRighe.Tables("SPRIGHE").Select("xx_sel = 'S'").Length = 0 Then
                 oApp.MsgBoxInfo(oApp.Tr(Me, 130241658219360324, "Attenzione!" & vbCrLf & "Non esistono righe di dettaglio selezionate, cancellazione non possibile."))
                 Exit Sub
             End If
             '-----------------------------------------------------------------------------------------------------------
-            If oApp.MsgBoxInfoYesNo_DefNo(oApp.Tr(Me, 130241658592167608, "Confermare la cancellazione delle righe di dettaglio selezionate?")) = MsgBoxResult.No Then Exit Sub
+            If oApp.MsgBoxInfoYesNo_DefNo(oApp.Tr(Me, 130241658592167608, "Confermare la cancellazione delle righe di dettaglio selezionate?")) = DialogResult.No Then Exit Sub
             '-----------------------------------------------------------------------------------------------------------
             For n As Integer = dsRighe.Tables("SPRIGHE").Rows.Count - 1 To 0 Step -1
                 If CLN__STD.NTSCStr(dsRighe.Tables("SPRIGHE").Rows(n).Item("xx_sel")) = "S" Then
                     With dsRighe.Tables("SPRIGHE").Rows(n)
                         ' sp_progr is read before Delete, because RigheCancella needs it once the
                         ' row is gone.
-                        nInternalCode = CLN__STD.NTSCInt(.Item("sp_progr"))
+                        nProgr = CLN__STD.NTSCInt(.Item("sp_progr"))
                         dsRighe.Tables("SPRIGHE").Rows(n).Delete()
                         dsRighe.Tables("SPRIGHE").AcceptChanges()
                         '-----------------------------------------------------------------------------------------------
-                        oCleSpes.RigheCancella(nInternalCode)
+                        oCleSpes.RigheCancella(nProgr)
                         '-----------------------------------------------------------------------------------------------
                     End With
                 End If
@@ -312,7 +280,7 @@ Partial Public Class FRMEFSPES
     ''' </summary>
     Public Overridable Function SalvaRigaRighe() As Boolean
         Dim nCount As Integer = 0
-        Dim strTipoPubbl As String = ""
+        Dim strTipopbl As String = ""
         Try
             '--->
             Dim n As DialogResult
@@ -335,32 +303,32 @@ Partial Public Class FRMEFSPES
                     '----------------------------------------------------------------------------------------------
                     If oCleSpes.RigheSalva(grvTestate.NTSGetCurrentDataRow(), grvRighe.NTSGetCurrentDataRow()) = False Then Return False
                     '----------------------------------------------------------------------------------------------
-                    strTipoPubbl = CLN__STD.NTSCStr(grvRighe.NTSGetCurrentDataRow("sp_tipopbl"))
+                    strTipopbl = CLN__STD.NTSCStr(grvRighe.NTSGetCurrentDataRow("sp_tipopbl"))
                     ' The saved row is accepted first, so the loop below only changes rows that
                     ' are already committed.
                     dsRighe.Tables("SPRIGHE").AcceptChanges()
                     ' Every row loaded in SPRIGHE receives the same sp_tipopbl, so all detail of
                     ' one header shares a single value.
                     For nCount = 0 To dsRighe.Tables("SPRIGHE").Rows.Count - 1
-                        dsRighe.Tables("SPRIGHE").Rows(nCount)("sp_tipopbl") = strTipoPubbl
+                        dsRighe.Tables("SPRIGHE").Rows(nCount)("sp_tipopbl") = strTipopbl
                         If oCleSpes.bAggiornaRiepilogativo Then dsRighe.Tables("SPRIGHE").Rows(nCount)("sp_riepilogativo") = "S"
                     Next
                     ' Accepting here keeps the copied values from showing as pending edits in the
                     ' detail grid.
                     dsRighe.Tables("SPRIGHE").AcceptChanges()
                     '---> Aggiorno il valore di quelle ancora nello Shared.
-                    Dim oRowAppoDR As DataRow
+                    Dim dtrAppo As DataRow
                     ' The same values are written into dsShared, limited to rows with the current
                     ' header's quadro and idencf. This keeps the shared copy in line with the
                     ' grid.
                     For nCount = 0 To Me.oCleSpes.dsShared.Tables("SPRIGHE").Rows.Count - 1
-                        oRowAppoDR = Me.oCleSpes.dsShared.Tables("SPRIGHE").Rows(nCount)
+                        dtrAppo = Me.oCleSpes.dsShared.Tables("SPRIGHE").Rows(nCount)
                         '-----> Coinvolge solo quelle del Quadro e della Testata selezionata.
-                        If CLN__STD.NTSCStr(oRowAppoDR("sp_quadro")) = CLN__STD.NTSCStr(grvTestate.NTSGetCurrentDataRow()("spt_quadro")) And _
-                           CLN__STD.NTSCStr(oRowAppoDR("sp_idencf")) = CLN__STD.NTSCStr(grvTestate.NTSGetCurrentDataRow()("spt_idencf")) Then
+                        If CLN__STD.NTSCStr(dtrAppo("sp_quadro")) = CLN__STD.NTSCStr(grvTestate.NTSGetCurrentDataRow()("spt_quadro")) And _
+                           CLN__STD.NTSCStr(dtrAppo("sp_idencf")) = CLN__STD.NTSCStr(grvTestate.NTSGetCurrentDataRow()("spt_idencf")) Then
                             '-----> Aggiorno l'eventuale Record nello Shared.
-                            oRowAppoDR("sp_tipopbl") = strTipoPubbl
-                            If oCleSpes.bAggiornaRiepilogativo Then oRowAppoDR("sp_riepilogativo") = "S"
+                            dtrAppo("sp_tipopbl") = strTipopbl
+                            If oCleSpes.bAggiornaRiepilogativo Then dtrAppo("sp_riepilogativo") = "S"
                         End If
                     Next
                     Me.oCleSpes.dsShared.Tables("SPRIGHE").AcceptChanges()

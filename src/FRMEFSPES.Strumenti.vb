@@ -6,10 +6,6 @@ Partial Public Class FRMEFSPES
     Inherits SytaVan.FRM__CHIL
 
     '-------------------------------------------------------------------------------------------------
-    ' PROPRIETA' LOCALI ALLA FORM (PUBLIC)
-    '-------------------------------------------------------------------------------------------------
-
-    '-------------------------------------------------------------------------------------------------
     ' EVENTI MENU.
     '-------------------------------------------------------------------------------------------------
     ' ---------------------------------------------------------------------------------------
@@ -126,7 +122,7 @@ Partial Public Class FRMEFSPES
                 ' The options string is "APRI;<an_tipo>;<account padded to 9 digits>", so account
                 ' 1234 is passed as "000001234" together with the type read from the record found
                 ' above.
-                oMenu.RunChild("BS--CLIE", "CLS--CLIE", oApp.Tr(Me, 130247484754181424, "Anagrafica Clienti/Fornitori"), DittaCorrente, "", "", Nothing, ("APRI") & ";" & CLN__STD.NTSCStr(dt.Rows(0)("an_tipo")) & ";" & CLN__STD.NTSCStr(conto).PadLeft(9, "0"c), True, True)
+                oMenu.RunChild("BS--CLIE", "CLS--CLIE", oApp.Tr(Me, 130247484754181424, "Anagrafica Clienti/Fornitori"), DittaCorrente, "", "", Nothing, "APRI;" & CLN__STD.NTSCStr(dt.Rows(0)("an_tipo")) & ";" & CLN__STD.NTSCStr(conto).PadLeft(9, "0"c), True, True)
 
             End If
 
@@ -145,7 +141,7 @@ Partial Public Class FRMEFSPES
     Public Overridable Sub tlbApriPrinot_ItemClick(ByVal sender As Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles tlbApriPrinot.ItemClick
         ' devo capire se apro la fattura figurativa o la prima nota
         Dim bIsFatturaFigurativa As Boolean = False
-        Dim sOpzioni As String = ""
+        Dim strOpzioni As String = ""
         Try
             ' Connessione negata: esco
             If Not pnSpes.Visible Then Exit Sub
@@ -194,12 +190,12 @@ Partial Public Class FRMEFSPES
                 ' The options string is "APRI;<short date>;<number padded to 6 digits>", so entry
                 ' number 42 becomes "000042"; the date follows the short date format of the
                 ' current culture.
-                sOpzioni = "APRI;" & CLN__STD.NTSCDate(grvRighe.NTSGetCurrentDataRow()("sp_datregpn")).ToShortDateString & _
+                strOpzioni = "APRI;" & CLN__STD.NTSCDate(grvRighe.NTSGetCurrentDataRow()("sp_datregpn")).ToShortDateString & _
                                      ";" & CLN__STD.NTSCInt(grvRighe.NTSGetCurrentDataRow()("sp_numregpn")).ToString("000000")
                 If Not bIsFatturaFigurativa Then
-                    oMenu.RunChild("BSCGPRIN", "CLSCGPRIN", oApp.Tr(Me, 128784105251562000, "Gestione Prima Nota"), DittaCorrente, "", "BNCGPRIN", Nothing, sOpzioni, True, True)
+                    oMenu.RunChild("BSCGPRIN", "CLSCGPRIN", oApp.Tr(Me, 128784105251562000, "Gestione Prima Nota"), DittaCorrente, "", "BNCGPRIN", Nothing, strOpzioni, True, True)
                 Else
-                    oMenu.RunChild("BSCGFTFG", "CLSCGFTFG", oApp.Tr(Me, 130783256056760159, "Gestione Fattura Figurativa"), DittaCorrente, "", "BNCGFTFG", Nothing, sOpzioni, True, True)
+                    oMenu.RunChild("BSCGFTFG", "CLSCGFTFG", oApp.Tr(Me, 130783256056760159, "Gestione Fattura Figurativa"), DittaCorrente, "", "BNCGFTFG", Nothing, strOpzioni, True, True)
                 End If
             End If
 
@@ -287,8 +283,8 @@ Partial Public Class FRMEFSPES
                 Exit Sub
             End If
             frm = CType(NTSNewFormModal("FRMEFREES"), FRMEFREES)
-            Dim oCallParams As New CLE__CLDP
-            Call frm.Init(oMenu, oCallParams, DittaCorrente, Nothing)
+            Dim oCleClDp As New CLE__CLDP
+            Call frm.Init(oMenu, oCleClDp, DittaCorrente, Nothing)
             ' The dialog receives the same entity as this form, so any choice made there acts on
             ' the elaboration opened here.
             Call frm.InitEntity(oCleSpes)

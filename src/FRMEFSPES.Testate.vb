@@ -262,7 +262,7 @@ Partial Public Class FRMEFSPES
     ''' </summary>
     Public Overridable Sub grvTestate_CustomDrawCell(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs) Handles grvTestate.CustomDrawCell
         Dim rect As Rectangle
-        Dim strColore As String
+        Dim strPicfOk As String
         Try
 
             rect = e.Bounds
@@ -270,12 +270,12 @@ Partial Public Class FRMEFSPES
             If grvTestate.GetRowCellValue(e.RowHandle, "spt_idencf") Is Nothing Then Exit Sub
             Select Case e.Column.FieldName
                 Case "spt_idencf" '  se id fiscale valido colore verde, altrimenti arancione
-                    strColore = NTSCStr(grvTestate.GetRowCellValue(e.RowHandle, "spt_picfok"))
+                    strPicfOk = NTSCStr(grvTestate.GetRowCellValue(e.RowHandle, "spt_picfok"))
                     ' Only "S" and "N" get a fill. Any other flag still draws the text, on an
                     ' unfilled background.
-                    If strColore = "S" Then
+                    If strPicfOk = "S" Then
                         e.Graphics.FillRectangle(Brushes.LightGreen, rect)
-                    ElseIf strColore = "N" Then
+                    ElseIf strPicfOk = "N" Then
                         e.Graphics.FillRectangle(Brushes.DarkOrange, rect)
                     End If
                     ' The 2-pixel trim keeps the text off the right border of the cell.
@@ -331,12 +331,12 @@ Partial Public Class FRMEFSPES
             '
             If oCleSpes.strQuadro = "FA" Or oCleSpes.strQuadro = "BL" Then
                 Select Case e.Column.FieldName
-                    Case "spt_imponibatt", "spt_imponibatt", "spt_impostaatt", "spt_ivanonespatt", "spt_impserv", "spt_imponibvaratt", "spt_impvaratt"   ' attive
+                    Case "spt_imponibatt", "spt_impostaatt", "spt_ivanonespatt", "spt_impserv", "spt_imponibvaratt", "spt_impvaratt"   ' attive
                         e.Graphics.FillRectangle(Brushes.LightSteelBlue, rect)
                         rect.Width -= 2
                         e.Appearance.DrawString(e.Cache, e.DisplayText, rect)
                         e.Handled = True
-                    Case "spt_imponibpass", "spt_imponibpass", "spt_impostapass", "spt_ivanonesppass", "spt_imponibvarpass", "spt_impvarpass"   ' passive 
+                    Case "spt_imponibpass", "spt_impostapass", "spt_ivanonesppass", "spt_imponibvarpass", "spt_impvarpass"   ' passive 
                         e.Graphics.FillRectangle(Brushes.Crimson, rect)
                         rect.Width -= 2
                         e.Appearance.DrawString(e.Cache, e.DisplayText, rect)
