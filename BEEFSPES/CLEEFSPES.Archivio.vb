@@ -37,20 +37,20 @@ Partial Public Class CLEEFSPES
 
     ''' <summary>The run headers of the company in the period (when bSelPeriodo; 0 = any) holding at least one of the ticked sections: table SPTESTATE of dsOut.</summary>
     Public Sub SelezionaDati(ByVal bSelPeriodo As Boolean, ByVal nAnno As Integer, ByVal nMese As Integer, ByVal bFA As Boolean, ByVal bSA As Boolean, ByVal bBL As Boolean, ByVal bFE As Boolean, ByVal bFR As Boolean, ByVal bNE As Boolean, ByVal bNR As Boolean, ByVal bDF As Boolean, ByVal bFN As Boolean, ByVal bSE As Boolean, ByVal bTU As Boolean, ByRef dsOut As DataSet)
-        Dim strQuadri As New List(Of String)
+        Dim lstCondizioni As New List(Of String)
         Dim bQuadri As Boolean() = {bFA, bSA, bBL, bFE, bFR, bNE, bNR, bDF, bFN, bSE, bTU}
         Dim strCodici As String() = {"fa", "sa", "bl", "fe", "fr", "ne", "nr", "df", "fn", "se", "tu"}
         For n As Integer = 0 To strCodici.Length - 1
-            If bQuadri(n) Then strQuadri.Add("spt_quadro" & strCodici(n) & " = 'S'")
+            If bQuadri(n) Then lstCondizioni.Add("spt_quadro" & strCodici(n) & " = 'S'")
         Next
-        If strQuadri.Count = 0 Then strQuadri.Add("0")
+        If lstCondizioni.Count = 0 Then lstCondizioni.Add("0")
         If Not bSelPeriodo Then
             nAnno = 0
             nMese = 0
         End If
         Dim dt As DataTable = Db.OpenRecordset("SELECT spt_idelab, spt_descriz, spt_dataelab, spt_anno, spt_mese, spt_tipocom, " &
             String.Join(", ", strCodici.Select(Function(c) "spt_quadro" & c)) & " FROM spelab WHERE codditt = @p0 AND (@p1 = 0 OR spt_anno = @p1) " &
-            "AND (@p2 = 0 OR spt_mese = @p2) AND (" & String.Join(" OR ", strQuadri) & ") ORDER BY spt_idelab", Ditta, nAnno, nMese)
+            "AND (@p2 = 0 OR spt_mese = @p2) AND (" & String.Join(" OR ", lstCondizioni) & ") ORDER BY spt_idelab", Ditta, nAnno, nMese)
         dt.TableName = "SPTESTATE"
         If dsOut Is Nothing Then dsOut = New DataSet
         dsOut.Tables.Clear()

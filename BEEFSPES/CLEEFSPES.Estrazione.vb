@@ -215,11 +215,11 @@ Partial Public Class CLEEFSPES
             For Each t As DataRow In dsShared.Tables("SPTESTATE").Select("", "spt_quadro, spt_idencf")
                 Dim strQ As String = NTSCStr(t("spt_quadro"))
                 Dim strPariva As String = NTSCStr(t("spt_pariva")).Trim, strCodfis As String = NTSCStr(t("spt_codfis")).Trim
-                Dim strCF As String = "Quadro " & strQ & " - conto " & NTSCStr(t("spt_conto")) & " " & NTSCStr(t("xx_conto")) & ": "
-                If strPariva <> "" AndAlso Not oApp.CheckCfpi(2, strPariva) Then lstRighe.Add(strCF & "partita iva '" & strPariva & "' errata")
-                If strCodfis <> "" AndAlso Not oApp.CheckCfpi(3, strCodfis) Then lstRighe.Add(strCF & "codice fiscale '" & strCodfis & "' errato")
-                If strPariva = "" AndAlso strCodfis = "" AndAlso Array.IndexOf({"FA", "FE", "FR", "NE", "NR"}, strQ) >= 0 Then lstRighe.Add(strCF & "partita iva e codice fiscale mancanti")
-                If strCodfis = "" AndAlso (strQ = "SA" OrElse strQ = "DF") Then lstRighe.Add(strCF & "codice fiscale mancante")
+                Dim strIntestazione As String = "Quadro " & strQ & " - conto " & NTSCStr(t("spt_conto")) & " " & NTSCStr(t("xx_conto")) & ": "
+                If strPariva <> "" AndAlso Not oApp.CheckCfpi(2, strPariva) Then lstRighe.Add(strIntestazione & "partita iva '" & strPariva & "' errata")
+                If strCodfis <> "" AndAlso Not oApp.CheckCfpi(3, strCodfis) Then lstRighe.Add(strIntestazione & "codice fiscale '" & strCodfis & "' errato")
+                If strPariva = "" AndAlso strCodfis = "" AndAlso Array.IndexOf({"FA", "FE", "FR", "NE", "NR"}, strQ) >= 0 Then lstRighe.Add(strIntestazione & "partita iva e codice fiscale mancanti")
+                If strCodfis = "" AndAlso (strQ = "SA" OrElse strQ = "DF") Then lstRighe.Add(strIntestazione & "codice fiscale mancante")
             Next
             strNomeFileLOG = IO.Path.Combine(IO.Path.GetDirectoryName(oApp.ErrorLogFile), "SPESOMETRO_" & Ditta & "_" & lIdelab & ".log")
             If lstRighe.Count = 0 Then Return False

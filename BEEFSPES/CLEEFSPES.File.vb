@@ -129,11 +129,11 @@ Partial Public Class CLEEFSPES
     ''' <summary>Appends up to nMax rows of dtt to dttOut, column by name (the sums come as real numbers).</summary>
     Private Shared Sub AccodaRighe(ByVal dttOut As DataTable, ByVal dtt As DataTable, ByVal nMax As Integer)
         For Each r As DataRow In dtt.Rows.Cast(Of DataRow).Take(nMax)
-            Dim n As DataRow = dttOut.NewRow
+            Dim dtrNuova As DataRow = dttOut.NewRow
             For Each c As DataColumn In dtt.Columns
-                n(c.ColumnName) = r(c)
+                dtrNuova(c.ColumnName) = r(c)
             Next
-            dttOut.Rows.Add(n)
+            dttOut.Rows.Add(dtrNuova)
         Next
         dttOut.AcceptChanges()
     End Sub

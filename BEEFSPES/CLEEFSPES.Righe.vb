@@ -13,12 +13,12 @@ Partial Public Class CLEEFSPES
             dt.Columns.Add(strCol, GetType(Integer)).DefaultValue = 0
         Next
         For Each r As DataRow In dsShared.Tables("SPTESTATE").Select("spt_quadro = " & CStrSQL(strQuadro), "spt_idencf")
-            Dim n As DataRow = dt.NewRow
+            Dim dtrNuova As DataRow = dt.NewRow
             For Each c As DataColumn In r.Table.Columns
-                n(c.ColumnName) = r(c)
+                dtrNuova(c.ColumnName) = r(c)
             Next
-            CopiaContatori(n)
-            dt.Rows.Add(n)
+            CopiaContatori(dtrNuova)
+            dt.Rows.Add(dtrNuova)
         Next
         dsTestateQuadro = New DataSet
         dsTestateQuadro.Tables.Add(dt)

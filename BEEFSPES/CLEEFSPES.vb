@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>
 ''' Business entity of the spesometro. A run ("elaborazione") is kept in memory as the run header
 ''' (dttTestata, one row), the counterparty headers (dsShared table SPTESTATE) and the document

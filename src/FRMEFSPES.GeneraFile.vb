@@ -14,21 +14,21 @@ Partial Public Class FRMEFSPES
         Dim frmDati As FRMEFDATI
         Dim frmEfSesp As FRMEFSESP
 
-        Dim cldpAnag As CLE__CLDP
+        Dim oCleClDp As CLE__CLDP
 
-        Dim result As Integer
+        Dim nMaxRighePerFile As Integer
 
         Dim nConta2 As Integer
         Dim nConta3 As Integer
 
         ' Maximum rows per file, read from the company settings with 40000 as the default. The
         ' split test below compares against this value minus 2.
-        result = CLN__STD.NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, "BSEFSPES", "OPZIONI", ".", "NumeroRighePerFile", "40000", " ", "40000"))
+        nMaxRighePerFile = CLN__STD.NTSCInt(oMenu.GetSettingBusDitt(DittaCorrente, "BSEFSPES", "OPZIONI", ".", "NumeroRighePerFile", "40000", " ", "40000"))
 
         Dim nIndice As Integer = 0
         nConta2 = 0
         Dim strQuadro As String = ""
-        Dim strDIvaIniziale As String = ""
+        Dim strConto As String = ""
         Dim strLetturaRecord As String = "A"
         ' Empty, so the first row counts as a change of quadro for any non-empty quadro code.
         Dim strQuadroPrecedente As String = ""
@@ -41,7 +41,7 @@ Partial Public Class FRMEFSPES
         Dim dttRigheBLAggregate As New DataTable
         Dim dttRigheTUAnalitiche As New DataTable
 
-        Dim dttRigheBL As New DataTable
+        Dim dttRigheOrdinate As New DataTable
         Dim dttRigheDaInviare As New DataTable
 
 
@@ -71,8 +71,8 @@ Partial Public Class FRMEFSPES
                     ' Shown only when generation is not started from inside the report panel. If
                     ' it is closed with bSespAnnullato set, generation ends here.
                     frmEfSesp = CType(NTSNewFormModal("FRMEFSESP"), FRMEFSESP)
-                    cldpAnag = New CLE__CLDP
-                    frmEfSesp.Init(oMenu, cldpAnag, DittaCorrente, Nothing)
+                    oCleClDp = New CLE__CLDP
+                    frmEfSesp.Init(oMenu, oCleClDp, DittaCorrente, Nothing)
                     frmEfSesp.InitEntity(oCleSpes)
                     frmEfSesp.ShowDialog()
 
@@ -109,7 +109,7 @@ Partial Public Class FRMEFSPES
                     Exit Sub
                 End If
 
-                If oCleSpes.RigheConIdivaNullo(strQuadro, strDIvaIniziale) Then
+                If oCleSpes.RigheConIdivaNullo(strQuadro, strConto) Then
 
                     ' The default answer is No, so pressing Enter stops generation.
                     If oApp.MsgBoxInfoYesNo_DefNo(oApp.Tr(Me, 130244998132224730, _
@@ -118,7 +118,7 @@ Partial Public Class FRMEFSPES
                                                            "La prima trovata appartiene al quadro:" & vbCrLf & " . '|" & _
                                                            DecodificaQuadro(strQuadro) & "|'" & vbCrLf & _
                                                            "Conto C/F:" & vbCrLf & " . '|" & _
-                                                           strDIvaIniziale & "|'" & vbCrLf & _
+                                                           strConto & "|'" & vbCrLf & _
                                                            "Proseguire ugualmente?")) = DialogResult.No Then
                         Exit Sub
                     End If
@@ -148,8 +148,8 @@ Partial Public Class FRMEFSPES
             ' the steps after the files are written.
             frmDati = CType(NTSNewFormModal("FRMEFDATI"), FRMEFDATI)
 
-            cldpAnag = New CLE__CLDP
-            frmDati.Init(oMenu, cldpAnag, DittaCorrente, Nothing)
+            oCleClDp = New CLE__CLDP
+            frmDati.Init(oMenu, oCleClDp, DittaCorrente, Nothing)
 
             frmDati.InitEntity(oCleSpes)
 
@@ -259,8 +259,8 @@ Partial Public Class FRMEFSPES
                 dttRigheDaInviare.Columns.Add("Lettera", GetType(String))
                 dttRigheDaInviare.AcceptChanges()
 
-                dttRigheBL.Columns.Add("RigaFile", GetType(String))
-                dttRigheBL.AcceptChanges()
+                dttRigheOrdinate.Columns.Add("RigaFile", GetType(String))
+                dttRigheOrdinate.AcceptChanges()
 
                 If dttFiles.Columns.Count = 0 Then
                     dttFiles.Columns.Add("NomeFile", GetType(String))
@@ -652,7 +652,7 @@ Partial Public Class FRMEFSPES
                     'QUA BISOGNA CHIUDERE IL FILE E RIDEFINIRLO 
                     'CON UN NOME PROGRESSIVO
                     If nIndice = dttSPTESTATE.Rows.Count - 1 Or _
-                       nNumeroRighePerFile = result - 2 Then
+                       nNumeroRighePerFile = nMaxRighePerFile - 2 Then
 
                         ' E then Z close each file. The reordering below places them last whatever
                         ' their position.
@@ -696,7 +696,7 @@ Partial Public Class FRMEFSPES
                     ' "00020003". Characters 1 to 521 and everything from 530 onward are kept, so
                     ' the length does not change. Counts above 9999 keep only their last four
                     ' digits.
-                    strRiga = "" & Microsoft.VisualBasic.Left(strRiga, 521) & Microsoft.VisualBasic.Right(("".PadLeft(4, "0"c) & CLN__STD.NTSCStr(nIndice + 1)), 4) & Microsoft.VisualBasic.Right(("".PadLeft(4, "0"c) & CLN__STD.NTSCStr(dttFiles.Rows.Count)), 4) & Mid(strRiga, 530)
+                    strRiga = Microsoft.VisualBasic.Left(strRiga, 521) & Microsoft.VisualBasic.Right(("".PadLeft(4, "0"c) & CLN__STD.NTSCStr(nIndice + 1)), 4) & Microsoft.VisualBasic.Right(("".PadLeft(4, "0"c) & CLN__STD.NTSCStr(dttFiles.Rows.Count)), 4) & Mid(strRiga, 530)
                     ScriviRigaInFile()
                     ChiudiFile()
                 Next
@@ -761,30 +761,30 @@ Partial Public Class FRMEFSPES
                     dttRighe = dttRigheDaInviare.Select("Progressivo = 99999999 AND (Quadro = 'A' OR Quadro = 'B')", "Quadro, Progressivo")
 
                     For nConta2 = 0 To dttRighe.Length - 1
-                        dttRigheBL.Rows.Add()
+                        dttRigheOrdinate.Rows.Add()
                         ' Item(2) is RigaFile by position, so the column order of
                         ' dttRigheDaInviare must stay Quadro, Progressivo, RigaFile, Lettera.
-                        dttRigheBL.Rows(dttRigheBL.Rows.Count - 1)("RigaFile") = CType(dttRighe(nConta2), DataRow).Item(2)
-                        dttRigheBL.AcceptChanges()
+                        dttRigheOrdinate.Rows(dttRigheOrdinate.Rows.Count - 1)("RigaFile") = dttRighe(nConta2).Item(2)
+                        dttRigheOrdinate.AcceptChanges()
                     Next
 
                     'CICLO PER LE RIGHE DAL PROGRESSIVO 1 IN POI...
                     dttRighe = dttRigheDaInviare.Select("Progressivo < 99999999", "Lettera, Progressivo, Quadro")
 
                     For nConta2 = 0 To dttRighe.Length - 1
-                        dttRigheBL.Rows.Add()
-                        dttRigheBL.Rows(dttRigheBL.Rows.Count - 1)("RigaFile") = CType(dttRighe(nConta2), DataRow).Item(2)
+                        dttRigheOrdinate.Rows.Add()
+                        dttRigheOrdinate.Rows(dttRigheOrdinate.Rows.Count - 1)("RigaFile") = dttRighe(nConta2).Item(2)
 
-                        dttRigheBL.AcceptChanges()
+                        dttRigheOrdinate.AcceptChanges()
                     Next
 
                     'CICLO PER LE RIGHE E, Z
                     dttRighe = dttRigheDaInviare.Select("Progressivo = 99999999 AND (Quadro = 'E' OR Quadro = 'Z')", "Quadro, Progressivo")
 
                     For nConta2 = 0 To dttRighe.Length - 1
-                        dttRigheBL.Rows.Add()
-                        dttRigheBL.Rows(dttRigheBL.Rows.Count - 1)("RigaFile") = CType(dttRighe(nConta2), DataRow).Item(2)
-                        dttRigheBL.AcceptChanges()
+                        dttRigheOrdinate.Rows.Add()
+                        dttRigheOrdinate.Rows(dttRigheOrdinate.Rows.Count - 1)("RigaFile") = dttRighe(nConta2).Item(2)
+                        dttRigheOrdinate.AcceptChanges()
                     Next
                     '***************************************************************************************************
                     '***************************************************************************************************
@@ -796,20 +796,20 @@ Partial Public Class FRMEFSPES
                     ' the reordered lines.
                     ApriFile(CLN__STD.NTSCStr(dttFiles.Rows(nIndice)("NomeFile")))
 
-                    For nConta2 = 0 To dttRigheBL.Rows.Count - 1
+                    For nConta2 = 0 To dttRigheOrdinate.Rows.Count - 1
                         ' Blank lines read from the file are dropped when it is rewritten.
-                        If CLN__STD.NTSCStr(dttRigheBL.Rows(nConta2)("RigaFile")).Trim <> "" Then
-                            strRiga = CLN__STD.NTSCStr(dttRigheBL.Rows(nConta2)("RigaFile"))
+                        If CLN__STD.NTSCStr(dttRigheOrdinate.Rows(nConta2)("RigaFile")).Trim <> "" Then
+                            strRiga = CLN__STD.NTSCStr(dttRigheOrdinate.Rows(nConta2)("RigaFile"))
                             ScriviRigaInFile()
                         End If
                     Next
 
                     ChiudiFile()
 
-                    ' dttRigheBL is emptied after each file so every file is rewritten only with
+                    ' dttRigheOrdinate is emptied after each file so every file is rewritten only with
                     ' its own lines.
-                    dttRigheBL.Clear()
-                    dttRigheBL.Dispose()
+                    dttRigheOrdinate.Clear()
+                    dttRigheOrdinate.Dispose()
 
                 Next
             End If
@@ -833,13 +833,13 @@ Partial Public Class FRMEFSPES
                     FileCopy(CLN__STD.NTSCStr(dttFiles.Rows(nConta2)("NomeFile")), oCleSpes.strDatiPath & "ZIP_TEMPORANEA\" & strOut)
                 Next
 
-                Dim zInvio As New CLE__ZIP
-                zInvio.Zip(oCleSpes.strDatiPath & strNomFileZip, oCleSpes.strDatiPath & "ZIP_TEMPORANEA")
+                Dim oZip As New CLE__ZIP
+                oZip.Zip(oCleSpes.strDatiPath & strNomFileZip, oCleSpes.strDatiPath & "ZIP_TEMPORANEA")
 
                 If Directory.Exists(oCleSpes.strDatiPath & "\ZIP_TEMPORANEA") Then
                     Directory.Delete(oCleSpes.strDatiPath & "\ZIP_TEMPORANEA", True)
                 End If
-                zInvio = Nothing
+                oZip = Nothing
 
             End If
 
@@ -908,8 +908,8 @@ Partial Public Class FRMEFSPES
             dttFiles.Clear()
             dttFiles.Dispose()
 
-            dttRigheBL.Clear()
-            dttRigheBL.Dispose()
+            dttRigheOrdinate.Clear()
+            dttRigheOrdinate.Dispose()
 
         End Try
 

@@ -282,8 +282,8 @@ Partial Public Class FRMEFSPES
                 ' + 8), so every later field keeps its position whichever branch runs.
                 strRiga += New String(" ", 16)
                 strRiga += New String("0", 5)
-                strRiga += CStr("0")
-                strRiga += CStr(" ")
+                strRiga += "0"
+                strRiga += " "
                 strRiga += New String("0", 8)
             Else
                 'codice fiscale del dichiarante 
@@ -296,7 +296,7 @@ Partial Public Class FRMEFSPES
                 strRiga += oCleSpes.nDatiB54.ToString()
 
                 'carica del firmatario (1 spazio)
-                strRiga += CStr(" ")
+                strRiga += " "
 
                 'data dell'impegno a trasmette in formato gg/mm/aaaa (8 num - solo telematica)
                 strRiga += Strings.Right("0" & CLN__STD.NTSCStr(CLN__STD.NTSCDate(oCleSpes.strDatiB56).Day), 2) & Strings.Right("0" & CLN__STD.NTSCStr(CLN__STD.NTSCDate(oCleSpes.strDatiB56).Month), 2) & CLN__STD.NTSCStr(CLN__STD.NTSCDate(oCleSpes.strDatiB56).Year)

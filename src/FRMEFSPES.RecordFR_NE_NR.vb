@@ -6,7 +6,7 @@ Partial Public Class FRMEFSPES
 	'---------------------------------------------------------------------
 	Public Overridable Sub InserisciRecordD_FR(ByVal strSezione As String, ByVal dtrT As DataRow)
 		'---------------------------------------------------------------------
-		Dim bMovFinanz As Boolean = False
+		Dim bAutoFattura As Boolean = False
 		Try
 
 			'Gestione tipo record 002-001
@@ -39,19 +39,19 @@ Partial Public Class FRMEFSPES
 			End If
 
 			' Summary rows never carry the self-invoice flag.
-			bMovFinanz = IIf(NTSCStr(dtrT("sp_autfatt")) = "S", True, False)
+			bAutoFattura = NTSCStr(dtrT("sp_autfatt")) = "S"
 
 			If NTSCStr(dtrT("sp_riepilogativo")) = "S" Then
-				bMovFinanz = False
+				bAutoFattura = False
 			End If
 
 			' Reverse charge is written only when self-invoice is not, so at most one of 006 and
 			' 007 appears.
-			If NTSCStr(dtrT("sp_revcharge")) = "S" And Not bMovFinanz Then
+			If NTSCStr(dtrT("sp_revcharge")) = "S" And Not bAutoFattura Then
 				strRiga += "FR00" & strSezione & "006" & Strings.Right(Space(16) & "1", 16)
 			End If
 
-			If bMovFinanz Then
+			If bAutoFattura Then
 				strRiga += "FR00" & strSezione & "007" & Strings.Right(Space(16) & "1", 16)
 			End If
 
@@ -78,9 +78,9 @@ Partial Public Class FRMEFSPES
 			End If
 
 
-		Catch Err As Exception
+		Catch ex As Exception
 			' Fields appended before the exception stay in strRiga.
-			Dim strErr As String = GestError(Err, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+			Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 		End Try
 	End Sub
 
@@ -130,8 +130,8 @@ Partial Public Class FRMEFSPES
 
 			nCountNE += 1
 
-		Catch Err As Exception
-			Dim strErr As String = GestError(Err, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+		Catch ex As Exception
+			Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 		End Try
 	End Sub
 
@@ -166,8 +166,8 @@ Partial Public Class FRMEFSPES
 
 			nCountNR += 1
 
-		Catch Err As Exception
-			Dim strErr As String = GestError(Err, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+		Catch ex As Exception
+			Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 		End Try
 	End Sub
 

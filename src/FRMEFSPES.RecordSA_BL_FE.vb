@@ -1,10 +1,6 @@
 Partial Public Class FRMEFSPES
     Inherits FRM__CHIL
 
-#Region " Controlli generati dalla finestra "
-
-#End Region
-
     Public Overridable Sub InserisciRecordC_SA(strSezione As String, dtrT As DataRow)
         Try
             ' Each element is an 8-character code plus a 16-character value. The section is padded
@@ -136,7 +132,7 @@ Partial Public Class FRMEFSPES
     ''' code stays 8 characters only when strSezione is a single character.
     ''' </summary>
     Public Overridable Sub InserisciRecordD_FE(strSezione As String, dtrT As DataRow)
-        Dim blnAutoFattura As Boolean = False
+        Dim bAutoFattura As Boolean = False
         Try
             ' A summary row writes flag 003 in place of an identifier. Otherwise the VAT number
             ' wins over the fiscal code, and if both are blank neither element is written.
@@ -150,14 +146,14 @@ Partial Public Class FRMEFSPES
                 End If
             End If
             If CLN__STD.NTSCStr(dtrT("sp_ivanonesp")) = "S" Then strRiga &= "FE00" & strSezione & "004" & Microsoft.VisualBasic.Right("".PadLeft(16) & "1", 16)
-            blnAutoFattura = CType(IIf(CLN__STD.NTSCStr(dtrT("sp_autfatt")) = "S", True, False), Boolean)
+            bAutoFattura = CLN__STD.NTSCStr(dtrT("sp_autfatt")) = "S"
             ' A summary row never counts as a self-invoice, so it cannot get element 006 and can
             ' still get the 005 element.
-            If CLN__STD.NTSCStr(dtrT("sp_riepilogativo")) = "S" Then blnAutoFattura = False
+            If CLN__STD.NTSCStr(dtrT("sp_riepilogativo")) = "S" Then bAutoFattura = False
             ' Elements 005 and 006 exclude each other: the 005 code is written only when the row
             ' is not a self-invoice.
-            If blnAutoFattura = False And CLN__STD.NTSCStr(dtrT("sp_nolleas")).Trim <> "" Then strRiga &= "FE00" & strSezione & "005" & Microsoft.VisualBasic.Left(CLN__STD.NTSCStr(dtrT("sp_nolleas")) & "".PadLeft(16), 16)
-            If blnAutoFattura Then strRiga &= "FE00" & strSezione & "006" & Microsoft.VisualBasic.Right("".PadLeft(16) & "1", 16)
+            If bAutoFattura = False And CLN__STD.NTSCStr(dtrT("sp_nolleas")).Trim <> "" Then strRiga &= "FE00" & strSezione & "005" & Microsoft.VisualBasic.Left(CLN__STD.NTSCStr(dtrT("sp_nolleas")) & "".PadLeft(16), 16)
+            If bAutoFattura Then strRiga &= "FE00" & strSezione & "006" & Microsoft.VisualBasic.Right("".PadLeft(16) & "1", 16)
             If CLN__STD.NTSCStr(dtrT("sp_datdoc")).Trim <> "" Then strRiga &= "FE00" & strSezione & "007" & Microsoft.VisualBasic.Right("".PadLeft(16) & Microsoft.VisualBasic.Right("0" & CLN__STD.NTSCStr(CLN__STD.NTSCDate(dtrT("sp_datdoc")).Day), 2) & Microsoft.VisualBasic.Right("0" & CLN__STD.NTSCStr(CLN__STD.NTSCDate(dtrT("sp_datdoc")).Month), 2) & CLN__STD.NTSCStr(CLN__STD.NTSCDate(dtrT("sp_datdoc")).Year), 16)
             If CLN__STD.NTSCStr(dtrT("sp_datreg")).Trim <> "" Then strRiga &= "FE00" & strSezione & "008" & Microsoft.VisualBasic.Right("".PadLeft(16) & Microsoft.VisualBasic.Right("0" & CLN__STD.NTSCStr(CLN__STD.NTSCDate(dtrT("sp_datreg")).Day), 2) & Microsoft.VisualBasic.Right("0" & CLN__STD.NTSCStr(CLN__STD.NTSCDate(dtrT("sp_datreg")).Month), 2) & CLN__STD.NTSCStr(CLN__STD.NTSCDate(dtrT("sp_datreg")).Year), 16)
             ' Series and number are joined with a slash, e.g. "A" and 123 give "A/123". There is

@@ -3,10 +3,6 @@ Imports SytaVan.CLN__STD
 Partial Public Class FRMEFSPES
     Inherits FRM__CHIL
 
-#Region " Variabili Modulo "
-
-#End Region
-
 #Region " Metodi Modulo "
 
 
@@ -93,8 +89,7 @@ Partial Public Class FRMEFSPES
             nCountSE += 1
 
         Catch ex As Exception
-            Dim strNameFile As String
-            strNameFile = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -153,16 +148,12 @@ Partial Public Class FRMEFSPES
             nCountTU += 1
 
         Catch ex As Exception
-            Dim strNameFile As String
-            strNameFile = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
 
     Public Overridable Sub InserisciRecordE()
-
-        Dim nTotRecordD As Integer
-        nTotRecordD = nCountFA + nCountSA + nCountBL_A + nCountBL_B + nCountBL_C + nCountFE_NoRiepilogativi + nCountFE_SiRiepilogativi + nCountFR_NoRiepilogativi + nCountFR_SiRiepilogativi + nCountNE + nCountNR + nCountDF + nCountFN + nCountSE + nCountTU
 
         Try
 
@@ -289,7 +280,7 @@ Partial Public Class FRMEFSPES
             ' so 1448 blanks are added. A record already longer than 1897 is neither padded nor
             ' cut.
             If strRiga.Length <= 1897 Then
-                strRiga &= "".PadLeft(1897 - NTSCInt(strRiga.Length))
+                strRiga &= "".PadLeft(1897 - strRiga.Length)
             End If
 
             strRiga &= "A"
@@ -298,8 +289,7 @@ Partial Public Class FRMEFSPES
             ScriviRigaInFile()
 
         Catch ex As Exception
-            Dim strNameFile As String
-            strNameFile = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -319,8 +309,7 @@ Partial Public Class FRMEFSPES
             strRiga &= "".PadLeft(1897 - strRiga.Length) & "A"
             ScriviRigaInFile()
         Catch ex As Exception
-            Dim strNameFile As String
-            strNameFile = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
