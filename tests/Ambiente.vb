@@ -79,7 +79,7 @@ Public Class Ambiente
     Public Sub Dispose() Implements IDisposable.Dispose
         Chiudi()
         FRM__CHIL.OnModaleTest = Nothing
-        CType(Menu.App.Db, CLDB__APP.CLA__DBAS).Close()
+        Db.Close()
         Try
             Directory.Delete(Cartella, True)
         Catch

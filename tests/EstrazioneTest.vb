@@ -29,8 +29,8 @@ Public Class EstrazioneTest
                                                    n.ckSpesometro.Checked = True
                                                    n.ckTurismo.Checked = True
                                                End Sub, True, DialogResult.Yes, DialogResult.No)
-            Dim ces As CLEEFSPES = frm.oCleSpes
-            Assert.That(ces.strNuspFormato, [Is].EqualTo("A"))
+            Dim oCleSpes As CLEEFSPES = frm.oCleSpes
+            Assert.That(oCleSpes.strNuspFormato, [Is].EqualTo("A"))
             Assert.That(Quadri(frm), [Is].EqualTo("BL FA SA TU"))
             Assert.That(Sezione(frm, "SPTESTATE", "FA"), [Is].EqualTo({
                 "00000010215 imponibatt=1550 impostaatt=270 imponibvaratt=200 impvaratt=42 opattive=3 picfok=S",
@@ -53,17 +53,17 @@ Public Class EstrazioneTest
             Assert.That(Sezione(frm, "SPRIGHE", "BL").Skip(2), [Is].EqualTo({"C2004 tipmov=A tipdoc=F numregpn=15 revcharge=S autfatt=S tipopbl=C imponibpass=3000 impostapass=630",
                 "C2004 tipmov=A tipdoc=F numregpn=19 ivanonesp=S tipopbl=C ivanonesppass=400", "C2004 tipmov=A tipdoc=F numregpn=20 tipopbl=B imponibpass=500 impostapass=105"}))
             Assert.That(Sezione(frm, "SPTESTATE", "TU"), [Is].EqualTo({"SMTJHN75C12Z404X imponibatt=2500 impostaatt=525 opattive=1 picfok=S"}))
-            Dim t As DataRow = ces.dsShared.Tables("SPTESTATE").Select("spt_quadro = 'TU'")(0)
+            Dim t As DataRow = oCleSpes.dsShared.Tables("SPTESTATE").Select("spt_quadro = 'TU'")(0)
             Assert.That({t("spt_cognome"), t("spt_nome"), t("spt_ragsoc"), t("spt_statest"), t("xx_desstat"), t("xx_conto")}, [Is].EqualTo({"SMITH", "JOHN", "", "69", "USA", "SMITH JOHN"}))
             ' the run is on the second sheet, not saved, with the header row the form adds after the extraction
-            Assert.That(frm.pnSpes.Visible And ces.bNew, [Is].True)
-            Assert.That(ces.dttTestata.Rows.Count, [Is].EqualTo(1))
-            Assert.That({ces.dttTestata.Rows(0)("spt_quadrofa"), ces.dttTestata.Rows(0)("spt_quadrofe")}, [Is].EqualTo({"S", "N"}))
+            Assert.That(frm.pnSpes.Visible And oCleSpes.bNew, [Is].True)
+            Assert.That(oCleSpes.dttTestata.Rows.Count, [Is].EqualTo(1))
+            Assert.That({oCleSpes.dttTestata.Rows(0)("spt_quadrofa"), oCleSpes.dttTestata.Rows(0)("spt_quadrofe")}, [Is].EqualTo({"S", "N"}))
             Assert.That(NTSCInt(amb.Db.ExecuteScalar("SELECT COUNT(*) FROM spelab")), [Is].EqualTo(0))
             ' the wrong VAT number is logged and the user is asked whether to open the log
             Assert.That(CLE__APP.MessaggiTest, Has.Some.Contains("dati incongruenti"))
-            Assert.That(IO.File.ReadAllText(ces.strNomeFileLOG), Does.Contain("partita iva '12345678901' errata"))
-            Assert.That(IO.Path.GetDirectoryName(ces.strNomeFileLOG), [Is].EqualTo(amb.Cartella))
+            Assert.That(IO.File.ReadAllText(oCleSpes.strNomeFileLOG), Does.Contain("partita iva '12345678901' errata"))
+            Assert.That(IO.Path.GetDirectoryName(oCleSpes.strNomeFileLOG), [Is].EqualTo(amb.Cartella))
         End Using
     End Sub
 
@@ -74,7 +74,6 @@ Public Class EstrazioneTest
             Dim frm As FRMEFSPES = amb.Nuovo(Sub(n)
                                                    n.ckSpesometro.Checked = True
                                                    n.opFormatoB.Checked = True
-                                                   n.opFormatoA.Checked = False   ' the stand-in's radio buttons of this dialog do not clear each other
                                                    n.ckVenditeRSM.Checked = False
                                                    n.ckArrotondamentiDifetto.Checked = False
                                                End Sub, True, DialogResult.Yes, DialogResult.Yes, DialogResult.No)
@@ -105,7 +104,6 @@ Public Class EstrazioneTest
             Dim frm As FRMEFSPES = amb.Nuovo(Sub(n)
                                                    n.ckSpesometro.Checked = True
                                                    n.opUsa1.Checked = True
-                                                   n.opUsa0.Checked = False
                                                End Sub, True, DialogResult.Yes, DialogResult.No)
             Dim righe As DataTable = frm.oCleSpes.dsShared.Tables("SPRIGHE")
             Assert.That(frm.oCleSpes.nNuspUsa, [Is].EqualTo(1))

@@ -31,7 +31,7 @@ Public Class RigheTest
         GetType(DataGridView).GetMethod("ProcessDataGridViewKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(gr, {New KeyEventArgs(k)})
     End Sub
 
-    Private Shared Function Conta(ByVal amb As Ambiente, ByVal strSql As String) As Decimal
+    Private Shared Function Valore(ByVal amb As Ambiente, ByVal strSql As String) As Decimal
         Return NTSCDec(amb.Db.ExecuteScalar(strSql))
     End Function
 
@@ -187,7 +187,7 @@ Public Class RigheTest
             Dim frm As FRMEFSPES = InserisciQuadroSA(amb)
             Tasto(frm.grRighe, Keys.F2)
             frm.tlbSalva.PerformClick()
-            Assert.That({Conta(amb, "SELECT COUNT(*) FROM sptestate WHERE spt_quadro = 'SA'"), Conta(amb, "SELECT COUNT(*) FROM sprighe WHERE sp_quadro = 'SA'")}, [Is].EqualTo({1D, 0D}))
+            Assert.That({Valore(amb, "SELECT COUNT(*) FROM sptestate WHERE spt_quadro = 'SA'"), Valore(amb, "SELECT COUNT(*) FROM sprighe WHERE sp_quadro = 'SA'")}, [Is].EqualTo({1D, 0D}))
         End Using
     End Sub
 
@@ -217,7 +217,7 @@ Public Class RigheTest
             Tasto(frm.grRighe, Keys.Down)
             Assert.That(frm.dsTestate.Tables("SPTESTATE").Rows(0)("spt_imponibatt"), [Is].EqualTo(7000D))
             frm.tlbSalva.PerformClick()
-            Assert.That({Conta(amb, "SELECT sp_imponibatt FROM sprighe WHERE sp_progr = 1"), Conta(amb, "SELECT spt_imponibatt FROM sptestate WHERE spt_conto = 1001"), Conta(amb, "SELECT COUNT(*) FROM sprighe")}, [Is].EqualTo({7000D, 7000D, 2D}))
+            Assert.That({Valore(amb, "SELECT sp_imponibatt FROM sprighe WHERE sp_progr = 1"), Valore(amb, "SELECT spt_imponibatt FROM sptestate WHERE spt_conto = 1001"), Valore(amb, "SELECT COUNT(*) FROM sprighe")}, [Is].EqualTo({7000D, 7000D, 2D}))
         End Using
     End Sub
 
@@ -234,7 +234,7 @@ Public Class RigheTest
             Tasto(frm.grTestate, Keys.Down)
             Tasto(frm.grTestate, Keys.Down)
             frm.tlbSalva.PerformClick()
-            Assert.That({Conta(amb, "SELECT COUNT(*) FROM sprighe"), Conta(amb, "SELECT COUNT(*) FROM sptestate")}, [Is].EqualTo({1D, 2D}))
+            Assert.That({Valore(amb, "SELECT COUNT(*) FROM sprighe"), Valore(amb, "SELECT COUNT(*) FROM sptestate")}, [Is].EqualTo({1D, 2D}))
         End Using
     End Sub
 

@@ -56,16 +56,14 @@ Namespace SytaVan
         Public Property NTSForzaVisZoom As Boolean
         Public Property NTSOldValue As String
         Public Property NTSZoom As String = ""
-        Public Property NTSAllowEmpty As Boolean = True
         Public Event ValidatedAndChanged As EventHandler
 
         Public Sub NTSSetParamZoom(ByVal strZoom As String)
             NTSZoom = strZoom
         End Sub
 
-        Protected Sub SetParam(ByVal nMaxLen As Integer, ByVal bAllowEmpty As Boolean)
+        Protected Sub SetParam(ByVal nMaxLen As Integer)
             If nMaxLen > 0 Then MaxLength = nMaxLen
-            NTSAllowEmpty = bAllowEmpty
         End Sub
 
         Protected Overrides Sub OnValidated(ByVal e As EventArgs)
@@ -80,10 +78,10 @@ Namespace SytaVan
     Public Class NTSTextBoxStr
         Inherits NTSTextBox
         Public Sub NTSSetParam(ByRef oMenu As CLE__MENU, ByVal strCaption As String, ByVal nMaxLen As Integer, ByVal bAllowEmpty As Boolean)
-            SetParam(nMaxLen, bAllowEmpty)
+            SetParam(nMaxLen)
         End Sub
         Public Sub NTSSetParamTabe(ByRef oMenu As CLE__MENU, ByVal strCaption As String, ByVal nTabe As Integer, ByVal bAllowEmpty As Boolean)
-            SetParam(nTabe, bAllowEmpty)
+            SetParam(nTabe)
         End Sub
     End Class
 
@@ -100,7 +98,7 @@ Namespace SytaVan
             NTSFormat = strFormat
             m_min = dMin
             m_max = dMax
-            SetParam(nMaxLen, True)
+            SetParam(nMaxLen)
         End Sub
         Protected Overrides Sub OnValidating(ByVal e As CancelEventArgs)
             Dim d As Decimal = CLN__STD.NTSCDec(Text)
@@ -113,7 +111,7 @@ Namespace SytaVan
     Public Class NTSTextBoxData
         Inherits NTSTextBox
         Public Sub NTSSetParam(ByRef oMenu As CLE__MENU, ByVal strCaption As String, ByVal bAllowEmpty As Boolean)
-            SetParam(10, bAllowEmpty)
+            SetParam(10)
         End Sub
         Protected Overrides Sub OnValidating(ByVal e As CancelEventArgs)
             If Text.Trim <> "" AndAlso Not IsDate(Text) Then Text = If(IsDate(OldEditValue), CStr(OldEditValue), "")

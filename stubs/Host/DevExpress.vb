@@ -111,9 +111,7 @@ Namespace DevExpress.XtraEditors.Controls
         Public Sub New()
         End Sub
         Public Sub New(ByVal kind As ButtonPredefines)
-            Me.Kind = kind
         End Sub
-        Public Property Kind As ButtonPredefines
     End Class
 
     Public Class EditorButtonCollection

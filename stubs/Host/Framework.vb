@@ -2,7 +2,6 @@
 ' application and menu objects, the entity base class, the helper classes and the shared
 ' function module. The activation key is a reseller key with no VAT number and the company
 ' has no extended module; only a test may set other values.
-Imports System.ComponentModel
 Imports System.IO
 Imports System.Reflection
 
@@ -152,7 +151,7 @@ Namespace SytaVan
             End Get
         End Property
 
-        ''' <summary>Makes the application, opens (or creates) its database and returns the menu; the arguments are --ditta, --db, --images, --log.</summary>
+        ''' <summary>Makes the application, opens (or creates) its database and returns the menu; the arguments are --ditta, --db, --images, --log, --print.</summary>
         Public Shared Function Avvia(ByVal args As String()) As CLE__MENU
             Dim cfg As Func(Of String, String, String) =
                 Function(k, def)
@@ -280,10 +279,6 @@ Namespace SytaVan
             Me.strTabella = strTabella
             Return True
         End Function
-
-        Protected Sub ThrowRemoteEvent(ByVal e As NTSEventArgs)
-            RaiseEvent RemoteEvent(Me, e)
-        End Sub
     End Class
 
     ''' <summary>Base form of the host's child programs.</summary>

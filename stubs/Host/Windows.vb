@@ -59,18 +59,18 @@ Namespace SytaVan
     ''' <summary>A small window that says what the host was asked to do.</summary>
     Public Class FRMHOSTINFO
         Inherits Form
-        Public ReadOnly lbTesto As New TextBox With {.Dock = DockStyle.Fill, .Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .WordWrap = False}
+        Public ReadOnly edTesto As New TextBox With {.Dock = DockStyle.Fill, .Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .WordWrap = False}
 
         Public Sub New(ByVal strTitolo As String, ByVal strTesto As String)
             Text = strTitolo
             Size = New Size(460, 180)
             StartPosition = FormStartPosition.CenterScreen
-            lbTesto.Text = strTesto
-            Dim ok As New Button With {.Text = "&Ok", .DialogResult = DialogResult.OK, .Dock = DockStyle.Bottom}
-            AddHandler ok.Click, Sub() Close()
-            Controls.Add(lbTesto)
-            Controls.Add(ok)
-            AcceptButton = ok
+            edTesto.Text = strTesto
+            Dim cmdOk As New Button With {.Text = "&Ok", .DialogResult = DialogResult.OK, .Dock = DockStyle.Bottom}
+            AddHandler cmdOk.Click, Sub() Close()
+            Controls.Add(edTesto)
+            Controls.Add(cmdOk)
+            AcceptButton = cmdOk
         End Sub
 
         Protected Overrides Sub OnShown(ByVal e As EventArgs)
