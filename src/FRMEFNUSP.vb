@@ -595,15 +595,15 @@ Partial Public Class FRMEFNUSP
             ' value unchanged.
             Select Case strTipocom
                 Case "O"
-                    If oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 130233806377114610, "Confermare l'operazione di una nuova estrazione 'Ordinaria' con i dati impostati?")) = MsgBoxResult.No Then
+                    If oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 130233806377114610, "Confermare l'operazione di una nuova estrazione 'Ordinaria' con i dati impostati?")) = DialogResult.No Then
                         Exit Sub
                     End If
                 Case "S"
-                    If oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 130251926650642446, "Confermare l'operazione di 'Sostituzione' con i dati impostati?")) = MsgBoxResult.No Then
+                    If oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 130251926650642446, "Confermare l'operazione di 'Sostituzione' con i dati impostati?")) = DialogResult.No Then
                         Exit Sub
                     End If
                 Case "A"
-                    If oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 130251925947455031, "Confermare l'operazione di 'Annullamento' con i dati impostati?")) = MsgBoxResult.No Then
+                    If oApp.MsgBoxInfoYesNo_DefYes(oApp.Tr(Me, 130251925947455031, "Confermare l'operazione di 'Annullamento' con i dati impostati?")) = DialogResult.No Then
                         Exit Sub
                     End If
             End Select
@@ -701,7 +701,7 @@ Partial Public Class FRMEFNUSP
         Try
             ' The default answer is No, so pressing Enter goes back to the description.
             If Me.edDescriz.Text.Trim = "" Then
-                If oApp.MsgBoxInfoYesNo_DefNo(oApp.Tr(Me, 129355247849316139, "Attenzione!" & vbCrLf & "Non è stata indicata la descrizione." & vbCrLf & "Confermare ugualmente?")) = MsgBoxResult.No Then
+                If oApp.MsgBoxInfoYesNo_DefNo(oApp.Tr(Me, 129355247849316139, "Attenzione!" & vbCrLf & "Non è stata indicata la descrizione." & vbCrLf & "Confermare ugualmente?")) = DialogResult.No Then
                     Me.edDescriz.Focus()
                     CheckSelection = False
                     Exit Function
